@@ -1,0 +1,594 @@
+''' <summary>
+''' Members have no explicit values, so None is 0 and each later member is one higher. Inserting or
+''' reordering a member renumbers every member after it.
+''' </summary>
+Public Enum GroupType
+    ''' <summary>
+    ''' None is 0, the default value of any unassigned GroupType.
+    ''' </summary>
+    None
+    Departments
+    Plus
+    PaymentMethods
+    DiscountMarkups
+    Functions
+    Reports
+    Link4All
+    Table
+    Waiter
+End Enum
+''' <summary>
+''' Key codes carry explicit values, and a numeric suffix in a name equals the member's value, e.g.
+''' DEPARTMENT_151 is 151. The blocks are web services 90 to 99 (10 keys), payments 100 to 119 (20),
+''' discounts and markups 120 to 129 (10), tickets and coupon 130 to 132, departments 151 to 250
+''' (100) and tables 351 to 651 (301). Keep a new member's value outside these blocks, because a
+''' clash makes two names share one code.
+''' </summary>
+Public Enum ButtonType
+    ''' <summary>
+    ''' NULL is 0, which is the value of any ButtonType variable or field that is never assigned.
+    ''' </summary>
+    NULL
+    'top
+    ZERO = 1
+    ONE = 2
+    TWO = 3
+    THREE = 4
+    FOUR = 5
+    FIVE = 6
+    SIX = 7
+    SEVEN = 8
+    EIGHT = 9
+    NINE = 10
+    KEY = 11
+    FEED_PAPER = 12
+    SHOW_DATE_TIME_ON_LCD = 13
+    OPEN_DRAWER = 14
+    CANCEL = 15
+    VOID = 16
+    PREVIOUS_VOID = 17
+    REFUND = 18
+    CANCEL_RECEIPT = 19
+    CASH_IN = 20
+    CASH_OUT = 21
+    SUBTOTAL = 22
+    PLU_CODE = 23
+    DEPARTMENT_CODE = 24
+    DISCOUNT_MARKUP_CODE = 25
+    PAYMENT_CODE = 26
+    CLERK_CODE = 27
+    CLIENT_CODE = 28
+    MULTIPLY = 29
+    DOT = 30
+    DOUBLE_ZERO = 31
+    SHIFT = 32
+    RIGHT = 33
+    LEFT = 34
+    RETURN_DEFAULT_VALUE = 35
+    CLEAR_STRING = 36
+    DELETE_CHARACTER = 37
+    CLEAR_ALL = 38
+    CFAFM = 39
+    AFM = 40
+    BATTERY_STATUS = 41
+    PRINT_DAILY_Z = 42
+    PRINT_DAILY_X = 43
+    PRINT_DEPARTMENT_STATISTICS = 44
+    PAYBACK = 45
+    CHANGE_IN_LOWER_LETTERS = 46
+    SELECT_WEB_SERVICE = 47
+    REP_TABLES = 48
+    WTF = 49
+    ALLOW_INVOICES = 50
+    MULTI_FUNCTION_KEY = 51
+    THREE_COMMENT_LINES_PRINT_ON_PAPER = 52
+    THREE_COMMENT_LINES_END_OF_THE_RECEIPT = 53
+    SIX_COMMENT_LINES_BEGINING_OF_THE_RECEIPT = 54
+    SUBTOTAL_ON_LCD = 55
+    PRN_LAST_REC = 56
+    SAVE_NEW_PLU = 57
+    SELECT_PRICE = 58
+    REQUEST_PRICE = 59
+    UNLIMIT_SALE = 60
+    PRN_LAST_10_REC = 61
+    'empty 62
+    SET_DATE = 63
+    CITIZEN_CARD = 64
+    REV_FEED = 65
+    CLOSE_TABLE = 66
+    CODE_OF_SPECIAL_CASH_OUTS = 67
+    CLN_COUPON = 68
+    ENG_REC = 69
+    BLE_BARCODE = 70
+    KEY_OPEN_TABLE = 71
+    COPY_OF_INVOICE = 72
+    CANCEl_INVOICE = 73
+    TRANSFER_TABLE = 74
+    RETURN_TO_TABLE = 75
+    REC_SERVICES = 76
+    LINK_4_ALL_STATUS = 77
+    SEND_PEND_INVOICES = 78
+    PRINT_CANCEL_RECEIPT = 79
+    PRINT_CREDIT_RECEIPT = 80
+    ' empty 81
+    WAITER = 82
+    'button 83-89
+    'web services
+    WEB_SERVICES_90 = 90
+    WEB_SERVICES_91 = 91
+    WEB_SERVICES_92 = 92
+    WEB_SERVICES_93 = 93
+    WEB_SERVICES_94 = 94
+    WEB_SERVICES_95 = 95
+    WEB_SERVICES_96 = 96
+    WEB_SERVICES_97 = 97
+    WEB_SERVICES_98 = 98
+    WEB_SERVICES_99 = 99
+    'Payments
+    PAYMENTS_100 = 100
+    PAYMENTS_101 = 101
+    PAYMENTS_102 = 102
+    PAYMENTS_103 = 103
+    PAYMENTS_104 = 104
+    PAYMENTS_105 = 105
+    PAYMENTS_106 = 106
+    PAYMENTS_107 = 107
+    PAYMENTS_108 = 108
+    PAYMENTS_109 = 109
+    PAYMENTS_110 = 110
+    PAYMENTS_111 = 111
+    PAYMENTS_112 = 112
+    PAYMENTS_113 = 113
+    PAYMENTS_114 = 114
+    PAYMENTS_115 = 115
+    PAYMENTS_116 = 116
+    PAYMENTS_117 = 117
+    PAYMENTS_118 = 118
+    PAYMENTS_119 = 119
+    'discount markups
+    DISCOUNT_MARKUPS_120 = 120
+    DISCOUNT_MARKUPS_121 = 121
+    DISCOUNT_MARKUPS_122 = 122
+    DISCOUNT_MARKUPS_123 = 123
+    DISCOUNT_MARKUPS_124 = 124
+    DISCOUNT_MARKUPS_125 = 125
+    DISCOUNT_MARKUPS_126 = 126
+    DISCOUNT_MARKUPS_127 = 127
+    DISCOUNT_MARKUPS_128 = 128
+    DISCOUNT_MARKUPS_129 = 129
+    'ticket
+    TICKET1 = 130
+    ''' <summary>
+    ''' TICKET1, TICKET2 and COUPON sit right after the discount and markup block, at 130 to 132.
+    ''' From 133 to 150 nothing is defined.
+    ''' </summary>
+    TICKET2 = 131
+    COUPON = 132
+    ''' <summary>
+    ''' PER_DISCOUNT, VRAISE and PERRAISE reuse 121, 122 and 123, the same numbers as
+    ''' DISCOUNT_MARKUPS_121 to DISCOUNT_MARKUPS_123. Comparing these members always tests equal,
+    ''' and turning the number back into a name with ToString or Enum.GetName can return either
+    ''' name, so match on the value, not the name.
+    ''' </summary>
+    PER_DISCOUNT = 121
+    VRAISE = 122
+    PERRAISE = 123
+    ' empty 133 - 150
+    'departments
+    DEPARTMENT_151 = 151
+    DEPARTMENT_152 = 152
+    DEPARTMENT_153 = 153
+    DEPARTMENT_154 = 154
+    DEPARTMENT_155 = 155
+    DEPARTMENT_156 = 156
+    DEPARTMENT_157 = 157
+    DEPARTMENT_158 = 158
+    DEPARTMENT_159 = 159
+    DEPARTMENT_160 = 160
+    DEPARTMENT_161 = 161
+    DEPARTMENT_162 = 162
+    DEPARTMENT_163 = 163
+    DEPARTMENT_164 = 164
+    DEPARTMENT_165 = 165
+    DEPARTMENT_166 = 166
+    DEPARTMENT_167 = 167
+    DEPARTMENT_168 = 168
+    DEPARTMENT_169 = 169
+    DEPARTMENT_170 = 170
+    DEPARTMENT_171 = 171
+    DEPARTMENT_172 = 172
+    DEPARTMENT_173 = 173
+    DEPARTMENT_174 = 174
+    DEPARTMENT_175 = 175
+    DEPARTMENT_176 = 176
+    DEPARTMENT_177 = 177
+    DEPARTMENT_178 = 178
+    DEPARTMENT_179 = 179
+    DEPARTMENT_180 = 180
+    DEPARTMENT_181 = 181
+    DEPARTMENT_182 = 182
+    DEPARTMENT_183 = 183
+    DEPARTMENT_184 = 184
+    DEPARTMENT_185 = 185
+    DEPARTMENT_186 = 186
+    DEPARTMENT_187 = 187
+    DEPARTMENT_188 = 188
+    DEPARTMENT_189 = 189
+    DEPARTMENT_190 = 190
+    DEPARTMENT_191 = 191
+    DEPARTMENT_192 = 192
+    DEPARTMENT_193 = 193
+    DEPARTMENT_194 = 194
+    DEPARTMENT_195 = 195
+    DEPARTMENT_196 = 196
+    DEPARTMENT_197 = 197
+    DEPARTMENT_198 = 198
+    DEPARTMENT_199 = 199
+    DEPARTMENT_200 = 200
+    DEPARTMENT_201 = 201
+    DEPARTMENT_202 = 202
+    DEPARTMENT_203 = 203
+    DEPARTMENT_204 = 204
+    DEPARTMENT_205 = 205
+    DEPARTMENT_206 = 206
+    DEPARTMENT_207 = 207
+    DEPARTMENT_208 = 208
+    DEPARTMENT_209 = 209
+    DEPARTMENT_210 = 210
+    DEPARTMENT_211 = 211
+    DEPARTMENT_212 = 212
+    DEPARTMENT_213 = 213
+    DEPARTMENT_214 = 214
+    DEPARTMENT_215 = 215
+    DEPARTMENT_216 = 216
+    DEPARTMENT_217 = 217
+    DEPARTMENT_218 = 218
+    DEPARTMENT_219 = 219
+    DEPARTMENT_220 = 220
+    DEPARTMENT_221 = 221
+    DEPARTMENT_222 = 222
+    DEPARTMENT_223 = 223
+    DEPARTMENT_224 = 224
+    DEPARTMENT_225 = 225
+    DEPARTMENT_226 = 226
+    DEPARTMENT_227 = 227
+    DEPARTMENT_228 = 228
+    DEPARTMENT_229 = 229
+    DEPARTMENT_230 = 230
+    DEPARTMENT_231 = 231
+    DEPARTMENT_232 = 232
+    DEPARTMENT_233 = 233
+    DEPARTMENT_234 = 234
+    DEPARTMENT_235 = 235
+    DEPARTMENT_236 = 236
+    DEPARTMENT_237 = 237
+    DEPARTMENT_238 = 238
+    DEPARTMENT_239 = 239
+    DEPARTMENT_240 = 240
+    DEPARTMENT_241 = 241
+    DEPARTMENT_242 = 242
+    DEPARTMENT_243 = 243
+    DEPARTMENT_244 = 244
+    DEPARTMENT_245 = 245
+    DEPARTMENT_246 = 246
+    DEPARTMENT_247 = 247
+    DEPARTMENT_248 = 248
+    DEPARTMENT_249 = 249
+    DEPARTMENT_250 = 250
+    'SPECIAL CASH OUTS
+    SPECIAL_CASH_OUTS_310_329 = 310
+    'Tables
+    TABLE_351 = 351
+    TABLE_352 = 352
+    TABLE_353 = 353
+    TABLE_354 = 354
+    TABLE_355 = 355
+    TABLE_356 = 356
+    TABLE_357 = 357
+    TABLE_358 = 358
+    TABLE_359 = 359
+    TABLE_360 = 360
+    TABLE_361 = 361
+    TABLE_362 = 362
+    TABLE_363 = 363
+    TABLE_364 = 364
+    TABLE_365 = 365
+    TABLE_366 = 366
+    TABLE_367 = 367
+    TABLE_368 = 368
+    TABLE_369 = 369
+    TABLE_370 = 370
+    TABLE_371 = 371
+    TABLE_372 = 372
+    TABLE_373 = 373
+    TABLE_374 = 374
+    TABLE_375 = 375
+    TABLE_376 = 376
+    TABLE_377 = 377
+    TABLE_378 = 378
+    TABLE_379 = 379
+    TABLE_380 = 380
+    TABLE_381 = 381
+    TABLE_382 = 382
+    TABLE_383 = 383
+    TABLE_384 = 384
+    TABLE_385 = 385
+    TABLE_386 = 386
+    TABLE_387 = 387
+    TABLE_388 = 388
+    TABLE_389 = 389
+    TABLE_390 = 390
+    TABLE_391 = 391
+    TABLE_392 = 392
+    TABLE_393 = 393
+    TABLE_394 = 394
+    TABLE_395 = 395
+    TABLE_396 = 396
+    TABLE_397 = 397
+    TABLE_398 = 398
+    TABLE_399 = 399
+    TABLE_400 = 400
+    TABLE_401 = 401
+    TABLE_402 = 402
+    TABLE_403 = 403
+    TABLE_404 = 404
+    TABLE_405 = 405
+    TABLE_406 = 406
+    TABLE_407 = 407
+    TABLE_408 = 408
+    TABLE_409 = 409
+    TABLE_410 = 410
+    TABLE_411 = 411
+    TABLE_412 = 412
+    TABLE_413 = 413
+    TABLE_414 = 414
+    TABLE_415 = 415
+    TABLE_416 = 416
+    TABLE_417 = 417
+    TABLE_418 = 418
+    TABLE_419 = 419
+    TABLE_420 = 420
+    TABLE_421 = 421
+    TABLE_422 = 422
+    TABLE_423 = 423
+    TABLE_424 = 424
+    TABLE_425 = 425
+    TABLE_426 = 426
+    TABLE_427 = 427
+    TABLE_428 = 428
+    TABLE_429 = 429
+    TABLE_430 = 430
+    TABLE_431 = 431
+    TABLE_432 = 432
+    TABLE_433 = 433
+    TABLE_434 = 434
+    TABLE_435 = 435
+    TABLE_436 = 436
+    TABLE_437 = 437
+    TABLE_438 = 438
+    TABLE_439 = 439
+    TABLE_440 = 440
+    TABLE_441 = 441
+    TABLE_442 = 442
+    TABLE_443 = 443
+    TABLE_444 = 444
+    TABLE_445 = 445
+    TABLE_446 = 446
+    TABLE_447 = 447
+    TABLE_448 = 448
+    TABLE_449 = 449
+    TABLE_450 = 450
+    TABLE_451 = 451
+    TABLE_452 = 452
+    TABLE_453 = 453
+    TABLE_454 = 454
+    TABLE_455 = 455
+    TABLE_456 = 456
+    TABLE_457 = 457
+    TABLE_458 = 458
+    TABLE_459 = 459
+    TABLE_460 = 460
+    TABLE_461 = 461
+    TABLE_462 = 462
+    TABLE_463 = 463
+    TABLE_464 = 464
+    TABLE_465 = 465
+    TABLE_466 = 466
+    TABLE_467 = 467
+    TABLE_468 = 468
+    TABLE_469 = 469
+    TABLE_470 = 470
+    TABLE_471 = 471
+    TABLE_472 = 472
+    TABLE_473 = 473
+    TABLE_474 = 474
+    TABLE_475 = 475
+    TABLE_476 = 476
+    TABLE_477 = 477
+    TABLE_478 = 478
+    TABLE_479 = 479
+    TABLE_480 = 480
+    TABLE_481 = 481
+    TABLE_482 = 482
+    TABLE_483 = 483
+    TABLE_484 = 484
+    TABLE_485 = 485
+    TABLE_486 = 486
+    TABLE_487 = 487
+    TABLE_488 = 488
+    TABLE_489 = 489
+    TABLE_490 = 490
+    TABLE_491 = 491
+    TABLE_492 = 492
+    TABLE_493 = 493
+    TABLE_494 = 494
+    TABLE_495 = 495
+    TABLE_496 = 496
+    TABLE_497 = 497
+    TABLE_498 = 498
+    TABLE_499 = 499
+    TABLE_500 = 500
+    TABLE_501 = 501
+    TABLE_502 = 502
+    TABLE_503 = 503
+    TABLE_504 = 504
+    TABLE_505 = 505
+    TABLE_506 = 506
+    TABLE_507 = 507
+    TABLE_508 = 508
+    TABLE_509 = 509
+    TABLE_510 = 510
+    TABLE_511 = 511
+    TABLE_512 = 512
+    TABLE_513 = 513
+    TABLE_514 = 514
+    TABLE_515 = 515
+    TABLE_516 = 516
+    TABLE_517 = 517
+    TABLE_518 = 518
+    TABLE_519 = 519
+    TABLE_520 = 520
+    TABLE_521 = 521
+    TABLE_522 = 522
+    TABLE_523 = 523
+    TABLE_524 = 524
+    TABLE_525 = 525
+    TABLE_526 = 526
+    TABLE_527 = 527
+    TABLE_528 = 528
+    TABLE_529 = 529
+    TABLE_530 = 530
+    TABLE_531 = 531
+    TABLE_532 = 532
+    TABLE_533 = 533
+    TABLE_534 = 534
+    TABLE_535 = 535
+    TABLE_536 = 536
+    TABLE_537 = 537
+    TABLE_538 = 538
+    TABLE_539 = 539
+    TABLE_540 = 540
+    TABLE_541 = 541
+    TABLE_542 = 542
+    TABLE_543 = 543
+    TABLE_544 = 544
+    TABLE_545 = 545
+    TABLE_546 = 546
+    TABLE_547 = 547
+    TABLE_548 = 548
+    TABLE_549 = 549
+    TABLE_550 = 550
+    TABLE_551 = 551
+    TABLE_552 = 552
+    TABLE_553 = 553
+    TABLE_554 = 554
+    TABLE_555 = 555
+    TABLE_556 = 556
+    TABLE_557 = 557
+    TABLE_558 = 558
+    TABLE_559 = 559
+    TABLE_560 = 560
+    TABLE_561 = 561
+    TABLE_562 = 562
+    TABLE_563 = 563
+    TABLE_564 = 564
+    TABLE_565 = 565
+    TABLE_566 = 566
+    TABLE_567 = 567
+    TABLE_568 = 568
+    TABLE_569 = 569
+    TABLE_570 = 570
+    TABLE_571 = 571
+    TABLE_572 = 572
+    TABLE_573 = 573
+    TABLE_574 = 574
+    TABLE_575 = 575
+    TABLE_576 = 576
+    TABLE_577 = 577
+    TABLE_578 = 578
+    TABLE_579 = 579
+    TABLE_580 = 580
+    TABLE_581 = 581
+    TABLE_582 = 582
+    TABLE_583 = 583
+    TABLE_584 = 584
+    TABLE_585 = 585
+    TABLE_586 = 586
+    TABLE_587 = 587
+    TABLE_588 = 588
+    TABLE_589 = 589
+    TABLE_590 = 590
+    TABLE_591 = 591
+    TABLE_592 = 592
+    TABLE_593 = 593
+    TABLE_594 = 594
+    TABLE_595 = 595
+    TABLE_596 = 596
+    TABLE_597 = 597
+    TABLE_598 = 598
+    TABLE_599 = 599
+    TABLE_600 = 600
+    TABLE_601 = 601
+    TABLE_602 = 602
+    TABLE_603 = 603
+    TABLE_604 = 604
+    TABLE_605 = 605
+    TABLE_606 = 606
+    TABLE_607 = 607
+    TABLE_608 = 608
+    TABLE_609 = 609
+    TABLE_610 = 610
+    TABLE_611 = 611
+    TABLE_612 = 612
+    TABLE_613 = 613
+    TABLE_614 = 614
+    TABLE_615 = 615
+    TABLE_616 = 616
+    TABLE_617 = 617
+    TABLE_618 = 618
+    TABLE_619 = 619
+    TABLE_620 = 620
+    TABLE_621 = 621
+    TABLE_622 = 622
+    TABLE_623 = 623
+    TABLE_624 = 624
+    TABLE_625 = 625
+    TABLE_626 = 626
+    TABLE_627 = 627
+    TABLE_628 = 628
+    TABLE_629 = 629
+    TABLE_630 = 630
+    TABLE_631 = 631
+    TABLE_632 = 632
+    TABLE_633 = 633
+    TABLE_634 = 634
+    TABLE_635 = 635
+    TABLE_636 = 636
+    TABLE_637 = 637
+    TABLE_638 = 638
+    TABLE_639 = 639
+    TABLE_640 = 640
+    TABLE_641 = 641
+    TABLE_642 = 642
+    TABLE_643 = 643
+    TABLE_644 = 644
+    TABLE_645 = 645
+    TABLE_646 = 646
+    TABLE_647 = 647
+    TABLE_648 = 648
+    TABLE_649 = 649
+    TABLE_650 = 650
+    TABLE_651 = 651
+    ''' <summary>
+    ''' PLUS_2001 stands alone. Every value from 652 to 2000 is undefined and behaves like the gaps
+    ''' above.
+    ''' </summary>
+    PLUS_2001 = 2001
+End Enum
+''' <summary>
+''' Level1 is 0 and Level2 is 1, so an unassigned Lev reads as Level1.
+''' </summary>
+Public Enum Lev
+    Level1
+    Level2
+End Enum

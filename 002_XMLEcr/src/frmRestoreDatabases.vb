@@ -1,0 +1,85 @@
+Imports System.IO
+
+Public Class frmRestoreDatabases
+
+
+	Public Structure Database
+		Dim DatabaseName As String
+		Dim DateCreated As String
+	End Structure
+
+	Private Sub frmRestoreDatabases_Load(sender As Object, e As EventArgs) Handles Me.Load
+		Using dt As DataTable = CreateDataTable()
+			Databind(dt)
+			gridRestore.DataSource = dt
+			SortGrid()
+		End Using
+	End Sub
+
+	Private Sub Databind(Dt As DataTable)
+		Dim Databases As New List(Of Database)
+		Databases = GetValues()
+
+		For Each dbase As Database In Databases
+			' Values go by position, so their order must match the columns made in
+			' CreateDataTable; every backup starts unchecked.
+			Dt.Rows.Add(dbase.DatabaseName, dbase.DateCreated, False)
+		Next
+	End Sub
+
+	Private Sub SortGrid()
+		With GridView1
+			.BeginSort()
+			Try
+				.ClearGrouping()
+				' Grouping finds the column by its name "Device", not its caption, so the Greek
+				' caption does not affect it.
+				.Columns("Device").GroupIndex = 0
+				GridView1.OptionsView.ShowGroupPanel = False
+				GridView1.OptionsView.ShowIndicator = False
+			Finally
+				.EndSort()
+			End Try
+		End With
+	End Sub
+
+	Private Function CreateDataTable() As DataTable
+		Dim dt As New DataTable
+		dt.Columns.Add("Device", GetType(String))
+		If My.Settings.Greek Then
+			dt.Columns(0).Caption = "Συσκευή"
+		Else
+			dt.Columns(0).Caption = "Device"
+		End If
+		dt.Columns.Add("Date", GetType(String))
+		If My.Settings.Greek Then
+			dt.Columns(1).Caption = "Ημερομηνία"
+		Else
+			dt.Columns(1).Caption = "Date"
+		End If
+		dt.Columns.Add("Restore", GetType(Boolean))
+		Return dt
+	End Function
+
+	Private Function GetValues() As List(Of Database)
+		Dim values() As String = Nothing
+
+        Dim databases As New List(Of Database)
+
+        Dim BackupDir As String = My.Settings.BackupDirectory
+        Dim MyFiles() As String = IO.Directory.GetFiles(BackupDir, "*.bak")
+        Dim f As Integer
+        For f = 0 To MyFiles.Count - 1
+
+            Dim FI As New FileInfo(MyFiles(f))
+            values = FI.Name.Split("@")
+
+            Dim dbase As Database = Nothing
+            dbase.DatabaseName = values(0)
+            dbase.DateCreated = values(1).Replace(FI.Extension, "").Replace("_", "/")
+            databases.Add(dbase)
+        Next
+        Return databases
+    End Function
+
+End Class
