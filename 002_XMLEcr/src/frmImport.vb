@@ -426,7 +426,7 @@ Public Class frmImport
 
                 Dim srch = From d In Xe.Descendants("Group").Elements(SelectedTable) Select d.Descendants("Enums").Descendants.Attributes("c")
 
-                For Each fv In srch(0)
+                For Each fv As XAttribute In srch(0)
                     If fv.Value = dr.Value Then
                         OriginalMyDataSet.Value = fv.Parent.Value
                         Exit For

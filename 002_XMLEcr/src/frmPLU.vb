@@ -89,4 +89,23 @@ Partial Public Class frmPLU
         ' This call is required by the designer.
         InitializeComponent()
     End Sub
+
+    ''' <summary>
+    ''' The field types a table element's children name in their type attribute.
+    ''' </summary>
+    Public Enum Types
+        AMOUNT
+        BIT
+        DATE6
+        DATE8
+        DATETIME
+        ENUMS
+        FLAGS
+        [INTEGER]
+        PERCENT
+        QUANTITY
+        RATE
+        [STRING]
+        TIME
+    End Enum
 End Class

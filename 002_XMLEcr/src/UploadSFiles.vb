@@ -1,0 +1,3 @@
+Public Class UploadSFiles
+    Inherits DevExpress.XtraEditors.XtraForm
+End Class

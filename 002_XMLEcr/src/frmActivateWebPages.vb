@@ -1,0 +1,3 @@
+Public Class frmActivateWebPages
+    Inherits DevExpress.XtraEditors.XtraForm
+End Class

@@ -1,0 +1,3 @@
+Public Class frmConnection
+    Inherits DevExpress.XtraEditors.XtraForm
+End Class

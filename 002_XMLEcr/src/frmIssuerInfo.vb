@@ -1,0 +1,3 @@
+Public Class frmIssuerInfo
+    Inherits DevExpress.XtraEditors.XtraForm
+End Class

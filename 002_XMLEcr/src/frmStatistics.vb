@@ -1,0 +1,3 @@
+Public Class frmStatistics
+    Inherits DevExpress.XtraEditors.XtraForm
+End Class
