@@ -195,8 +195,10 @@ namespace DevExpress.XtraBars
         public LinksInfo LinksPersistInfo { get; } = new LinksInfo();
     }
 
+    /// <summary>The strips dock themselves, so the dock areas take no room.</summary>
     public class BarDockControl : Control
     {
+        public BarDockControl() { Visible = false; }
         public BarManager Manager { get; set; }
     }
 
