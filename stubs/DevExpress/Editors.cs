@@ -5,6 +5,7 @@ using System.Collections;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
+using System.Linq;
 using System.Windows.Forms;
 using DevExpress.Utils;
 using DevExpress.XtraEditors.Controls;
@@ -28,19 +29,45 @@ namespace DevExpress.XtraEditors
         public Icon Icon { get => form.Icon; set => form.Icon = value; }
     }
 
+    /// <summary>A modal box of its own: the icon, the text in a label, and the buttons asked for.</summary>
     public static class XtraMessageBox
     {
-        public static DialogResult Show(string text) => MessageBox.Show(text);
-        public static DialogResult Show(string text, string caption) => MessageBox.Show(text, caption);
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons) => MessageBox.Show(text, caption, buttons);
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) => MessageBox.Show(text, caption, buttons, icon);
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton) => MessageBox.Show(text, caption, buttons, icon, defaultButton);
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, DefaultBoolean allowHtmlText) => MessageBox.Show(text, caption, buttons, icon);
-        public static DialogResult Show(IWin32Window owner, string text) => MessageBox.Show(owner, text);
-        public static DialogResult Show(IWin32Window owner, string text, string caption) => MessageBox.Show(owner, text, caption);
-        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons) => MessageBox.Show(owner, text, caption, buttons);
-        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) => MessageBox.Show(owner, text, caption, buttons, icon);
-        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton) => MessageBox.Show(owner, text, caption, buttons, icon, defaultButton);
+        public static DialogResult Show(string text) => Show(null, text, "", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1);
+        public static DialogResult Show(string text, string caption) => Show(null, text, caption, MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1);
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons) => Show(null, text, caption, buttons, MessageBoxIcon.None, MessageBoxDefaultButton.Button1);
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) => Show(null, text, caption, buttons, icon, MessageBoxDefaultButton.Button1);
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton) => Show(null, text, caption, buttons, icon, defaultButton);
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, DefaultBoolean allowHtmlText) => Show(null, text, caption, buttons, icon, MessageBoxDefaultButton.Button1);
+        public static DialogResult Show(IWin32Window owner, string text) => Show(owner, text, "", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1);
+        public static DialogResult Show(IWin32Window owner, string text, string caption) => Show(owner, text, caption, MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1);
+        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons) => Show(owner, text, caption, buttons, MessageBoxIcon.None, MessageBoxDefaultButton.Button1);
+        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) => Show(owner, text, caption, buttons, icon, MessageBoxDefaultButton.Button1);
+        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton)
+        {
+            var results = buttons == MessageBoxButtons.OKCancel ? new[] { DialogResult.OK, DialogResult.Cancel }
+                : buttons == MessageBoxButtons.YesNo ? new[] { DialogResult.Yes, DialogResult.No }
+                : buttons == MessageBoxButtons.YesNoCancel ? new[] { DialogResult.Yes, DialogResult.No, DialogResult.Cancel }
+                : buttons == MessageBoxButtons.RetryCancel ? new[] { DialogResult.Retry, DialogResult.Cancel }
+                : buttons == MessageBoxButtons.AbortRetryIgnore ? new[] { DialogResult.Abort, DialogResult.Retry, DialogResult.Ignore }
+                : new[] { DialogResult.OK };
+            using (var box = new Form { Text = caption ?? "", FormBorderStyle = FormBorderStyle.FixedDialog, MinimizeBox = false, MaximizeBox = false, ShowInTaskbar = false, StartPosition = FormStartPosition.CenterParent, AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, Padding = new Padding(12) })
+            {
+                var image = icon == MessageBoxIcon.Question ? SystemIcons.Question : icon == MessageBoxIcon.Exclamation ? SystemIcons.Exclamation : icon == MessageBoxIcon.Error ? SystemIcons.Error : icon == MessageBoxIcon.Information ? SystemIcons.Information : null;
+                var label = new Label { Text = text ?? "", AutoSize = true, MaximumSize = new Size(480, 0), Location = new Point(image == null ? 12 : 56, 16) };
+                if (image != null) box.Controls.Add(new PictureBox { Image = image.ToBitmap(), Size = new Size(32, 32), Location = new Point(12, 12) });
+                box.Controls.Add(label);
+                int y = Math.Max(52, label.Bottom + 16), x = 12;
+                for (int i = 0; i < results.Length; i++)
+                {
+                    var b = new Button { Text = results[i].ToString(), DialogResult = results[i], Location = new Point(x, y), Width = 80 };
+                    box.Controls.Add(b);
+                    x += 88;
+                    if (i == (int)defaultButton >> 8) { box.AcceptButton = b; box.ActiveControl = b; }
+                }
+                if (results.Length == 1 || results.Contains(DialogResult.Cancel)) box.CancelButton = (IButtonControl)box.Controls.OfType<Button>().Last();
+                return owner == null ? box.ShowDialog() : box.ShowDialog(owner);
+            }
+        }
     }
 
     public class ButtonImageOptions { public Image Image { get; set; } public ImageList ImageList { get; set; } public int ImageIndex { get; set; } }
@@ -73,16 +100,20 @@ namespace DevExpress.XtraEditors
         public LabelAutoSizeMode AutoSizeMode { get => AutoSize ? LabelAutoSizeMode.Default : LabelAutoSizeMode.Vertical; set => AutoSize = value != LabelAutoSizeMode.Vertical && value != LabelAutoSizeMode.None; }
     }
 
-    public class GroupControl : GroupBox
+    public class GroupControl : GroupBox, ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         public GroupControl() { AppearanceCaption.Changed = a => a.ApplyTo(this); }
         public AppearanceObject AppearanceCaption { get; } = new AppearanceObject();
     }
 
-    public class SplitGroupPanel : Panel { }
+    public class SplitGroupPanel : Panel, ISupportInitialize { public void BeginInit() { } public void EndInit() { } }
 
-    public class SplitContainerControl : SplitContainer
+    public class SplitContainerControl : SplitContainer, ISupportInitialize
     {
+        public new void BeginInit() { }
+        public new void EndInit() { }
         public new SplitGroupPanel Panel1 { get; } = new SplitGroupPanel { Dock = DockStyle.Fill };
         public new SplitGroupPanel Panel2 { get; } = new SplitGroupPanel { Dock = DockStyle.Fill };
         public SplitContainerControl() { base.Panel1.Controls.Add(Panel1); base.Panel2.Controls.Add(Panel2); }
@@ -248,7 +279,11 @@ namespace DevExpress.XtraEditors
         public TrackBarControl() { Properties = new RepositoryItemTrackBar { Owner = this }; ValueChanged += (s, e) => EditValueChanged?.Invoke(this, EventArgs.Empty); }
         public RepositoryItemTrackBar Properties { get; }
         public object StyleController { get; set; }
-        public object EditValue { get => Value; set => Value = Convert.ToInt32(value); }
+        public object EditValue
+        {
+            get => Value;
+            set { int v = Convert.ToInt32(value); if (v > Maximum) Maximum = v; if (v < Minimum) Minimum = v; Value = v; }
+        }
         public event EventHandler EditValueChanged;
     }
 
@@ -309,10 +344,14 @@ namespace DevExpress.XtraEditors
         }
     }
 
-    public class CheckedListBoxControl : CheckedListBox
+    public class CheckedListBoxControl : CheckedListBox, ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         public CheckedListBoxControl() { CheckOnClick = true; Items = new CheckedListBoxItemCollection(this); }
         public new CheckedListBoxItemCollection Items { get; }
+        /// <summary>Items are checked one at a time; a multiple selection is taken as single.</summary>
+        public override SelectionMode SelectionMode { get => base.SelectionMode; set => base.SelectionMode = value == SelectionMode.None ? value : SelectionMode.One; }
         public object StyleController { get; set; }
         public void CheckAll() { for (int i = 0; i < base.Items.Count; i++) SetItemChecked(i, true); }
         public void UnCheckAll() { for (int i = 0; i < base.Items.Count; i++) SetItemChecked(i, false); }

@@ -85,7 +85,7 @@ namespace DevExpress.XtraEditors.Repository
         public ItemList<object> Items { get; } = new ItemList<object>();
     }
 
-    public class RepositoryItemLookUpEdit : RepositoryItemButtonEdit
+    public class RepositoryItemLookUpEdit : RepositoryItemComboBox
     {
         object dataSource; string display, value;
         public ItemList<LookUpColumnInfo> Columns { get; } = new ItemList<LookUpColumnInfo>();

@@ -64,6 +64,8 @@ Public Module TestSupport
     ''' </summary>
     Public Function FreshProgramFolder() As String
         Dim dir = Application.StartupPath
+        ' The Jet connection string's |DataDirectory| is the program's folder, as when it runs.
+        AppDomain.CurrentDomain.SetData("DataDirectory", dir)
         For Each sub_ In {"DB", "Modules"}
             If Directory.Exists(Path.Combine(dir, sub_)) Then Directory.Delete(Path.Combine(dir, sub_), True)
         Next
