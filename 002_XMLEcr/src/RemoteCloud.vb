@@ -30,7 +30,7 @@ Public Class RemoteCloud
             Dim hrm As HttpResponseMessage
             Try
                 ' Blocks the calling thread until the reply arrives or 30 seconds pass.
-                hrm = client.PostAsync("https://account.cloudservice.example/Account/SyncLogin", c).Result
+                hrm = client.PostAsync(My.Settings.CloudLoginUrl, c).Result
                 Return hrm
             Catch ex As Exception
                 Return hrm
@@ -48,7 +48,7 @@ Public Class RemoteCloud
             c.Headers.ContentType = New Headers.MediaTypeWithQualityHeaderValue("text/plain")
 
             Try
-                Dim hrm As HttpResponseMessage = client.PostAsync("https://devices.cloudservice.example/api/ecr/SyncGetDevices", c).Result
+                Dim hrm As HttpResponseMessage = client.PostAsync(My.Settings.CloudDevicesUrl, c).Result
 
                 If hrm.IsSuccessStatusCode Then
                     Dim result = hrm.Content.ReadAsStringAsync().Result

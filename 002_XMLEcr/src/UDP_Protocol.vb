@@ -145,6 +145,7 @@ Public Class UDP_Protocol
         buffer(0) = ACK
         udp.Send(buffer, 1, iep)
         mes = Encoding.GetEncoding(frmMain.ENCODING).GetString(b)
+        If mes.Contains("/") Then ret = CByte(CInt("&H" & mes.Split("/")(0)))
         Return mes
     End Function
 

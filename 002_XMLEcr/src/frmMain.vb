@@ -835,6 +835,10 @@ Public Class frmMain
         Stoixeia.ShowDialog()
     End Sub
 
+    Private Sub btnSyncClock_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSyncClock.ItemClick
+        ClockSync.ShowDialog()
+    End Sub
+
     Private Sub btnUploadSFiles_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnUploadSFiles.ItemClick
         UploadSFiles.ShowDialog()
     End Sub

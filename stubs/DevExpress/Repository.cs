@@ -61,6 +61,7 @@ namespace DevExpress.XtraEditors.Repository
     {
         int maxLength;
         public int MaxLength { get => maxLength; set { maxLength = value; if (Owner is TextBox t) t.MaxLength = value == 0 ? 32767 : value; } }
+        public char PasswordChar { get => (Owner as TextBox)?.PasswordChar ?? default(char); set { if (Owner is TextBox t) t.PasswordChar = value; } }
         public DevExpress.XtraEditors.Mask.MaskProperties Mask { get; } = new DevExpress.XtraEditors.Mask.MaskProperties();
         public FormatInfo EditFormat { get; } = new FormatInfo();
         public FormatInfo DisplayFormat { get; } = new FormatInfo();

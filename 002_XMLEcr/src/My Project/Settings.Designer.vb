@@ -88,6 +88,30 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://account.cloudservice.example/Account/SyncLogin")>  _
+        Public Property CloudLoginUrl() As String
+            Get
+                Return CType(Me("CloudLoginUrl"),String)
+            End Get
+            Set
+                Me("CloudLoginUrl") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://devices.cloudservice.example/api/ecr/SyncGetDevices")>  _
+        Public Property CloudDevicesUrl() As String
+            Get
+                Return CType(Me("CloudDevicesUrl"),String)
+            End Get
+            Set
+                Me("CloudDevicesUrl") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _
         Public Property txtServerLink() As String
             Get
