@@ -282,6 +282,8 @@ namespace DevExpress.XtraEditors
             get => selected < 0 ? null : Properties.Items[selected].Value;
             set { for (int i = 0; i < Properties.Items.Count; i++) if (Equals(Convert.ToString(Properties.Items[i].Value), Convert.ToString(value))) { SelectedIndex = i; return; } SelectedIndex = -1; }
         }
+        /// <summary>The chosen item's value as text, as the editor shows it.</summary>
+        public override string Text { get => Convert.ToString(EditValue); set => EditValue = value; }
         public event EventHandler SelectedIndexChanged;
         public event EventHandler EditValueChanged;
         protected override void OnResize(EventArgs e) { base.OnResize(e); Arrange(); }

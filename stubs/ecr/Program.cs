@@ -1,4 +1,6 @@
 // A stand-in for the cash register device: start options and the three ways in (TCP, UDP, serial pty).
+// With --cloud-port it also stands in for the cloud's account and device service (dealer login and
+// device list, which RemoteCloud asks for); the listed device's relay is this register's TCP way.
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -18,12 +20,13 @@ namespace EcrStandIn
         static Options opt;
         static Encoding enc;
         static bool udpNoAck;
+        static string cloudUser = "dealer", cloudPassword = "dealer";
 
         public static int Main(string[] args)
         {
             opt = new Options();
             string tcpHost = "127.0.0.1", udpHost = "127.0.0.2", serial = null;
-            int tcpPort = 9101, udpPort = 0, codePage = 1253;
+            int tcpPort = 9101, udpPort = 0, codePage = 1253, cloudPort = 0;
             try
             {
                 for (int i = 0; i < args.Length; i++)
@@ -45,6 +48,9 @@ namespace EcrStandIn
                         case "--title-limit": opt.TitleLimit = int.Parse(Next()); break;
                         case "--quiet": opt.Quiet = true; break;
                         case "--udp-no-ack": udpNoAck = true; break;
+                        case "--cloud-port": cloudPort = int.Parse(Next()); break;
+                        case "--cloud-user": cloudUser = Next(); break;
+                        case "--cloud-password": cloudPassword = Next(); break;
                         case "-h":
                         case "--help": Usage(); return 0;
                         default: throw new ArgumentException("unknown option " + args[i]);
@@ -87,6 +93,14 @@ namespace EcrStandIn
                 Console.WriteLine("serial " + serial);
                 Start(() => SerialLoop(serial));
             }
+            if (cloudPort > 0)
+            {
+                var h = new HttpListener();
+                h.Prefixes.Add($"http://127.0.0.1:{cloudPort}/");
+                h.Start();
+                Console.WriteLine($"cloud http://127.0.0.1:{cloudPort}/Account/SyncLogin and /api/ecr/SyncGetDevices (user {cloudUser})");
+                Start(() => CloudLoop(h, $"{opt.Letters}{opt.RegNo};{tcpHost};{tcpPort}"));
+            }
             Console.Out.Flush();
             Thread.Sleep(Timeout.Infinite);
             return 0;
@@ -97,6 +111,7 @@ namespace EcrStandIn
             Console.Error.WriteLine("usage: mono ecr.exe [--keys 30|35|36|40|42] [--old] [--xml PATH] [--tcp-port 9101 (0: off)] [--tcp-host 127.0.0.1]\n" +
                                     "                    [--udp-port N] [--udp-host 127.0.0.2] [--serial /tmp/ttyECR0] [--regno N] [--letters XYZ]\n" +
                                     "                    [--encoding 1253] [--title-limit N] [--udp-no-ack] [--quiet]\n" +
+                                    "                    [--cloud-port N [--cloud-user dealer] [--cloud-password dealer]]\n" +
                                     "--udp-no-ack: answer a UDP request frame with the reply frame at once, without the ACK first.");
         }
 
@@ -195,6 +210,36 @@ namespace EcrStandIn
                     // ACK after a reply: nothing to do
                 }
                 catch (Exception ex) { if (!opt.Quiet) Console.WriteLine("udp: " + ex.Message); }
+            }
+        }
+
+        // ---------------------------------------------------------------- cloud: dealer login, device list
+        /// <summary>POST /Account/SyncLogin takes {"Username","password"} and answers the session id
+        /// (401 when wrong); POST /api/ecr/SyncGetDevices takes "session|" and answers
+        /// "00|serial;relay address;relay port", or "01" for an unknown session.</summary>
+        static void CloudLoop(HttpListener h, string device)
+        {
+            const string session = "dealer-session-1";
+            while (true)
+            {
+                var ctx = h.GetContext();
+                string body;
+                using (var r = new StreamReader(ctx.Request.InputStream)) body = r.ReadToEnd();
+                string answer = null;
+                var path = ctx.Request.Url.AbsolutePath;
+                if (path.EndsWith("/SyncLogin"))
+                {
+                    string Field(string name) => System.Text.RegularExpressions.Regex.Match(body, "\"" + name + "\"\\s*:\\s*\"([^\"]*)\"").Groups[1].Value;
+                    if (Field("Username") == cloudUser && Field("password") == cloudPassword) answer = "\"" + session + "\"";
+                    else ctx.Response.StatusCode = 401;
+                }
+                else if (path.EndsWith("/SyncGetDevices"))
+                    answer = body.Split('|')[0] == session ? "00|" + device : "01";
+                else ctx.Response.StatusCode = 404;
+                if (!opt.Quiet) Console.WriteLine($"cloud > {path} {body}\ncloud < {ctx.Response.StatusCode} {answer}");
+                var b = Encoding.UTF8.GetBytes(answer ?? "");
+                ctx.Response.OutputStream.Write(b, 0, b.Length);
+                ctx.Response.Close();
             }
         }
 
