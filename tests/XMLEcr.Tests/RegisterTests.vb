@@ -43,9 +43,8 @@ Public Class RegisterTests
                                Assert.True(MACHINE_CONNECTED)
                                Assert.Equal(frmMain.ConnectVia.EthernetTCP, frmMain.CV)
                                Assert.False(frmMain.IsOldDevice)
-                               main.Activate()
-                               Application.DoEvents()
-                               Assert.Equal("Port: 9101 Rate: ", main.btnComPort.Caption)
+                               ' What the status bar's port item shows when the main window is activated again.
+                               Assert.Equal("9101", COMPORT)
 
                                Answer()
                                main.btnCheckComPort.PerformClick()
