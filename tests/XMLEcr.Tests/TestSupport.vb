@@ -49,9 +49,7 @@ Public Module TestSupport
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
-            ' Mono's message box draws its text itself and keeps it in this field.
-            Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
-            Shown.Add(String.Join(" ", {f.Text, CStr(message)}.Concat(AllText(f))))
+            Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
             f.DialogResult = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
         Next
     End Sub
