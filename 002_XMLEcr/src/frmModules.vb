@@ -45,7 +45,7 @@ Public Class frmModules
         SerialNumber = SerNum.ToString.Trim
     End Function
 
-    Private Function IsActiveKey(SerialKey As String, ActivationKey As String)
+    Friend Function IsActiveKey(SerialKey As String, ActivationKey As String)
         If Aes256(SerialKey, 1) = ActivationKey Then
             Return True
         Else
@@ -78,7 +78,7 @@ Public Class frmModules
         My.Settings.Save()
     End Sub
 
-    Private Function KeyRead(key As String)
+    Friend Function KeyRead(key As String)
         Select Case key
             Case "Labeling.dll"
                 Return My.Settings.keyLabelingDll
