@@ -1,6 +1,6 @@
 // Stand-in for the DevExpress WinForms suite, which no registry serves: export options, a plain PDF
 // writer (each page drawn as a picture, so every script shows), tabs, the tabbed MDI manager, and
-// a stand-in for the report renderer that previews one band per bound row.
+// a stand-in for the report renderer that previews one band per bound row, drawn without a printer.
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -254,35 +254,46 @@ namespace DevExpress.XtraReports.UI
             if (table != null) foreach (DataRow r in table.Rows) rows.Add(r);
         }
 
-        internal PrintDocument Document()
+        /// <summary>
+        /// The pages as pictures (Letter at 100 dpi), each with the texts drawn on it. Drawn here rather
+        /// than through a PrintDocument, whose preview under Mono refuses to run without a printer.
+        /// </summary>
+        internal List<KeyValuePair<Bitmap, string>> Pages()
         {
             var detail = Bands.Find(b => b is DetailBand) ?? new DetailBand();
             float height = 10;
             foreach (var c in detail.Controls) height = Math.Max(height, c.LocationFloat.Y + c.SizeF.Height);
+            var margins = new Rectangle(50, 50, 750, 1000);
+            var pages = new List<KeyValuePair<Bitmap, string>>();
             int next = 0;
-            var doc = new PrintDocument();
-            doc.BeginPrint += (s, e) => next = 0;
-            doc.PrintPage += (s, e) =>
-            {
-                using (var font = new Font(FontFamily.GenericSansSerif, 8))
+            using (var font = new Font(FontFamily.GenericSansSerif, 8))
+                do
                 {
-                    float y = e.MarginBounds.Top;
-                    while (next < rows.Count && y + height <= e.MarginBounds.Bottom)
+                    var bmp = new Bitmap(850, 1100);
+                    var text = new StringBuilder();
+                    using (var g = Graphics.FromImage(bmp))
                     {
-                        foreach (var c in detail.Controls)
+                        g.Clear(Color.White);
+                        float y = margins.Top;
+                        while (next < rows.Count && y + height <= margins.Bottom)
                         {
-                            var r = new RectangleF(e.MarginBounds.Left + c.LocationFloat.X, y + c.LocationFloat.Y, c.SizeF.Width, c.SizeF.Height);
-                            if (c is XRBarCode) e.Graphics.DrawRectangle(Pens.Gray, r.X, r.Y, r.Width, r.Height);
-                            e.Graphics.DrawString(c.TextFor(rows[next]), font, Brushes.Black, r);
+                            foreach (var c in detail.Controls)
+                            {
+                                var r = new RectangleF(margins.Left + c.LocationFloat.X, y + c.LocationFloat.Y, c.SizeF.Width, c.SizeF.Height);
+                                if (c is XRBarCode) g.DrawRectangle(Pens.Gray, r.X, r.Y, r.Width, r.Height);
+                                var t = c.TextFor(rows[next]);
+                                g.DrawString(t, font, Brushes.Black, r);
+                                text.Append(t).Append(' ');
+                            }
+                            y += height;
+                            g.DrawLine(Pens.LightGray, margins.Left, y - 1, margins.Right, y - 1);
+                            text.AppendLine();
+                            next++;
                         }
-                        y += height;
-                        e.Graphics.DrawLine(Pens.LightGray, e.MarginBounds.Left, y - 1, e.MarginBounds.Right, y - 1);
-                        next++;
                     }
-                    e.HasMorePages = next < rows.Count;
-                }
-            };
-            return doc;
+                    pages.Add(new KeyValuePair<Bitmap, string>(bmp, text.ToString()));
+                } while (next < rows.Count);
+            return pages;
         }
     }
 
@@ -291,10 +302,18 @@ namespace DevExpress.XtraReports.UI
         public ReportPrintTool(XtraReport report) { Report = report; }
         public ReportPrintTool(XtraReport report, bool createDocument) { Report = report; if (createDocument) report.CreateDocument(); }
         public XtraReport Report { get; }
+        /// <summary>The pages one under another; each picture's Text is its page's text, as a screen reader gets it.</summary>
         public void ShowPreviewDialog()
         {
-            using (var doc = Report.Document())
-            using (var dlg = new PrintPreviewDialog { Document = doc, Width = 900, Height = 700 }) dlg.ShowDialog();
+            using (var dlg = new Form { Text = "Preview", Width = 900, Height = 700, StartPosition = FormStartPosition.CenterScreen })
+            {
+                var panel = new FlowLayoutPanel { Dock = DockStyle.Fill, AutoScroll = true, FlowDirection = FlowDirection.TopDown, WrapContents = false, BackColor = Color.Gray };
+                foreach (var p in Report.Pages())
+                    panel.Controls.Add(new PictureBox { Image = p.Key, Text = p.Value, Size = p.Key.Size, Margin = new Padding(10) });
+                dlg.Controls.Add(panel);
+                dlg.ShowDialog();
+                foreach (Control c in panel.Controls) ((PictureBox)c).Image.Dispose();
+            }
         }
         public void Dispose() { }
     }
