@@ -10,8 +10,6 @@ Public Class ModulesTests
     ''' <summary>A fresh program folder with the labels module installed in Modules.</summary>
     Private Shared Sub FreshFolderWithLabeling()
         Dim dir = FreshProgramFolder()
-        ' The Jet string's |DataDirectory| is the program folder when the program runs; the test host's differs.
-        AppDomain.CurrentDomain.SetData("DataDirectory", dir)
         Dim dll = Directory.GetFiles(Path.Combine(RepoRoot(), "stubs", "Labeling", "bin"), "Labeling.dll", SearchOption.AllDirectories).First()
         Directory.CreateDirectory(Path.Combine(dir, "Modules"))
         File.Copy(dll, Path.Combine(dir, "Modules", "Labeling.dll"), True)

@@ -51,7 +51,7 @@ Public Module TestSupport
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
-            Shown.Add(String.Join(" ", {f.Text, BoxText(f)}.Concat(AllText(f))))
+            Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
             Dim result = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
             ' Mono's file dialogs take OK only from their Open/Save button, with the preset FileName.
             If f.GetType().Name = "DialogForm" AndAlso result = DialogResult.OK AndAlso f.AcceptButton IsNot Nothing Then
@@ -61,11 +61,6 @@ Public Module TestSupport
             End If
         Next
     End Sub
-
-    ''' <summary>Mono's message box draws its text itself; it is kept in a private field.</summary>
-    Private Function BoxText(f As Form) As String
-        Return CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f))
-    End Function
 
     Private Function AllText(c As Control) As IEnumerable(Of String)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x.Text}.Concat(AllText(x)))
