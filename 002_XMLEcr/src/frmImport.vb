@@ -222,16 +222,18 @@ Public Class frmImport
     End Sub
 
     ''' <summary>
-    ''' Collects one MyDataSet per mapped field per grid row into LIST. RowNumber holds the grid row
-    ''' handle, and DoWork later regroups the entries by that number. This reads grid and editor
+    ''' Collects one MyDataSet per mapped field per grid row into LIST. RowNumber holds the row's line
+    ''' in the file, and DoWork later regroups the entries by that number. This reads grid and editor
     ''' state, so it must run on the UI thread.
     ''' </summary>
     Private Sub DoInsert()
         Dim iCount As Integer = 1
         LIST.Clear()
 
-        For rowHandle As Integer = 1 To GridView1.RowCount - 1
+        For rowHandle As Integer = 0 To GridView1.RowCount - 1
             Dim sourceRow As DataRow = GridView1.GetDataRow(rowHandle)
+            ' Entries are numbered by the file's line, so after a heading line the first row is 1.
+            Dim line As Integer = rowHandle + If(chkOnomasies.Checked, 1, 0)
 
             For Each X As DevExpress.XtraLayout.BaseLayoutItem In LayoutControl2.Items
                 ' The mapping group is found by its title, so this relies on Group.Text matching
@@ -244,12 +246,12 @@ Public Class frmImport
                         If TypeOf item.Control Is DevExpress.XtraEditors.ComboBoxEdit Then
                             ' item.Text is the field caption. The combo text is the chosen file
                             ' column caption, or "" for the default.
-                            LIST.Add(GetMyDataset(sourceRow, item.Text, item.Control.Text, rowHandle))
+                            LIST.Add(GetMyDataset(sourceRow, item.Text, item.Control.Text, line))
                         ElseIf TypeOf item.Control Is DevExpress.XtraEditors.CheckEdit Then
                             Dim ch As DevExpress.XtraEditors.CheckEdit = item.Control
                             ' Checkbox state travels as "True" or "False", which GetMyDataset
                             ' recognises.
-                            LIST.Add(GetMyDataset(sourceRow, item.Text, ch.Checked.ToString, rowHandle))
+                            LIST.Add(GetMyDataset(sourceRow, item.Text, ch.Checked.ToString, line))
                         Else
                             Throw New Exception("DoInsert: Invalid control added")
                         End If

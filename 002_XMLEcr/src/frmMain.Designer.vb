@@ -119,7 +119,6 @@ Partial Class frmMain
         'btnCreateDatabase
         '
         Me.btnCreateDatabase.Caption = "Προσθήκη συσκευής"
-        Me.btnCreateDatabase.Enabled = False
         Me.btnCreateDatabase.Name = "btnCreateDatabase"
         '
         'barProfile
@@ -304,7 +303,6 @@ Partial Class frmMain
         Me.btnBackup.Id = 34
         Me.btnBackup.ImageOptions.Image = My.Resources.Resources._1322056155_3floppy_unmount
         Me.btnBackup.Name = "btnBackup"
-        Me.btnBackup.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
         '
         'btnRestore
         '
@@ -312,7 +310,6 @@ Partial Class frmMain
         Me.btnRestore.Id = 35
         Me.btnRestore.ImageOptions.Image = My.Resources.Resources._1322056161_view_restore
         Me.btnRestore.Name = "btnRestore"
-        Me.btnRestore.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
         '
         'btnPrint
         '

@@ -714,6 +714,10 @@ Public Class frmMain
         frmBackupDatabases.ShowDialog()
     End Sub
 
+    Private Sub btnRestore_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnRestore.ItemClick
+        frmRestoreDatabases.ShowDialog()
+    End Sub
+
     ''' <summary>
     ''' The description's part before "@" is compared with the first DeviceInfo value of each device
     ''' file. The root's first attribute is returned for the first match, or Nothing if none

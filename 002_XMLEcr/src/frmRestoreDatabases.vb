@@ -9,6 +9,8 @@ Public Class frmRestoreDatabases
 	End Structure
 
 	Private Sub frmRestoreDatabases_Load(sender As Object, e As EventArgs) Handles Me.Load
+		Me.Text = If(My.Settings.Greek, "Επαναφορά", "Restore")
+		btnRestore.Text = Me.Text
 		Using dt As DataTable = CreateDataTable()
 			Databind(dt)
 			gridRestore.DataSource = dt
@@ -81,5 +83,26 @@ Public Class frmRestoreDatabases
         Next
         Return databases
     End Function
+
+    ''' <summary>
+    ''' Each checked backup is copied over its device's database.
+    ''' </summary>
+    Private Sub btnRestore_Click(sender As Object, e As EventArgs) Handles btnRestore.Click
+        GridView1.PostEditor()
+        Dim rows = CType(gridRestore.DataSource, DataTable).Select("Restore = True")
+        If rows.Length = 0 Then
+            XtraMessageBox.Show(If(My.Settings.Greek, "Παρακαλώ επιλέξτε αντίγραφο", "Please choose a backup"), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If XtraMessageBox.Show(If(My.Settings.Greek, "Οι τρέχουσες εγγραφές των συσκευών θα αντικατασταθούν. Θέλετε να συνεχίσετε;", "The devices' current records will be replaced. Would you like to continue?"), Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Exit Sub
+        Try
+            For Each row In rows
+                File.Copy(My.Settings.BackupDirectory & "" & row("Device") & "@" & row("Date").Replace("/", "_") & ".bak", Application.StartupPath & "\DB" & row("Device") & ".mdb", True)
+            Next
+            XtraMessageBox.Show(If(My.Settings.Greek, "Η επαναφορά ολοκληρώθηκε με επιτυχία.", "The restore was completed successfully."), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
 
 End Class

@@ -272,16 +272,21 @@ namespace DevExpress.XtraEditors
             {
                 if (value < -1 || value >= buttons.Count || value == selected) return;
                 selected = value;
+                pending = value < 0 ? null : Properties.Items[value].Value;
                 for (int i = 0; i < buttons.Count; i++) buttons[i].Checked = i == value;
                 SelectedIndexChanged?.Invoke(this, EventArgs.Empty);
                 EditValueChanged?.Invoke(this, EventArgs.Empty);
             }
         }
+        object pending;
+        /// <summary>As in DevExpress, a value no item has yet is kept and chosen once such an item is added.</summary>
         public object EditValue
         {
-            get => selected < 0 ? null : Properties.Items[selected].Value;
-            set { for (int i = 0; i < Properties.Items.Count; i++) if (Equals(Convert.ToString(Properties.Items[i].Value), Convert.ToString(value))) { SelectedIndex = i; return; } SelectedIndex = -1; }
+            get => selected < 0 ? pending : Properties.Items[selected].Value;
+            set { for (int i = 0; i < Properties.Items.Count; i++) if (Equals(Convert.ToString(Properties.Items[i].Value), Convert.ToString(value))) { SelectedIndex = i; return; } SelectedIndex = -1; pending = value; }
         }
+        /// <summary>The edit value as text, as BaseEdit.Text is.</summary>
+        public override string Text { get => Convert.ToString(EditValue); set => EditValue = value; }
         public event EventHandler SelectedIndexChanged;
         public event EventHandler EditValueChanged;
         protected override void OnResize(EventArgs e) { base.OnResize(e); Arrange(); }
@@ -298,6 +303,7 @@ namespace DevExpress.XtraEditors
             }
             if (selected >= buttons.Count) selected = -1;
             Arrange();
+            if (selected < 0 && pending != null) EditValue = pending;
         }
         internal void Arrange()
         {

@@ -15,9 +15,8 @@ Namespace Global.System.Data.OleDb
     ''' system's separator. As with Jet, a missing file is an error: SQLite would make a new one.
     ''' </summary>
     Public NotInheritable Class OleDbConnection
-        Inherits DbConnection
+        Implements IDisposable
 
-        Private Text As String = ""
         Friend Inner As SqliteConnection
         Friend CurrentTransaction As OleDbTransaction
 
@@ -28,69 +27,36 @@ Namespace Global.System.Data.OleDb
             Me.ConnectionString = connectionString
         End Sub
 
-        Public Overrides Property ConnectionString As String
-            Get
-                Return Text
-            End Get
-            Set(value As String)
-                If State <> ConnectionState.Closed Then
-                    Throw New InvalidOperationException("Not allowed to change the 'ConnectionString' property. The connection's current state is open.")
-                End If
-                Text = If(value, "")
-            End Set
-        End Property
+        Public Property ConnectionString As String = ""
 
-        Public Overrides ReadOnly Property Database As String
-            Get
-                Return ""
-            End Get
-        End Property
-
-        Public Overrides ReadOnly Property DataSource As String
-            Get
-                Dim builder As New DbConnectionStringBuilder With {.ConnectionString = Text}
-                Dim source As Object = Nothing
-                If builder.TryGetValue("Data Source", source) Then Return CStr(source)
-                Return ""
-            End Get
-        End Property
-
-        ''' <summary>
-        ''' The file the Data Source names, with |DataDirectory| expanded.
-        ''' </summary>
-        Friend ReadOnly Property FilePath As String
-            Get
-                Dim path As String = DataSource
-                If path.StartsWith("|DataDirectory|", StringComparison.OrdinalIgnoreCase) Then
-                    Dim folder As String = TryCast(AppDomain.CurrentDomain.GetData("DataDirectory"), String)
-                    If String.IsNullOrEmpty(folder) Then folder = AppDomain.CurrentDomain.BaseDirectory
-                    path = folder.TrimEnd("\"c, "/"c) & "\" & path.Substring("|DataDirectory|".Length).TrimStart("\"c, "/"c)
-                End If
-                Return path.Replace("\"c, IO.Path.DirectorySeparatorChar)
-            End Get
-        End Property
-
-        Public Overrides ReadOnly Property ServerVersion As String
-            Get
-                Return SqliteConnection.SQLiteVersion
-            End Get
-        End Property
-
-        Public Overrides ReadOnly Property State As ConnectionState
+        Public ReadOnly Property State As ConnectionState
             Get
                 If Inner Is Nothing Then Return ConnectionState.Closed
                 Return Inner.State
             End Get
         End Property
 
-        Public Overrides Sub Open()
+        ''' <summary>
+        ''' The file the Data Source names, with |DataDirectory| expanded.
+        ''' </summary>
+        Private Function FilePath() As String
+            Dim builder As New DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
+            Dim source As Object = ""
+            builder.TryGetValue("Data Source", source)
+            Dim path As String = CStr(source)
+            If path.StartsWith("|DataDirectory|", StringComparison.OrdinalIgnoreCase) Then
+                Dim folder As String = TryCast(AppDomain.CurrentDomain.GetData("DataDirectory"), String)
+                If String.IsNullOrEmpty(folder) Then folder = AppDomain.CurrentDomain.BaseDirectory
+                path = folder.TrimEnd("\"c, "/"c) & "\" & path.Substring("|DataDirectory|".Length).TrimStart("\"c, "/"c)
+            End If
+            Return path.Replace("\"c, IO.Path.DirectorySeparatorChar)
+        End Function
+
+        Public Sub Open()
             If State <> ConnectionState.Closed Then
                 Throw New InvalidOperationException("The connection was not closed. The connection's current state is open.")
             End If
-            If Text = "" Then
-                Throw New InvalidOperationException("The ConnectionString property has not been initialized.")
-            End If
-            Dim path As String = FilePath
+            Dim path As String = FilePath()
             If Not File.Exists(path) Then
                 Throw New OleDbException(String.Format("Could not find file '{0}'.", path))
             End If
@@ -110,7 +76,7 @@ Namespace Global.System.Data.OleDb
         ''' <summary>
         ''' Closing rolls back a pending transaction and releases the file.
         ''' </summary>
-        Public Overrides Sub Close()
+        Public Sub Close()
             If CurrentTransaction IsNot Nothing Then CurrentTransaction.Rollback()
             If Inner IsNot Nothing Then
                 Inner.Dispose()
@@ -118,41 +84,19 @@ Namespace Global.System.Data.OleDb
             End If
         End Sub
 
-        Public Overrides Sub ChangeDatabase(databaseName As String)
-            Throw New NotSupportedException("A Jet database is one file; open another connection instead.")
-        End Sub
-
-        Public Shadows Function BeginTransaction() As OleDbTransaction
-            Return BeginTransaction(IsolationLevel.ReadCommitted)
-        End Function
-
-        Public Shadows Function BeginTransaction(isolationLevel As IsolationLevel) As OleDbTransaction
+        Public Function BeginTransaction() As OleDbTransaction
             If State <> ConnectionState.Open Then
                 Throw New InvalidOperationException("BeginTransaction requires an open and available Connection. The connection's current state is closed.")
             End If
             If CurrentTransaction IsNot Nothing Then
                 Throw New InvalidOperationException("OleDbConnection does not support parallel transactions.")
             End If
-            If isolationLevel = IsolationLevel.Unspecified Then isolationLevel = IsolationLevel.ReadCommitted
-            CurrentTransaction = New OleDbTransaction(Me, Inner.BeginTransaction(), isolationLevel)
+            CurrentTransaction = New OleDbTransaction(Me, Inner.BeginTransaction())
             Return CurrentTransaction
         End Function
 
-        Protected Overrides Function BeginDbTransaction(isolationLevel As IsolationLevel) As DbTransaction
-            Return BeginTransaction(isolationLevel)
-        End Function
-
-        Public Shadows Function CreateCommand() As OleDbCommand
-            Return New OleDbCommand("", Me)
-        End Function
-
-        Protected Overrides Function CreateDbCommand() As DbCommand
-            Return CreateCommand()
-        End Function
-
-        Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing Then Close()
-            MyBase.Dispose(disposing)
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
         End Sub
     End Class
 
@@ -160,44 +104,30 @@ Namespace Global.System.Data.OleDb
     ''' A local transaction; as with OLE DB, each command run inside it must name it in Transaction.
     ''' </summary>
     Public NotInheritable Class OleDbTransaction
-        Inherits DbTransaction
+        Implements IDisposable
 
         Private Owner As OleDbConnection
         Friend Inner As SqliteTransaction
-        Private ReadOnly Level As IsolationLevel
 
-        Friend Sub New(connection As OleDbConnection, inner As SqliteTransaction, isolationLevel As IsolationLevel)
+        Friend Sub New(connection As OleDbConnection, inner As SqliteTransaction)
             Owner = connection
             Me.Inner = inner
-            Level = isolationLevel
         End Sub
 
         ''' <summary>
         ''' Nothing once committed or rolled back.
         ''' </summary>
-        Public Shadows ReadOnly Property Connection As OleDbConnection
+        Public ReadOnly Property Connection As OleDbConnection
             Get
                 Return Owner
             End Get
         End Property
 
-        Protected Overrides ReadOnly Property DbConnection As DbConnection
-            Get
-                Return Owner
-            End Get
-        End Property
-
-        Public Overrides ReadOnly Property IsolationLevel As IsolationLevel
-            Get
-                Return Level
-            End Get
-        End Property
-
-        Public Overrides Sub Commit()
+        Public Sub Commit()
             Finish().Commit()
         End Sub
 
-        Public Overrides Sub Rollback()
+        Public Sub Rollback()
             Finish().Rollback()
         End Sub
 
@@ -210,9 +140,8 @@ Namespace Global.System.Data.OleDb
             Return Inner
         End Function
 
-        Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing AndAlso Owner IsNot Nothing Then Rollback()
-            MyBase.Dispose(disposing)
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If Owner IsNot Nothing Then Rollback()
         End Sub
     End Class
 
