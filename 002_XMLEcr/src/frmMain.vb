@@ -455,7 +455,7 @@ Public Class frmMain
                         Select Case XtraMessageBox.Show(msg, Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                             Case Windows.Forms.DialogResult.Yes
                                 With frmSelectDevice
-                                    .rdSelect.Text = FileOpen.SafeFileName.Replace(GetExtension(FileOpen.SafeFileName), "")
+                                    .rdSelect.Text = FileOpen.SafeFileName.Replace("." & GetExtension(FileOpen.SafeFileName), "")
                                     .ShowDialog()
                                 End With
                             Case Windows.Forms.DialogResult.No

@@ -85,7 +85,7 @@ namespace DevExpress.XtraEditors.Repository
         public ItemList<object> Items { get; } = new ItemList<object>();
     }
 
-    public class RepositoryItemLookUpEdit : RepositoryItemButtonEdit
+    public class RepositoryItemLookUpEdit : RepositoryItemComboBox
     {
         object dataSource; string display, value;
         public ItemList<LookUpColumnInfo> Columns { get; } = new ItemList<LookUpColumnInfo>();
@@ -133,7 +133,7 @@ namespace DevExpress.XtraEditors.Repository
         public override void EndInit() { base.EndInit(); if (Owner != null && Appearance.Options.UseBackColor) Owner.BackColor = Appearance.BackColor; }
     }
 
-    public class RepositoryItemHyperLinkEdit : RepositoryItemTextEdit { }
+    public class RepositoryItemHyperLinkEdit : RepositoryItemButtonEdit { }
 
     public class RepositoryItemProgressBar : RepositoryItem
     {

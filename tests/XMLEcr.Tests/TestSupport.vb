@@ -44,12 +44,26 @@ Public Module TestSupport
 
     Private ReadOnly Closing As New HashSet(Of Form)
 
+    ''' <summary>The path typed into the next file dialog, whose Open button is then pressed.</summary>
+    Public FileToChoose As String
+
     ''' <summary>A box that no answer was queued for is closed with Cancel, so no test hangs.</summary>
     Private Sub CloseModal(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
-            Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
+            ' A message box draws its text: Mono keeps it in the box's msgbox_text field.
+            Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Shown.Add(String.Join(" ", {f.Text, If(message Is Nothing, "", CStr(message.GetValue(f)))}.Concat(AllText(f))))
+            Dim open = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
+            If FileToChoose IsNot Nothing AndAlso open IsNot Nothing Then
+                For Each c In f.Controls.OfType(Of ComboBox).Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
+                    c.Text = FileToChoose
+                Next
+                FileToChoose = Nothing
+                open.PerformClick()
+                Continue For
+            End If
             f.DialogResult = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
         Next
     End Sub
@@ -77,6 +91,8 @@ Public Module TestSupport
         Next
         File.Copy(Path.Combine(source, "DB.mdb"), Path.Combine(dir, "DB.mdb"), True)
         XMLEcr.My.MySettings.Default.Reset()
+        ' The Jet connection string's |DataDirectory| is the program's folder, as when it runs.
+        AppDomain.CurrentDomain.SetData("DataDirectory", dir)
         Return dir
     End Function
 End Module

@@ -1,0 +1,348 @@
+Imports System.IO
+Imports XMLEcr
+
+''' <summary>
+''' Devices, profiles and their databases (jobs J1, J7-J10, J13, J16-J18) and the rules they rest on,
+''' through the Jet stand-in.
+''' </summary>
+Public Class DatabaseTests
+
+    ''' <summary>A fresh program folder whose device is already chosen, and the main window started.</summary>
+    Private Shared Function StartWithDevice() As frmMain
+        FreshProgramFolder()
+        CloseMain(StartMain())
+        XMLEcr.My.MySettings.Default.LoadXml = "DNF"
+        XMLEcr.My.MySettings.Default.Save()
+        Return StartMain()
+    End Function
+
+    Private Shared Function Link(main As frmMain, item As DevExpress.XtraNavBar.NavBarItem) As DevExpress.XtraNavBar.NavBarItemLink
+        Return main.NAVBAR.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).SelectMany(Function(g) g.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)).First(Function(l) l.Item Is item)
+    End Function
+
+    ''' <summary>Does the body in the dialog once it is shown.</summary>
+    Private Shared Sub WhenShown(dialog As Form, body As Action)
+        Dim handler As EventHandler = Nothing
+        handler = Sub()
+                      RemoveHandler dialog.Shown, handler
+                      body()
+                  End Sub
+        AddHandler dialog.Shown, handler
+    End Sub
+
+    Private Shared Function Rows(sql As String) As DataTable
+        Return GetDataTable(sql, "DNF")
+    End Function
+
+    <Fact>
+    Public Sub J1_PendingDeviceBecomesItsDatabaseAndTheChosenDeviceComesBack()
+        OnUiThread(Sub()
+                       Dim dir = FreshProgramFolder()
+                       Dim main = StartMain()
+                       Assert.True(File.Exists(Path.Combine(dir, "DB", "DNF.mdb")))
+                       Assert.True(File.Exists(Path.Combine(dir, "XML", "DNF.xml")))
+                       Assert.False(File.Exists(Path.Combine(dir, "XML", "_DNF.xml")))
+                       XMLEcr.My.MySettings.Default.LoadXml = "DNF"
+                       XMLEcr.My.MySettings.Default.Save()
+                       CloseMain(main)
+
+                       main = StartMain()
+                       Assert.Equal("NOVA II (DNF)", main.barXML.Caption)
+                       Dim groups = main.NAVBAR.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).ToList()
+                       Dim tables = groups.First(Function(g) g.Caption = "Programming").ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink).Select(Function(l) l.Caption).ToList()
+                       Assert.Equal({"Items", "Departments", "Clerks", "Customers", "Receipt footer", "Εικονίδια"}, tables)
+                       Assert.Contains("Στατιστικά", groups.Select(Function(g) g.Caption))
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J7_AddDeviceMakesItsDatabaseCopiesTheFileAndOffersItChosen()
+        OnUiThread(Sub()
+                       Dim dir = FreshProgramFolder()
+                       Dim main = StartMain()
+                       Dim source = Path.Combine(Path.GetTempPath(), "DNK.xml")
+                       File.WriteAllText(source, File.ReadAllText(Path.Combine(dir, "XML", "DNF.xml")).Replace("db=""DNF""", "db=""DNK""").Replace("NOVA II (DNF)", "MIRKA III (DNK)"))
+                       Dim chosen As Object = Nothing
+                       WhenShown(XMLEcr.My.MyProject.Forms.frmSelectDevice, Sub()
+                                                                         chosen = XMLEcr.My.MyProject.Forms.frmSelectDevice.rdSelect.EditValue
+                                                                         XMLEcr.My.MyProject.Forms.frmSelectDevice.Close()
+                                                                     End Sub)
+                       Answer(DialogResult.Yes, DialogResult.Yes)
+                       FileToChoose = source
+                       main.NAVBAR.OnLinkClicked(Link(main, main.btnCreateDatabase))
+                       Assert.Contains("MIRKA III (DNK)", String.Join("|", Shown))
+                       Assert.True(File.Exists(Path.Combine(dir, "DB", "DNK.mdb")))
+                       Assert.True(File.Exists(Path.Combine(dir, "XML", "DNK.xml")))
+                       Assert.Equal("DNK", chosen)
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J8_SelectDeviceOfflineShowsItsFieldsAndLoadsItsGroups()
+        OnUiThread(Sub()
+                       FreshProgramFolder()
+                       Dim main = StartMain()
+                       Dim dlg = XMLEcr.My.MyProject.Forms.frmSelectDevice
+                       Dim items As String = Nothing
+                       WhenShown(dlg, Sub()
+                                          dlg.rdSelect.EditValue = "DNF"
+                                          items = dlg.Controls.Find("MaxPlus", True).Single().Text
+                                          dlg.chkWorkOffline.Checked = True
+                                          dlg.btnOk.PerformClick()
+                                      End Sub)
+                       main.NAVBAR.OnLinkClicked(Link(main, main.btnXmlLoad))
+                       Assert.Equal("200", items)
+                       Assert.Equal("DNF", XMLEcr.My.MySettings.Default.LoadXml)
+                       Assert.Equal("NOVA II (DNF)", main.barXML.Caption)
+                       Assert.Contains("Programming", main.NAVBAR.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).Select(Function(g) g.Caption))
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J9_SelectProfileListsThemNamesTheGroupAndAsksForOne()
+        OnUiThread(Sub()
+                       Dim main = StartWithDevice()
+                       ExecuteSql("INSERT INTO PROFILE (ProfileName) VALUES ('Shop')")
+                       Dim dlg = XMLEcr.My.MyProject.Forms.frmSelectProfile
+                       Dim listed As List(Of String) = Nothing
+                       WhenShown(dlg, Sub()
+                                          listed = CType(dlg.lkProfile.Properties.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ProfileName"))).ToList()
+                                          dlg.btnOk.PerformClick()
+                                          Application.DoEvents()
+                                          dlg.lkProfile.EditValue = 2
+                                          dlg.btnOk.PerformClick()
+                                      End Sub)
+                       main.NAVBAR.OnLinkClicked(Link(main, main.btnProfileSelect))
+                       Assert.Equal({"DEFAULT", "Shop"}, listed)
+                       Assert.Contains("Παρακαλώ επιλέξτε προφίλ από τη λίστα", String.Join("|", Shown))
+                       Assert.Equal("Shop", main.barProfile.Caption)
+                       Assert.Equal(2, PROFILE_ID)
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
+    ''' <summary>Types the name into the row's ProfileName cell and leaves the row, as a user does.</summary>
+    Private Shared Sub TypeName(grid As DataGridView, row As Integer, name As String)
+        grid.CurrentCell = grid.Rows(row).Cells("ProfileName")
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = name
+        grid.NotifyCurrentCellDirty(True)
+        grid.EndEdit()
+        grid.CurrentCell = grid.Rows(0).Cells("ProfileName")
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub J10_ProfilesAddRenameDeleteAndTheRefusedNames()
+        OnUiThread(Sub()
+                       Dim main = StartWithDevice()
+                       main.NAVBAR.OnLinkClicked(Link(main, main.btnProfileEdit))
+                       Assert.True(main.MdiChildren.Length = 1, String.Join("|", Shown))
+                       Dim frm = main.MdiChildren.OfType(Of frmProfile).Single()
+                       Dim grid = frm.Grid1.Controls.OfType(Of DataGridView).Single()
+                       Dim names = Function() Rows("SELECT ProfileName FROM PROFILE ORDER BY PROFILE_ID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToList()
+
+                       Answer()
+                       TypeName(grid, grid.NewRowIndex, "default")
+                       TypeName(grid, 1, "DEFAULT2")
+                       TypeName(grid, grid.NewRowIndex, "DEFAULT2")
+                       TypeName(grid, 2, " ")
+                       TypeName(grid, 2, "Bar")
+                       Dim messages = String.Join("|", Shown)
+                       Assert.Contains("Η λέξη ""DEFAULT"" είναι δεσμευμένη.", messages)
+                       Assert.Contains("Η λέξη ""DEFAULT2"" υπάρχει ήδη στη λίστα.", messages)
+                       Assert.Contains("Παρακαλώ επιλέξτε έγκυρη ονομασία για το προφίλ.", messages)
+                       Assert.Equal({"DEFAULT", "DEFAULT2", "Bar"}, names())
+
+                       TypeName(grid, 1, "Shop")
+                       Assert.Equal({"DEFAULT", "Shop", "Bar"}, names())
+
+                       main.barProfile.Caption = "Shop"
+                       Dim delete = Sub(row As Integer)
+                                        grid.CurrentCell = grid.Rows(row).Cells("ProfileName")
+                                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+                                    End Sub
+                       Answer(DialogResult.Yes)
+                       delete(1)
+                       Assert.Contains("Το συγκεκριμένο προφίλ είναι ενεργό και δεν μπορεί να αφαιρεθεί", String.Join("|", Shown))
+                       Answer(DialogResult.Yes)
+                       delete(2)
+                       Assert.Equal({"DEFAULT", "Shop"}, names())
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J13_ImportACsvFileIntoTheItemsOfTheChosenProfile()
+        OnUiThread(Sub()
+                       Dim main = StartWithDevice()
+                       main.barProfile.Caption = "DEFAULT"
+                       PROFILE_ID = 1
+                       Dim csv = Path.Combine(Path.GetTempPath(), "items.csv")
+                       File.WriteAllText(csv, "Name;Price;Vat" & vbCrLf & "Coffee;1,50;B 13%" & vbCrLf & "A very long description text here;12;C 6%" & vbCrLf, Text.Encoding.GetEncoding(1253))
+                       main.btnImportComma.PerformClick()
+                       Dim frm = main.MdiChildren.OfType(Of frmImport).Single()
+                       frm.chkOnomasies.Checked = True
+                       frm.cmbLook.EditValue = "Είδη"
+                       frm.FileDlg.FileName = csv
+                       frm.cmbComma.EditValue = ";"
+                       Dim map = frm.LayoutControl2.Items.OfType(Of DevExpress.XtraLayout.LayoutControlItem).Where(Function(i) TypeOf i.Control Is DevExpress.XtraEditors.ComboBoxEdit).ToDictionary(Function(i) i.Text, Function(i) CType(i.Control, DevExpress.XtraEditors.ComboBoxEdit))
+                       map("Description").EditValue = "Name"
+                       map("Price").EditValue = "Price"
+                       map("VAT").EditValue = "Vat"
+                       Answer(DialogResult.Yes, DialogResult.OK)
+                       frm.btnInsert.PerformClick()
+                       Dim until = Date.Now.AddSeconds(20)
+                       Do While (frm.BackgroundWorker1.IsBusy OrElse Not frm.btnInsert.Enabled) AndAlso Date.Now < until
+                           Application.DoEvents()
+                       Loop
+                       Dim t = Rows("SELECT PROFILE_ID, Code, [Description], Price, Dept, VatClass, Active FROM PLU ORDER BY Code")
+                       Assert.Equal(2, t.Rows.Count)
+                       Assert.Equal(New Object() {1.0, 1.0, 2.0}, New Object() {t.Rows(0)("PROFILE_ID"), t.Rows(0)("Code"), t.Rows(1)("Code")})
+                       Assert.Equal(New Object() {"Coffee", "A very long descriptio"}, New Object() {t.Rows(0)("Description"), t.Rows(1)("Description")})
+                       Assert.Equal(New Object() {1.5D, 12D}, New Object() {t.Rows(0)("Price"), t.Rows(1)("Price")})
+                       Assert.Equal(New Object() {"2", "3"}, New Object() {t.Rows(0)("VatClass"), t.Rows(1)("VatClass")})
+                       Assert.Equal(1.0, t.Rows(0)("Dept"))
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J16_ExecuteSqlScriptRunsOnItsDeviceAndShowsTheEnginesMessage()
+        OnUiThread(Sub()
+                       Dim main = StartWithDevice()
+                       Dim good = Path.Combine(Path.GetTempPath(), "DNF@x.sql")
+                       File.WriteAllText(good, "INSERT INTO PROFILE (ProfileName) VALUES ('One');" & vbLf & "INSERT INTO PROFILE (ProfileName) VALUES ('Two');")
+                       Answer(DialogResult.OK)
+                       FileToChoose = good
+                       main.btnExecuteSql.PerformClick()
+                       Assert.True(String.Join("|", Shown).Contains("H εκτέλεση του script έγινε με επιτυχία."), String.Join("|", Shown))
+                       Assert.Equal(3, Rows("SELECT * FROM PROFILE").Rows.Count)
+
+                       File.WriteAllText(good, "INSERT INTO NOSUCH VALUES (1);")
+                       Answer(DialogResult.OK)
+                       FileToChoose = good
+                       main.btnExecuteSql.PerformClick()
+                       Assert.Contains("no such table: NOSUCH", String.Join("|", Shown))
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
+    ''' <summary>Backs up every device's database to the folder, through the menu and the backup form.</summary>
+    Private Shared Sub BackUp(main As frmMain, folder As String)
+        Dim dlg = XMLEcr.My.MyProject.Forms.frmBackupDatabases
+        WhenShown(dlg, Sub()
+                           dlg.btnSaveTo.Text = folder
+                           dlg.chkSelectAll.Checked = True
+                           dlg.btnBackup.PerformClick()
+                           dlg.Close()
+                       End Sub)
+        main.btnBackup.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub J17_BackupCopiesTheCheckedDevicesDatabasesToTheChosenFolder()
+        OnUiThread(Sub()
+                       Dim dir = FreshProgramFolder()
+                       File.WriteAllText(Path.Combine(dir, "XML", "_DNK.xml"), File.ReadAllText(Path.Combine(dir, "XML", "_DNF.xml")).Replace("db=""DNF""", "db=""DNK""").Replace("NOVA II (DNF)", "MIRKA III (DNK)"))
+                       Dim main = StartMain()
+                       Dim folder = Path.Combine(Path.GetTempPath(), "xmlecr-backup")
+                       If Directory.Exists(folder) Then Directory.Delete(folder, True)
+                       Directory.CreateDirectory(folder)
+                       Answer(DialogResult.OK)
+                       BackUp(main, folder)
+                       Assert.Contains("Η αντιγραφή ολοκληρώθηκε με επιτυχία.", String.Join("|", Shown))
+                       Dim stamp = Today.ToString("dd_MM_yyyy")
+                       Assert.Equal({"DNF@" & stamp & ".bak", "DNK@" & stamp & ".bak"}, Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J18_RestoreListsTheBackupsAndPutsTheCheckedOneBack()
+        OnUiThread(Sub()
+                       Dim main = StartWithDevice()
+                       Dim folder = Path.GetFullPath(XMLEcr.My.MySettings.Default.BackupDirectory)
+                       Dim bakFile = Path.Combine(folder, "DNF@" & Today.ToString("dd_MM_yyyy") & ".bak")
+                       Try
+                           Answer(DialogResult.OK)
+                           BackUp(main, folder)
+                           ExecuteSql("UPDATE PROFILE SET ProfileName = 'Changed' WHERE PROFILE_ID = 1")
+
+                           Dim dlg = XMLEcr.My.MyProject.Forms.frmRestoreDatabases
+                           Dim listed As List(Of String) = Nothing
+                           WhenShown(dlg, Sub()
+                                              Dim t = CType(dlg.gridRestore.DataSource, DataTable)
+                                              listed = t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Device")) & " " & CStr(r("Date"))).ToList()
+                                              t.Rows(0)("Restore") = True
+                                              dlg.btnRestore.PerformClick()
+                                              dlg.Close()
+                                          End Sub)
+                           Answer(DialogResult.Yes, DialogResult.OK)
+                           main.btnRestore.PerformClick()
+                           Assert.Equal({"DNF " & Today.ToString("dd_MM_yyyy").Replace("_", "/")}, listed)
+                           Assert.True(listed IsNot Nothing, String.Join("|", Shown))
+                           Assert.Equal("DEFAULT", Rows("SELECT ProfileName FROM PROFILE WHERE PROFILE_ID = 1").Rows(0)(0))
+                       Finally
+                           File.Delete(bakFile)
+                       End Try
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ToSqlMakesEveryTableWithCountingKeysTheDefaultProfileAndStats()
+        OnUiThread(Sub()
+                       Dim main = StartWithDevice()
+                       Assert.True(Rows("SELECT * FROM PLU") IsNot Nothing, String.Join("|", Shown))
+                       Dim plu = Rows("SELECT * FROM PLU").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToList()
+                       Assert.Equal({"PLU_ID", "PROFILE_ID", "Code", "Barcode", "Description", "Price", "Dept", "Stock", "VatClass", "Active", "FreePrice", "Weighed"}, plu)
+                       Assert.Equal({"DEFAULT"}, Rows("SELECT ProfileName FROM PROFILE").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+                       Assert.Contains("TOTALSALES", Rows("SELECT * FROM STATS").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+                       ExecuteSql("INSERT INTO FOOTER (PROFILE_ID, Line) VALUES (1, 1)")
+                       ExecuteSql("DELETE FROM FOOTER")
+                       ExecuteSql("INSERT INTO FOOTER (PROFILE_ID, Line) VALUES (1, 2)")
+                       Assert.Equal(2, Rows("SELECT FOOTER_ID FROM FOOTER").Rows(0)(0))
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HelperWritesAndReadsRowsAsJetGivesThemAndReportsEngineErrors()
+        OnUiThread(Sub()
+                       Dim main = StartWithDevice()
+                       Dim values As New List(Of MyDataSet) From {
+                           New MyDataSet With {.Name = "PROFILE_ID", .Types = frmPLU.Types.INTEGER, .Value = "1"},
+                           New MyDataSet With {.Name = "Description", .Types = frmPLU.Types.STRING, .Value = "Tea's   "},
+                           New MyDataSet With {.Name = "Price", .Types = frmPLU.Types.AMOUNT, .Value = "12.50"},
+                           New MyDataSet With {.Name = "VatClass", .Types = frmPLU.Types.ENUMS, .Value = "yes"},
+                           New MyDataSet With {.Name = "Active", .Types = frmPLU.Types.BIT, .Value = "True"},
+                           New MyDataSet With {.Name = "null", .Types = frmPLU.Types.BIT, .Value = "False"}}
+                       Assert.True(InsertRecords("DNF", "PLU", values, True), String.Join("|", Shown))
+                       Dim t = Rows("SELECT * FROM PLU")
+                       Assert.True(t IsNot Nothing, String.Join("|", Shown))
+                       Assert.Equal(New Object() {"Tea's", "1"}, New Object() {t.Rows(0)("Description"), t.Rows(0)("VatClass")})
+                       Assert.Equal("12.5", CDec(t.Rows(0)("Price")).ToString(Globalization.CultureInfo.InvariantCulture))
+                       Assert.Equal(True, t.Rows(0)("Active"))
+
+                       Dim grid As New DevExpress.XtraGrid.GridControl
+                       Dim view As New DevExpress.XtraGrid.Views.Grid.GridView(grid)
+                       grid.MainView = view
+                       Dim profiles = Rows("SELECT * FROM PROFILE")
+                       grid.DataSource = profiles
+                       profiles.Rows(0)("ProfileName") = "O'Brien"
+                       UpdateRow("DNF", "PROFILE", view, profiles.Rows(0))
+                       Assert.Equal("O'Brien", Rows("SELECT ProfileName FROM PROFILE").Rows(0)(0))
+                       Assert.Equal("O'Brien", main.barProfile.Caption)
+
+                       Answer()
+                       Assert.False(ExecuteSql("UPDATE NOSUCH SET X = 1"))
+                       Assert.Contains("no such table: NOSUCH", Shown.Single())
+                       Assert.Null(GetDataTable("SELECT * FROM NOSUCH", "DNF"))
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+End Class
