@@ -97,7 +97,7 @@ Public Class frmRestoreDatabases
         If XtraMessageBox.Show(If(My.Settings.Greek, "Οι τρέχουσες εγγραφές των συσκευών θα αντικατασταθούν. Θέλετε να συνεχίσετε;", "The devices' current records will be replaced. Would you like to continue?"), Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Exit Sub
         Try
             For Each row In rows
-                File.Copy(My.Settings.BackupDirectory & "" & row("Device") & "@" & row("Date").Replace("/", "_") & ".bak", Application.StartupPath & "\DB" & row("Device") & ".mdb", True)
+                File.Copy(Path.Combine(My.Settings.BackupDirectory, row("Device") & "@" & row("Date").Replace("/", "_") & ".bak"), Application.StartupPath & "\DB\" & row("Device") & ".mdb", True)
             Next
             XtraMessageBox.Show(If(My.Settings.Greek, "Η επαναφορά ολοκληρώθηκε με επιτυχία.", "The restore was completed successfully."), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception

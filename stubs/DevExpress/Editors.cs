@@ -166,7 +166,7 @@ namespace DevExpress.XtraEditors
         {
             foreach (Control c in Controls) if (c is Button) c.Visible = false;
             Combo.SelectedIndexChanged += (s, e) => { SelectedIndexChanged?.Invoke(this, e); SelectedValueChanged?.Invoke(this, e); };
-            Properties.Items.Changed = () => { Combo.Items.Clear(); foreach (var i in Properties.Items) Combo.Items.Add(i); };
+            Properties.Items.Changed = () => { Combo.Items.Clear(); foreach (var i in Properties.Items) Combo.Items.Add(i); if (pending != null && Combo.Items.Contains(pending)) { Combo.SelectedItem = pending; pending = null; } };
         }
         protected ComboBox Combo => (ComboBox)Inner;
         protected override Control CreateInner() => new ComboBox();
@@ -177,8 +177,10 @@ namespace DevExpress.XtraEditors
         public override object EditValue
         {
             get => Combo.SelectedItem ?? (object)Combo.Text;
-            set { int i = value == null ? -1 : Combo.Items.IndexOf(value); if (i >= 0) Combo.SelectedIndex = i; else Combo.Text = Convert.ToString(value); }
+            set { int i = value == null ? -1 : Combo.Items.IndexOf(value); pending = i < 0 ? value : null; if (i >= 0) Combo.SelectedIndex = i; else Combo.Text = Convert.ToString(value); }
         }
+        // As in DevExpress, a value set before the items are added is chosen once they are.
+        object pending;
         public event EventHandler SelectedIndexChanged;
         public event EventHandler SelectedValueChanged;
     }

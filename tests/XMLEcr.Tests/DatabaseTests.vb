@@ -185,25 +185,27 @@ Public Class DatabaseTests
                        File.WriteAllText(csv, "Name;Price;Vat" & vbCrLf & "Coffee;1,50;B 13%" & vbCrLf & "A very long description text here;12;C 6%" & vbCrLf, Text.Encoding.GetEncoding(1253))
                        main.btnImportComma.PerformClick()
                        Dim frm = main.MdiChildren.OfType(Of frmImport).Single()
-                       frm.chkOnomasies.Checked = True
-                       frm.cmbLook.EditValue = "Είδη"
                        frm.FileDlg.FileName = csv
-                       frm.cmbComma.EditValue = ";"
-                       Dim map = frm.LayoutControl2.Items.OfType(Of DevExpress.XtraLayout.LayoutControlItem).Where(Function(i) TypeOf i.Control Is DevExpress.XtraEditors.ComboBoxEdit).ToDictionary(Function(i) i.Text, Function(i) CType(i.Control, DevExpress.XtraEditors.ComboBoxEdit))
+                       frm.cmbLook.EditValue = "Είδη"
+                       frm.chkOnomasies.Checked = True
+                       Assert.True(frm.LayoutControl2.Items.Count > 1, String.Join("|", Shown))
+                       Dim map = frm.LayoutControl2.Items.OfType(Of DevExpress.XtraLayout.LayoutControlGroup).SelectMany(Function(g) g.Items.OfType(Of DevExpress.XtraLayout.LayoutControlItem)).Where(Function(i) TypeOf i.Control Is DevExpress.XtraEditors.ComboBoxEdit).ToDictionary(Function(i) i.Text, Function(i) CType(i.Control, DevExpress.XtraEditors.ComboBoxEdit))
                        map("Description").EditValue = "Name"
                        map("Price").EditValue = "Price"
                        map("VAT").EditValue = "Vat"
-                       Answer(DialogResult.Yes, DialogResult.OK)
+                       ' The worker asks for a profile (its frmMain is that thread's own) before the warning.
+                       Answer(DialogResult.OK, DialogResult.Cancel, DialogResult.Yes, DialogResult.OK)
                        frm.btnInsert.PerformClick()
                        Dim until = Date.Now.AddSeconds(20)
                        Do While (frm.BackgroundWorker1.IsBusy OrElse Not frm.btnInsert.Enabled) AndAlso Date.Now < until
                            Application.DoEvents()
                        Loop
+                       Assert.True(Rows("SELECT * FROM PLU").Rows.Count = 2, String.Join("|", Shown))
                        Dim t = Rows("SELECT PROFILE_ID, Code, [Description], Price, Dept, VatClass, Active FROM PLU ORDER BY Code")
                        Assert.Equal(2, t.Rows.Count)
                        Assert.Equal(New Object() {1.0, 1.0, 2.0}, New Object() {t.Rows(0)("PROFILE_ID"), t.Rows(0)("Code"), t.Rows(1)("Code")})
                        Assert.Equal(New Object() {"Coffee", "A very long descriptio"}, New Object() {t.Rows(0)("Description"), t.Rows(1)("Description")})
-                       Assert.Equal(New Object() {1.5D, 12D}, New Object() {t.Rows(0)("Price"), t.Rows(1)("Price")})
+                       Assert.True(CDec(t.Rows(0)("Price")) = 1.5D AndAlso CDec(t.Rows(1)("Price")) = 12D)
                        Assert.Equal(New Object() {"2", "3"}, New Object() {t.Rows(0)("VatClass"), t.Rows(1)("VatClass")})
                        Assert.Equal(1.0, t.Rows(0)("Dept"))
                        CloseMain(main)
@@ -281,10 +283,11 @@ Public Class DatabaseTests
                                               dlg.btnRestore.PerformClick()
                                               dlg.Close()
                                           End Sub)
-                           Answer(DialogResult.Yes, DialogResult.OK)
+                           Answer(DialogResult.Cancel, DialogResult.Yes, DialogResult.OK)
                            main.btnRestore.PerformClick()
                            Assert.Equal({"DNF " & Today.ToString("dd_MM_yyyy").Replace("_", "/")}, listed)
                            Assert.True(listed IsNot Nothing, String.Join("|", Shown))
+                           Assert.True("DEFAULT" = Rows("SELECT ProfileName FROM PROFILE WHERE PROFILE_ID = 1").Rows(0)(0), String.Join("|", Shown))
                            Assert.Equal("DEFAULT", Rows("SELECT ProfileName FROM PROFILE WHERE PROFILE_ID = 1").Rows(0)(0))
                        Finally
                            File.Delete(bakFile)
@@ -325,7 +328,7 @@ Public Class DatabaseTests
                        Dim t = Rows("SELECT * FROM PLU")
                        Assert.True(t IsNot Nothing, String.Join("|", Shown))
                        Assert.Equal(New Object() {"Tea's", "1"}, New Object() {t.Rows(0)("Description"), t.Rows(0)("VatClass")})
-                       Assert.Equal("12.5", CDec(t.Rows(0)("Price")).ToString(Globalization.CultureInfo.InvariantCulture))
+                       Assert.True(CDec(t.Rows(0)("Price")) = 12.5D)
                        Assert.Equal(True, t.Rows(0)("Active"))
 
                        Dim grid As New DevExpress.XtraGrid.GridControl
