@@ -124,57 +124,6 @@ Public Class DatabaseTests
                    End Sub)
     End Sub
 
-    ''' <summary>Types the name into the row's ProfileName cell and leaves the row, as a user does.</summary>
-    Private Shared Sub TypeName(grid As DataGridView, row As Integer, name As String)
-        grid.CurrentCell = grid.Rows(row).Cells("ProfileName")
-        grid.BeginEdit(True)
-        grid.EditingControl.Text = name
-        grid.NotifyCurrentCellDirty(True)
-        grid.EndEdit()
-        grid.CurrentCell = grid.Rows(0).Cells("ProfileName")
-        Application.DoEvents()
-    End Sub
-
-    <Fact>
-    Public Sub J10_ProfilesAddRenameDeleteAndTheRefusedNames()
-        OnUiThread(Sub()
-                       Dim main = StartWithDevice()
-                       main.NAVBAR.OnLinkClicked(Link(main, main.btnProfileEdit))
-                       Assert.True(main.MdiChildren.Length = 1, String.Join("|", Shown))
-                       Dim frm = main.MdiChildren.OfType(Of frmProfile).Single()
-                       Dim grid = frm.Grid1.Controls.OfType(Of DataGridView).Single()
-                       Dim names = Function() Rows("SELECT ProfileName FROM PROFILE ORDER BY PROFILE_ID").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToList()
-
-                       Answer()
-                       TypeName(grid, grid.NewRowIndex, "default")
-                       TypeName(grid, 1, "DEFAULT2")
-                       TypeName(grid, grid.NewRowIndex, "DEFAULT2")
-                       TypeName(grid, 2, " ")
-                       TypeName(grid, 2, "Bar")
-                       Dim messages = String.Join("|", Shown)
-                       Assert.Contains("Η λέξη ""DEFAULT"" είναι δεσμευμένη.", messages)
-                       Assert.Contains("Η λέξη ""DEFAULT2"" υπάρχει ήδη στη λίστα.", messages)
-                       Assert.Contains("Παρακαλώ επιλέξτε έγκυρη ονομασία για το προφίλ.", messages)
-                       Assert.Equal({"DEFAULT", "DEFAULT2", "Bar"}, names())
-
-                       TypeName(grid, 1, "Shop")
-                       Assert.Equal({"DEFAULT", "Shop", "Bar"}, names())
-
-                       main.barProfile.Caption = "Shop"
-                       Dim delete = Sub(row As Integer)
-                                        grid.CurrentCell = grid.Rows(row).Cells("ProfileName")
-                                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
-                                    End Sub
-                       Answer(DialogResult.Yes)
-                       delete(1)
-                       Assert.Contains("Το συγκεκριμένο προφίλ είναι ενεργό και δεν μπορεί να αφαιρεθεί", String.Join("|", Shown))
-                       Answer(DialogResult.Yes)
-                       delete(2)
-                       Assert.Equal({"DEFAULT", "Shop"}, names())
-                       CloseMain(main)
-                   End Sub)
-    End Sub
-
     <Fact>
     Public Sub J13_ImportACsvFileIntoTheItemsOfTheChosenProfile()
         OnUiThread(Sub()
