@@ -455,7 +455,7 @@ Public Class frmMain
                         Select Case XtraMessageBox.Show(msg, Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                             Case Windows.Forms.DialogResult.Yes
                                 With frmSelectDevice
-                                    .rdSelect.Text = FileOpen.SafeFileName.Replace(GetExtension(FileOpen.SafeFileName), "")
+                                    .rdSelect.Text = FileOpen.SafeFileName.Replace("." & GetExtension(FileOpen.SafeFileName), "")
                                     .ShowDialog()
                                 End With
                             Case Windows.Forms.DialogResult.No
@@ -712,6 +712,10 @@ Public Class frmMain
 
     Private Sub btnBackup_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnBackup.ItemClick
         frmBackupDatabases.ShowDialog()
+    End Sub
+
+    Private Sub btnRestore_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnRestore.ItemClick
+        frmRestoreDatabases.ShowDialog()
     End Sub
 
     ''' <summary>

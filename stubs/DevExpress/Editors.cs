@@ -195,7 +195,7 @@ namespace DevExpress.XtraEditors
         {
             foreach (Control c in Controls) if (c is Button) c.Visible = false;
             Combo.SelectedIndexChanged += (s, e) => { SelectedIndexChanged?.Invoke(this, e); SelectedValueChanged?.Invoke(this, e); };
-            Properties.Items.Changed = () => { Combo.Items.Clear(); foreach (var i in Properties.Items) Combo.Items.Add(i); };
+            Properties.Items.Changed = () => { Combo.Items.Clear(); foreach (var i in Properties.Items) Combo.Items.Add(i); if (pending != null && Combo.Items.Contains(pending)) { Combo.SelectedItem = pending; pending = null; } };
         }
         protected ComboBox Combo => (ComboBox)Inner;
         protected override Control CreateInner() => new ComboBox();
@@ -206,8 +206,10 @@ namespace DevExpress.XtraEditors
         public override object EditValue
         {
             get => Combo.SelectedItem ?? (object)Combo.Text;
-            set { int i = value == null ? -1 : Combo.Items.IndexOf(value); if (i >= 0) Combo.SelectedIndex = i; else Combo.Text = Convert.ToString(value); }
+            set { int i = value == null ? -1 : Combo.Items.IndexOf(value); pending = i < 0 ? value : null; if (i >= 0) Combo.SelectedIndex = i; else Combo.Text = Convert.ToString(value); }
         }
+        // As in DevExpress, a value set before the items are added is chosen once they are.
+        object pending;
         public event EventHandler SelectedIndexChanged;
         public event EventHandler SelectedValueChanged;
     }
@@ -307,17 +309,20 @@ namespace DevExpress.XtraEditors
             {
                 if (value < -1 || value >= buttons.Count || value == selected) return;
                 selected = value;
+                pending = value < 0 ? null : Properties.Items[value].Value;
                 for (int i = 0; i < buttons.Count; i++) buttons[i].Checked = i == value;
                 SelectedIndexChanged?.Invoke(this, EventArgs.Empty);
                 EditValueChanged?.Invoke(this, EventArgs.Empty);
             }
         }
+        object pending;
+        /// <summary>As in DevExpress, a value no item has yet is kept and chosen once such an item is added.</summary>
         public object EditValue
         {
-            get => selected < 0 ? null : Properties.Items[selected].Value;
-            set { for (int i = 0; i < Properties.Items.Count; i++) if (Equals(Convert.ToString(Properties.Items[i].Value), Convert.ToString(value))) { SelectedIndex = i; return; } SelectedIndex = -1; }
+            get => selected < 0 ? pending : Properties.Items[selected].Value;
+            set { for (int i = 0; i < Properties.Items.Count; i++) if (Equals(Convert.ToString(Properties.Items[i].Value), Convert.ToString(value))) { SelectedIndex = i; return; } SelectedIndex = -1; pending = value; }
         }
-        /// <summary>The chosen item's value as text, as the editor shows it.</summary>
+        /// <summary>The edit value as text, as BaseEdit.Text is.</summary>
         public override string Text { get => Convert.ToString(EditValue); set => EditValue = value; }
         public event EventHandler SelectedIndexChanged;
         public event EventHandler EditValueChanged;
@@ -335,6 +340,7 @@ namespace DevExpress.XtraEditors
             }
             if (selected >= buttons.Count) selected = -1;
             Arrange();
+            if (selected < 0 && pending != null) EditValue = pending;
         }
         internal void Arrange()
         {
@@ -348,9 +354,9 @@ namespace DevExpress.XtraEditors
 
     public class CheckedListBoxControl : CheckedListBox, ISupportInitialize
     {
+        public CheckedListBoxControl() { CheckOnClick = true; Items = new CheckedListBoxItemCollection(this); }
         public void BeginInit() { }
         public void EndInit() { }
-        public CheckedListBoxControl() { CheckOnClick = true; Items = new CheckedListBoxItemCollection(this); }
         public new CheckedListBoxItemCollection Items { get; }
         /// <summary>Items are checked one at a time; a multiple selection is taken as single.</summary>
         public override SelectionMode SelectionMode { get => base.SelectionMode; set => base.SelectionMode = value == SelectionMode.None ? value : SelectionMode.One; }

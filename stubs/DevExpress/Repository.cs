@@ -134,7 +134,7 @@ namespace DevExpress.XtraEditors.Repository
         public override void EndInit() { base.EndInit(); if (Owner != null && Appearance.Options.UseBackColor) Owner.BackColor = Appearance.BackColor; }
     }
 
-    public class RepositoryItemHyperLinkEdit : RepositoryItemTextEdit { }
+    public class RepositoryItemHyperLinkEdit : RepositoryItemButtonEdit { }
 
     public class RepositoryItemProgressBar : RepositoryItem
     {

@@ -46,15 +46,27 @@ Public Module TestSupport
 
     Private ReadOnly Closing As New HashSet(Of Form)
 
+    ''' <summary>The path typed into the next file dialog, whose Open button is then pressed.</summary>
+    Public FileToChoose As String
+
     ''' <summary>A box that no answer was queued for is closed with Cancel, so no test hangs.</summary>
     Private Sub CloseModal(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
             Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
+            ' Mono's file dialogs take OK only from their Open/Save button; a name to choose is typed in first.
+            Dim isFileDialog = f.GetType().Name = "DialogForm" AndAlso f.AcceptButton IsNot Nothing
+            If isFileDialog AndAlso FileToChoose IsNot Nothing Then
+                For Each c In f.Controls.OfType(Of ComboBox).Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
+                    c.Text = FileToChoose
+                Next
+                FileToChoose = Nothing
+                f.AcceptButton.PerformClick()
+                Continue For
+            End If
             Dim result = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
-            ' Mono's file dialogs take OK only from their Open/Save button, with the preset FileName.
-            If f.GetType().Name = "DialogForm" AndAlso result = DialogResult.OK AndAlso f.AcceptButton IsNot Nothing Then
+            If isFileDialog AndAlso result = DialogResult.OK Then
                 f.AcceptButton.PerformClick()
             Else
                 f.DialogResult = result
