@@ -280,8 +280,9 @@ namespace DevExpress.XtraEditors
         public object EditValue
         {
             get => selected < 0 ? null : Properties.Items[selected].Value;
-            set { for (int i = 0; i < Properties.Items.Count; i++) if (Equals(Convert.ToString(Properties.Items[i].Value), Convert.ToString(value))) { SelectedIndex = i; return; } SelectedIndex = -1; }
+            set { pending = null; for (int i = 0; i < Properties.Items.Count; i++) if (Equals(Convert.ToString(Properties.Items[i].Value), Convert.ToString(value))) { SelectedIndex = i; return; } pending = value; SelectedIndex = -1; }
         }
+        object pending;   // a value set before its item is added (designer order) is chosen once the item comes
         public event EventHandler SelectedIndexChanged;
         public event EventHandler EditValueChanged;
         protected override void OnResize(EventArgs e) { base.OnResize(e); Arrange(); }
@@ -297,6 +298,7 @@ namespace DevExpress.XtraEditors
                 buttons.Add(b); Controls.Add(b);
             }
             if (selected >= buttons.Count) selected = -1;
+            if (selected < 0 && pending != null) EditValue = pending;
             Arrange();
         }
         internal void Arrange()

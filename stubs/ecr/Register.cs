@@ -555,9 +555,8 @@ namespace EcrStandIn
         {
             if (p.Count < 2 || !Int(p[1], out int slot) || slot < 1 || slot > 3) return Fail(Err.OutOfRange, "E");
             if (p.Count == 2) { Eft.Remove(slot); return Ok("E", Str(slot)); }
-            var f = p.Skip(2).ToList();
-            if (f.Count == EftDefault.Length + 1 && f[f.Count - 1] == "0") f.RemoveAt(f.Count - 1);
-            if (f.Count != EftDefault.Length) return Fail(Err.FieldCount, "E");
+            if (!Count(p, EftDefault.Length + 1, true)) return Fail(Err.FieldCount, "E");
+            var f = p.Skip(2).Take(EftDefault.Length).ToList();
             if (f[0].Length > 20) return Fail(Err.TextTooLong, "E");
             if (f[1].Length > 0 && !System.Net.IPAddress.TryParse(f[1], out _)) return Fail(Err.InvalidValue, "E");
             if (!Int(f[2], out int port) || port < 0 || port > 65535) return Fail(Err.InvalidValue, "E");
