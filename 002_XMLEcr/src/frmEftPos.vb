@@ -93,10 +93,13 @@ Partial Class frmEftPos
         If f IsNot Nothing Then XtraMessageBox.Show(f(3), Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
-    ''' <summary>VAR-2 uses the three bitmap indexes; VAR-1 does not.</summary>
+    ''' <summary>
+    ''' VAR-2 uses the three bitmap indexes; VAR-1 does not. The slot comes from the name, as the
+    ''' designer chooses the protocol before it sets the Tag.
+    ''' </summary>
     Private Sub radioProtocol_SelectedIndexChanged(sender As Object, e As EventArgs) Handles radioProtocol1.SelectedIndexChanged, radioProtocol2.SelectedIndexChanged, radioProtocol3.SelectedIndexChanged
         For k = 1 To 3
-            Slot("bitmapIndex" & sender.Tag & "_", k).Enabled = (CInt(sender.EditValue) = 2)
+            Slot("bitmapIndex" & CStr(sender.Name).Last() & "_", k).Enabled = (CInt(sender.EditValue) = 2)
         Next
     End Sub
 End Class

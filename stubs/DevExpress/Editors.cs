@@ -311,9 +311,12 @@ namespace DevExpress.XtraEditors
         }
     }
 
-    public class CheckedListBoxControl : CheckedListBox
+    public class CheckedListBoxControl : CheckedListBox, ISupportInitialize
     {
         public CheckedListBoxControl() { CheckOnClick = true; Items = new CheckedListBoxItemCollection(this); }
+        public void BeginInit() { }
+        public void EndInit() { }
+        public new SelectionMode SelectionMode { get; set; }   // the check boxes are the selection; CheckedListBox takes no multi-select
         public new CheckedListBoxItemCollection Items { get; }
         public object StyleController { get; set; }
         public void CheckAll() { for (int i = 0; i < base.Items.Count; i++) SetItemChecked(i, true); }

@@ -19,6 +19,7 @@ Public Module TestSupport
                                     AddHandler timer.Tick, AddressOf CloseModal
                                     timer.Start()
                                     Answer()
+                                    Drive = Nothing
                                     body()
                                 Catch ex As Exception
                                     failure = ex
@@ -44,12 +45,20 @@ Public Module TestSupport
 
     Private ReadOnly Closing As New HashSet(Of Form)
 
+    ''' <summary>A modal form this returns True for is left open, for the test to drive and close.</summary>
+    Public Drive As Func(Of Form, Boolean)
+
     ''' <summary>A box that no answer was queued for is closed with Cancel, so no test hangs.</summary>
     Private Sub CloseModal(sender As Object, e As EventArgs)
+        ' A closed dialog may be shown again (default instances): it is answered again then.
+        Closing.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
-            Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
+            If Drive IsNot Nothing AndAlso Drive(f) Then Continue For
+            ' Mono's message box draws its text rather than holding it in a control.
+            Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
+            Shown.Add(String.Join(" ", {f.Text, message}.Concat(AllText(f))))
             f.DialogResult = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
         Next
     End Sub
