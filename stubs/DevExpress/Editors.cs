@@ -283,6 +283,8 @@ namespace DevExpress.XtraEditors
             set { pending = null; for (int i = 0; i < Properties.Items.Count; i++) if (Equals(Convert.ToString(Properties.Items[i].Value), Convert.ToString(value))) { SelectedIndex = i; return; } pending = value; SelectedIndex = -1; }
         }
         object pending;   // a value set before its item is added (designer order) is chosen once the item comes
+        /// <summary>The chosen item's value as text, as the editor shows it.</summary>
+        public override string Text { get => Convert.ToString(EditValue); set => EditValue = value; }
         public event EventHandler SelectedIndexChanged;
         public event EventHandler EditValueChanged;
         protected override void OnResize(EventArgs e) { base.OnResize(e); Arrange(); }

@@ -56,9 +56,9 @@ Public Module TestSupport
             If Not f.Modal OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
             If Drive IsNot Nothing AndAlso Drive(f) Then Continue For
-            ' Mono's message box draws its text rather than holding it in a control.
+            ' Mono's message box draws its text itself and keeps it in this field.
             Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
-            Shown.Add(String.Join(" ", {f.Text, message}.Concat(AllText(f))))
+            Shown.Add(String.Join(" ", {f.Text, CStr(message)}.Concat(AllText(f))))
             f.DialogResult = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
         Next
     End Sub
