@@ -2,23 +2,32 @@ Imports XMLEcr
 
 ''' <summary>J27-J30: EFTPOS slots, invoice issuer, web services and the day's files, against the register stand-in.</summary>
 Public Class EftposTests
-    ''' <summary>The main window started with the saved device, joined to the register over TCP as the connection dialog leaves it.</summary>
+    ''' <summary>The main window started with the saved device and joined to the register through the connection dialog (TCP).</summary>
     Private Shared Function Connected(device As String) As frmMain
         FreshProgramFolder()
         XMLEcr.My.MySettings.Default.LoadXml = device
-        XMLEcr.My.MySettings.Default.Save()
         Dim main = StartMain()
-        frmMain.CV = frmMain.ConnectVia.EthernetTCP
-        frmMain.ethTCP = New Ethernet("127.0.0.1")
+        Using c As New frmConnection
+            c.Show()
+            c.rdVia.SelectedIndex = frmMain.ConnectVia.EthernetTCP
+            c.txtIP.Text = "127.0.0.1"
+            c.btnConnect.PerformClick()
+        End Using
+        Assert.True(Helper.MACHINE_CONNECTED)
         Return main
     End Function
 
-    Private Shared Sub Disconnect(main As frmMain)
-        CloseMain(main)
+    ''' <summary>The connection as the program has it at start: none.</summary>
+    Private Shared Sub NoConnection()
         frmMain.CV = frmMain.ConnectVia.SerialPort
         frmMain.IsOldDevice = False
-        Helper.IP_ADDRESS = ""
+        Helper.COMPORT = "" : Helper.BAUD_RATE = "" : Helper.IP_ADDRESS = ""
         Helper.MACHINE_CONNECTED = False
+    End Sub
+
+    Private Shared Sub Disconnect(main As frmMain)
+        CloseMain(main)
+        NoConnection()
         XMLEcr.My.MySettings.Default.Reset()
     End Sub
 
@@ -112,7 +121,6 @@ Public Class EftposTests
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--old")
                            Dim main = Connected("DNF")
-                           frmMain.IsOldDevice = True
                            WithDialog(Of frmEftPos)(Sub() main.BtnEftPos.PerformClick(),
                                Sub(f)
                                    Assert.IsNotType(Of frmEftPosNEW)(f)
@@ -190,8 +198,8 @@ Public Class EftposTests
     Public Sub J27_DayFiles_NoConnectionOpensTheDialog_ThenTheRegistersAnswerIsShown()
         OnUiThread(Sub()
                        FreshProgramFolder()
+                       NoConnection()
                        XMLEcr.My.MySettings.Default.LoadXml = "DNF"
-                       XMLEcr.My.MySettings.Default.Save()
                        Dim main = StartMain()
                        Dim dialogOpened = False
                        WithDialog(Of UploadSFiles)(Sub() main.btnUploadSFiles.PerformClick(),

@@ -93,6 +93,8 @@ End Module
 ''' <summary>The program's main window, made and shown as the program makes it (its default instance).</summary>
 Public Module Program
     Public Function StartMain() As XMLEcr.frmMain
+        ' Saved as a user's earlier session leaves them: a first start's Upgrade() reloads the saved ones.
+        XMLEcr.My.MySettings.Default.Save()
         Dim main = XMLEcr.My.MyProject.Forms.frmMain
         main.Show()
         Application.DoEvents()
