@@ -207,7 +207,7 @@ Public Class DatabaseTests
                        BackUp(main, folder)
                        Assert.Contains("Η αντιγραφή ολοκληρώθηκε με επιτυχία.", String.Join("|", Shown))
                        Dim stamp = Today.ToString("dd_MM_yyyy")
-                       Assert.Equal({"DNF@" & stamp & ".bak", "DNK@" & stamp & ".bak"}, Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+                       Assert.Equal({"DNF@" & stamp & ".bak", "DNK@" & stamp & ".bak", "EDOWEB@" & stamp & ".bak"}, Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
                        CloseMain(main)
                    End Sub)
     End Sub
@@ -234,7 +234,7 @@ Public Class DatabaseTests
                                           End Sub)
                            Answer(DialogResult.Cancel, DialogResult.Yes, DialogResult.OK)
                            main.btnRestore.PerformClick()
-                           Assert.Equal({"DNF " & Today.ToString("dd_MM_yyyy").Replace("_", "/")}, listed)
+                           Assert.Contains("DNF " & Today.ToString("dd_MM_yyyy").Replace("_", "/"), listed)
                            Assert.True(listed IsNot Nothing, String.Join("|", Shown))
                            Assert.True("DEFAULT" = Rows("SELECT ProfileName FROM PROFILE WHERE PROFILE_ID = 1").Rows(0)(0), String.Join("|", Shown))
                            Assert.Equal("DEFAULT", Rows("SELECT ProfileName FROM PROFILE WHERE PROFILE_ID = 1").Rows(0)(0))

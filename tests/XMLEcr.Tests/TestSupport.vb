@@ -19,6 +19,7 @@ Public Module TestSupport
                                     AddHandler timer.Tick, AddressOf CloseModal
                                     timer.Start()
                                     Answer()
+                                    Drive = Nothing
                                     body()
                                 Catch ex As Exception
                                     failure = ex
@@ -37,8 +38,6 @@ Public Module TestSupport
     Public Sub Answer(ParamArray results As DialogResult())
         Shown.Clear()
         Pending.Clear()
-        ' A form answered before may be shown again (Mono's file dialogs reuse theirs).
-        Closing.Clear()
         For Each r In results
             Pending.Enqueue(r)
         Next
@@ -48,12 +47,17 @@ Public Module TestSupport
 
     ''' <summary>The path typed into the next file dialog, whose Open button is then pressed.</summary>
     Public FileToChoose As String
+    ''' <summary>A modal form this returns True for is left open, for the test to drive and close.</summary>
+    Public Drive As Func(Of Form, Boolean)
 
     ''' <summary>A box that no answer was queued for is closed with Cancel, so no test hangs.</summary>
     Private Sub CloseModal(sender As Object, e As EventArgs)
+        ' A closed dialog may be shown again (default instances): it is answered again then.
+        Closing.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
+            If Drive IsNot Nothing AndAlso Drive(f) Then Continue For
             Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
             ' Mono's file dialogs take OK only from their Open/Save button; a name to choose is typed in first.
             Dim isFileDialog = f.GetType().Name = "DialogForm" AndAlso f.AcceptButton IsNot Nothing
@@ -106,6 +110,8 @@ End Module
 ''' <summary>The program's main window, made and shown as the program makes it (its default instance).</summary>
 Public Module Program
     Public Function StartMain() As XMLEcr.frmMain
+        ' Saved as a user's earlier session leaves them: a first start's Upgrade() reloads the saved ones.
+        XMLEcr.My.MySettings.Default.Save()
         Dim main = XMLEcr.My.MyProject.Forms.frmMain
         main.Show()
         Application.DoEvents()
