@@ -1,14 +1,17 @@
 Imports XMLEcr
 
-''' <summary>The jobs that talk to the register (J8, J20, J21, J22, J26), against the register stand-in.</summary>
+''' <summary>The jobs that talk to the register (J8, J20-J23, J25, J26), against the register stand-in.</summary>
 Public Class RegisterTests
     Const UdpPort As String = "9302"
     Const CloudPort As String = "9181"
 
-    ''' <summary>The main window with the DNF device chosen, as a user has it after choosing it.</summary>
-    Private Function StartWithDevice() As frmMain
+    ''' <summary>The main window with the device chosen (none for ""), as a user has it after choosing it.</summary>
+    Private Function StartWithDevice(Optional device As String = "DNF") As frmMain
         FreshProgramFolder()
-        XMLEcr.My.MySettings.Default.LoadXml = "DNF"
+        XMLEcr.My.MySettings.Default.LoadXml = device
+        ' Saved, as frmSelectDevice saves it, by a program that has run before (no settings upgrade).
+        XMLEcr.My.MySettings.Default.UPGRADE_SETTINGS = False
+        XMLEcr.My.MySettings.Default.Save()
         Return StartMain()
     End Function
 
@@ -84,31 +87,84 @@ Public Class RegisterTests
                    End Sub)
     End Sub
 
-    <Fact(Skip:="unfinished: the UI thread hangs after OK (issue 4 report)")>
+    ''' <summary>
+    ''' Opens a modal dialog of type T through open and runs the script on it while it is shown, then
+    ''' closes it. Dialogs of other types go to the Drive that was set before (nested scripts).
+    ''' </summary>
+    Friend Shared Sub WithDialog(Of T As Form)(open As Action, script As Action(Of T))
+        Dim failure As Exception = Nothing
+        Dim ran = False
+        Dim outer = Drive
+        Drive = Function(f)
+                    If Not TypeOf f Is T Then Return outer IsNot Nothing AndAlso outer(f)
+                    ' Seen again after an Answer call: it is already being driven.
+                    If ran Then Return True
+                    ran = True
+                    f.BeginInvoke(Sub()
+                                      Try
+                                          script(CType(f, T))
+                                      Catch ex As Exception
+                                          failure = ex
+                                      Finally
+                                          f.Close()
+                                      End Try
+                                  End Sub)
+                    Return True
+                End Function
+        Try
+            open()
+        Finally
+            Drive = outer
+        End Try
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
+        Assert.True(ran, GetType(T).Name & " did not open")
+    End Sub
+
+    ''' <summary>The next file dialog gets this path typed in and its Open or Save button pressed.</summary>
+    Friend Shared Sub ChooseFile(path As String)
+        Dim outer = Drive
+        Drive = Function(f)
+                    If f.GetType().Name <> "DialogForm" Then Return outer IsNot Nothing AndAlso outer(f)
+                    For Each c In f.Controls.OfType(Of ComboBox).Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
+                        c.Text = path
+                    Next
+                    Drive = outer
+                    f.AcceptButton.PerformClick()
+                    Return True
+                End Function
+    End Sub
+
+    ''' <summary>The menu's device link in the main window's navigation bar.</summary>
+    Private Shared Sub ClickSelectDevice(main As frmMain)
+        main.NAVBAR.OnLinkClicked(main.NAVBAR.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).SelectMany(Function(g) g.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)).First(Function(l) l.Item Is main.btnXmlLoad))
+    End Sub
+
+    <Fact>
     Public Sub J8_SelectDeviceOpensTheConnectionDialogUntilConnected()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30")
-                           Dim main = StartWithDevice()
+                           Dim main = StartWithDevice("")
                            Try
-                               ' Not connected, "work offline" unchecked: OK opens the connection dialog.
+                               ' Not connected, "work offline" unchecked: OK opens the connection dialog; connected there, OK takes the device.
                                ethTCPDisconnect()
-                               Dim chooseAndOk = Sub(s As Object, e As EventArgs)
-                                                     Dim f = XMLEcr.My.MyProject.Forms.frmSelectDevice
-                                                     f.rdSelect.SelectedIndex = 0
-                                                     f.btnOk.PerformClick()
-                                                 End Sub
-                               AddHandler XMLEcr.My.MyProject.Forms.frmSelectDevice.Shown, chooseAndOk
-                               Answer(DialogResult.Cancel, DialogResult.Cancel)
-                               main.NAVBAR.OnLinkClicked(main.NAVBAR.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).SelectMany(Function(g) g.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)).First(Function(l) l.Item Is main.btnXmlLoad))
-                               Assert.Contains(Shown, Function(t) t.StartsWith("Ρυθμίσεις επικοινωνίας"))
-
-                               Connect(frmMain.ConnectVia.EthernetTCP)
-                               Assert.True(MACHINE_CONNECTED)
-                               AddHandler XMLEcr.My.MyProject.Forms.frmSelectDevice.Shown, chooseAndOk
                                Answer()
-                               main.NAVBAR.OnLinkClicked(main.NAVBAR.Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup).SelectMany(Function(g) g.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)).First(Function(l) l.Item Is main.btnXmlLoad))
-                               Assert.DoesNotContain(Shown, Function(t) t.StartsWith("Ρυθμίσεις επικοινωνίας"))
+                               WithDialog(Of frmSelectDevice)(Sub() ClickSelectDevice(main),
+                                   Sub(f)
+                                       f.rdSelect.SelectedIndex = 0
+                                       WithDialog(Of frmConnection)(Sub() f.btnOk.PerformClick(),
+                                           Sub(c)
+                                               Assert.Equal("Συσκευή", main.barXML.Caption)
+                                               c.rdVia.SelectedIndex = CInt(frmMain.ConnectVia.EthernetTCP)
+                                               c.txtIP.Text = "127.0.0.1"
+                                               Answer(DialogResult.OK)
+                                               c.btnConnect.PerformClick()
+                                           End Sub)
+                                       Assert.True(MACHINE_CONNECTED)
+                                       f.btnOk.PerformClick()
+                                   End Sub)
                                Assert.Equal("NOVA II (DNF)", main.barXML.Caption)
+                               XMLEcr.My.MySettings.Default.Reload()
+                               Assert.Equal("DNF", XMLEcr.My.MySettings.Default.LoadXml)
                            Finally
                                CloseMain(main)
                            End Try
@@ -150,25 +206,22 @@ Public Class RegisterTests
                    End Sub)
     End Sub
 
-    <Fact(Skip:="unfinished: not yet passing (issue 4 report)")>
+    <Fact>
     Public Sub J26_ClockSyncRefusesBadKeysAndSynchronises()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30")
                            Dim main = StartWithDevice()
                            Try
-                               Answer()
-                               main.btnSyncClock.PerformClick()
-                               Assert.StartsWith("Συγχρονισμός ρολογιού", Shown.Single())
                                Connect(frmMain.ConnectVia.EthernetTCP)
-                               Dim f As New ClockSync
-                               f.Show()
-                               For Each c In {({"", "υποχρεωτικό"}), ({"12345", "μήκος 12"}), ({"12345678901a", "αριθμητικό"}), ({"123456789012", "επιτυχία"})}
-                                   f.txtKey.Text = c(0)
-                                   Answer(DialogResult.OK)
-                                   f.btnSync.PerformClick()
-                                   Assert.Contains(c(1), Shown.Single())
-                               Next
-                               f.Close()
+                               WithDialog(Of ClockSync)(Sub() main.btnSyncClock.PerformClick(),
+                                   Sub(f)
+                                       For Each c In {({"", "υποχρεωτικό"}), ({"12345", "μήκος 12"}), ({"12345678901a", "αριθμητικό"}), ({"123456789012", "επιτυχία"})}
+                                           f.txtKey.Text = c(0)
+                                           Answer(DialogResult.OK)
+                                           f.btnSync.PerformClick()
+                                           Assert.Contains(c(1), Shown.Single())
+                                       Next
+                                   End Sub)
                            Finally
                                CloseMain(main)
                            End Try
@@ -176,26 +229,179 @@ Public Class RegisterTests
                    End Sub)
     End Sub
 
-    <Theory(Skip:="unfinished: no layout form is seen opening (issue 4 report)")>
-    <InlineData(30, "frmKeyboard5x6")>
-    <InlineData(36, "frmKeyboard6x6")>
-    <InlineData(42, "frmKeyboard6x7")>
-    Public Sub J22_ProgramKeyboardOpensTheLayoutOfTheKeyCount(keys As Integer, layout As String)
+    ''' <summary>What the register holds for a key: "level-1 code/level-2 code".</summary>
+    Private Shared Function KeyCodes(key As Integer) As String
+        Dim status As Byte
+        Dim p = frmMain.ethTCP.GetEthernetResponse($"B/{key}/0/", status).Split("/"c)
+        Return p(3) & "/" & p(4)
+    End Function
+
+    ''' <summary>Clicks a key of the layout, picks group and function in the dialog it opens, and presses OK.</summary>
+    Private Shared Sub ProgramKey(key As Button, group As GroupType, choose As Action(Of ComboBox))
+        WithDialog(Of frmKeyboardSelect)(Sub() key.PerformClick(),
+            Sub(d)
+                d.cmbGroups.SelectedIndex = CInt(group)
+                choose(d.cmbDropDown)
+                d.btnOk.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J22_ProgramKeyboard_30KeysShowTheRegistersCaptionsAndTakeNewFunctionsOnBothLevels()
+        OnUiThread(Sub()
+                       Using reg As New RegisterStandIn("--keys", "30")
+                           Dim main = StartWithDevice()
+                           Try
+                               Connect(frmMain.ConnectVia.EthernetTCP)
+                               frmKeyboard5x6.Level = Lev.Level1
+                               WithDialog(Of frmKeyboard5x6)(Sub() main.btnProgramKeyboard.PerformClick(),
+                                   Sub(f)
+                                       ' The stand-in's first keys: paper feed, open drawer, void; key 5 is SHIFT.
+                                       Assert.Equal({"ΠΡΟΩΘΗΣΗ ΧΑΡΤΟΤΑΙΝΙΑΣ", "ΑΝΟΙΓΜΑ ΣΥΡΤΑΡΙΟΥ", "ΑΜΕΣΗ ΔΙΟΡΘΩΣΗ"}, {f.b1.Text, f.b2.Text, f.b3.Text})
+                                       Assert.Equal(30, Enumerable.Range(1, 30).Count(Function(k) TypeOf f.Controls("b" & k).Tag Is Enu))
+
+                                       ' Level 1: key 1 becomes item 3.
+                                       Answer()
+                                       ProgramKey(f.b1, GroupType.Plus, Sub(c) c.SelectedIndex = 2)
+                                       Assert.Contains("επιτυχία", Shown.Last())
+                                       Assert.Equal("ΕΙΔΟΣ 3", f.b1.Text)
+                                       Assert.Equal("2003/13", KeyCodes(1))
+
+                                       ' SHIFT switches to level 2, where key 2 (cancel receipt) becomes open drawer.
+                                       f.b5.PerformClick()
+                                       Assert.Equal("ΕΜΦΑΝΙΣΗ ΗΜΕΡΟΜΗΝΙΑΣ ΣΤHN ΟΘΟΝΗ", f.b1.Text)
+                                       Assert.Equal("ΕΙΔΟΣ 1", f.b14.Text)
+                                       Answer()
+                                       ProgramKey(f.b2, GroupType.Functions, Sub(c) c.SelectedItem = "ΑΝΟΙΓΜΑ ΣΥΡΤΑΡΙΟΥ")
+                                       Assert.Equal("ΑΝΟΙΓΜΑ ΣΥΡΤΑΡΙΟΥ", f.b2.Text)
+                                       Assert.Equal("14/14", KeyCodes(2))
+                                       f.b5.PerformClick()
+                                       Assert.Equal("ΕΙΔΟΣ 3", f.b1.Text)
+                                   End Sub)
+                           Finally
+                               frmKeyboard5x6.Level = Lev.Level1
+                               CloseMain(main)
+                           End Try
+                       End Using
+                   End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData(35, GetType(frmKeyboard5x7))>
+    <InlineData(36, GetType(frmKeyboard6x6))>
+    <InlineData(40, GetType(frmKeyboard5x8))>
+    <InlineData(42, GetType(frmKeyboard6x7))>
+    Public Sub J22_ProgramKeyboardOpensTheLayoutOfTheKeyCount(keys As Integer, layout As Type)
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", CStr(keys))
                            Dim main = StartWithDevice()
                            Try
                                Connect(frmMain.ConnectVia.EthernetTCP)
-                               Dim opened As String = Nothing
-                               Dim watch As New Timer With {.Interval = 10}
-                               AddHandler watch.Tick, Sub() If opened Is Nothing Then opened = Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name).FirstOrDefault(Function(n) n.StartsWith("frmKeyboard"))
-                               watch.Start()
-                               Answer()
+                               Dim opened As Form = Nothing
+                               Dim outer = Drive
+                               Dim before = Application.OpenForms.Cast(Of Form).ToList()
+                               Drive = Function(f)
+                                           If Not f.Name.StartsWith("frmKeyboard") OrElse before.Contains(f) Then Return False
+                                           opened = f
+                                           ' Key 31, the first past the 5x6 layout, holds department 7 on the stand-in.
+                                           Shown.Add(f.Controls.Find("b31", True).FirstOrDefault()?.Text)
+                                           f.BeginInvoke(Sub() f.Close())
+                                           Return True
+                                       End Function
                                main.btnProgramKeyboard.PerformClick()
-                               watch.Stop()
-                               Assert.Equal(layout, opened)
+                               Drive = outer
+                               Assert.IsType(layout, opened)
+                               Assert.Equal("ΤΜΗΜΑ 7", Shown.Last())
                            Finally
                                CloseMain(main)
+                           End Try
+                       End Using
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J23_ExportedKeysComeBackOnImportAndAnotherRegistersFileIsRefused()
+        OnUiThread(Sub()
+                       Using reg As New RegisterStandIn("--keys", "30")
+                           Dim main = StartWithDevice()
+                           Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "xmlecr-keys.json")
+                           Dim other = IO.Path.Combine(IO.Path.GetTempPath(), "xmlecr-keys-other.json")
+                           Try
+                               Connect(frmMain.ConnectVia.EthernetTCP)
+                               IO.File.Delete(file)
+                               WithDialog(Of frmKeyboard5x6)(Sub() main.btnProgramKeyboard.PerformClick(),
+                                   Sub(f)
+                                       Answer()
+                                       ChooseFile(file)
+                                       f.btnExport.PerformClick()
+                                       Assert.Contains("DNF12345678", IO.File.ReadAllText(file))
+                                       IO.File.WriteAllText(other, IO.File.ReadAllText(file).Replace("DNF12345678", "DNF87654321"))
+
+                                       ' Key 1 changed on the register (level 1 open drawer, level 2 item 2).
+                                       Dim status As Byte
+                                       frmMain.ethTCP.GetEthernetResponse("G/1/0/14/0/", status)
+                                       frmMain.ethTCP.GetEthernetResponse("G/1/1/2002/0/", status)
+
+                                       Answer()
+                                       ChooseFile(other)
+                                       f.btnImport.PerformClick()
+                                       Assert.Contains("ανήκει στη συσκευή DNF87654321", Shown.Single())
+                                       Assert.Equal("14/2002", KeyCodes(1))
+
+                                       Answer(DialogResult.OK, DialogResult.OK, DialogResult.OK)
+                                       ChooseFile(file)
+                                       f.btnImport.PerformClick()
+                                       Assert.Contains("ολοκληρώθηκε", Shown.Last())
+                                       Assert.Equal("12/13", KeyCodes(1))
+                                       Assert.Equal("153/2001", KeyCodes(14))
+                                       Assert.Equal("ΠΡΟΩΘΗΣΗ ΧΑΡΤΟΤΑΙΝΙΑΣ", f.b1.Text)
+                                   End Sub)
+                           Finally
+                               CloseMain(main)
+                               IO.File.Delete(file)
+                               IO.File.Delete(other)
+                           End Try
+                       End Using
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J25_TaxServiceDetailsAreRefusedWhenEmptyAndStoredWhenValid()
+        OnUiThread(Sub()
+                       Using reg As New RegisterStandIn("--keys", "30")
+                           Dim main = StartWithDevice()
+                           Try
+                               Connect(frmMain.ConnectVia.EthernetTCP)
+                               WithDialog(Of Stoixeia)(Sub() main.btnSyncGGPS.PerformClick(),
+                                   Sub(f)
+                                       f.btnReadAFM.PerformClick()
+                                       Assert.Equal("094014201", f.txtAFM.Text)
+                                       Assert.Equal("", f.txtServerLink.Text)
+
+                                       For Each c In {({"", "https://tax.example/in", "K1", "Α.Φ.Μ."}), ({"123456789", "", "K1", "διεύθυνσης"}), ({"123456789", "https://tax.example/in", "", "κλειδάριθμου"})}
+                                           f.txtAFM.Text = c(0) : f.txtServerLink.Text = c(1) : f.txtKey.Text = c(2)
+                                           Answer()
+                                           f.btnProgram.PerformClick()
+                                           Assert.Contains(c(3), Shown.Single())
+                                           Assert.Contains("υποχρεωτικό", Shown.Single())
+                                       Next
+
+                                       f.txtAFM.Text = "123456789" : f.txtServerLink.Text = "https://tax.example/in" : f.txtPort.Text = "8443" : f.txtKey.Text = "K-1"
+                                       f.chkEnableDisable.Checked = True
+                                       Answer()
+                                       f.btnProgram.PerformClick()
+                                       Assert.Contains("επιτυχία", Shown.Single())
+
+                                       f.txtAFM.Text = "" : f.txtServerLink.Text = "" : f.txtPort.Text = "" : f.txtKey.Text = ""
+                                       f.btnReadAFM.PerformClick()
+                                       Assert.Equal({"123456789", "https://tax.example/in", "8443", "K-1"}, {f.txtAFM.Text, f.txtServerLink.Text, f.txtPort.Text, f.txtKey.Text})
+                                       Assert.True(f.chkEnableDisable.Checked)
+                                   End Sub)
+                               XMLEcr.My.MySettings.Default.Reload()
+                               Assert.Equal({"https://tax.example/in", "8443", "K-1"}, {XMLEcr.My.MySettings.Default.txtServerLink, XMLEcr.My.MySettings.Default.txtPort, XMLEcr.My.MySettings.Default.txtKey})
+                           Finally
+                               CloseMain(main)
+                               FreshProgramFolder()
                            End Try
                        End Using
                    End Sub)

@@ -19,6 +19,7 @@ Public Module TestSupport
                                     AddHandler timer.Tick, AddressOf CloseModal
                                     timer.Start()
                                     Answer()
+                                    Drive = Nothing
                                     body()
                                 Catch ex As Exception
                                     failure = ex
@@ -46,11 +47,15 @@ Public Module TestSupport
 
     Private ReadOnly Closing As New HashSet(Of Form)
 
+    ''' <summary>A modal form this returns True for is left open, for the test to drive and close.</summary>
+    Public Drive As Func(Of Form, Boolean)
+
     ''' <summary>A box that no answer was queued for is closed with Cancel, so no test hangs.</summary>
     Private Sub CloseModal(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse Closing.Contains(f) Then Continue For
+            If Not f.Modal OrElse Not f.Visible OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
+            If Drive IsNot Nothing AndAlso Drive(f) Then Continue For
             Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
             Dim result = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
             ' Mono's file dialogs take OK only from their Open/Save button, with the preset FileName.
@@ -123,6 +128,13 @@ Public Class RegisterStandIn
     Private ReadOnly proc As Process
 
     Public Sub New(ParamArray args As String())
+        ' A register left running would answer in this one's place.
+        Try
+            Using c As New Net.Sockets.TcpClient("127.0.0.1", 9101)
+            End Using
+            Throw New InvalidOperationException("Another register stand-in is listening on 127.0.0.1:9101")
+        Catch ex As Net.Sockets.SocketException
+        End Try
         Dim exe = IO.Directory.GetFiles(IO.Path.Combine(RepoRoot(), "stubs", "ecr", "bin"), "ecr.exe", IO.SearchOption.AllDirectories).First()
         proc = Process.Start(New ProcessStartInfo("mono", """" & exe & """ --quiet " & String.Join(" ", args)) With {.UseShellExecute = False})
         Dim until = Date.Now.AddSeconds(20)
