@@ -55,7 +55,7 @@ Public Module TestSupport
         ' A closed dialog may be shown again (default instances): it is answered again then.
         Closing.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse Closing.Contains(f) Then Continue For
+            If Not f.Modal OrElse Not f.Visible OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
             If Drive IsNot Nothing AndAlso Drive(f) Then Continue For
             Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
@@ -141,6 +141,13 @@ Public Class RegisterStandIn
     Private ReadOnly proc As Process
 
     Public Sub New(ParamArray args As String())
+        ' A register left running would answer in this one's place.
+        Try
+            Using c As New Net.Sockets.TcpClient("127.0.0.1", 9101)
+            End Using
+            Throw New InvalidOperationException("Another register stand-in is listening on 127.0.0.1:9101")
+        Catch ex As Net.Sockets.SocketException
+        End Try
         Dim exe = IO.Directory.GetFiles(IO.Path.Combine(RepoRoot(), "stubs", "ecr", "bin"), "ecr.exe", IO.SearchOption.AllDirectories).First()
         proc = Process.Start(New ProcessStartInfo("mono", """" & exe & """ --quiet " & String.Join(" ", args)) With {.UseShellExecute = False})
         Dim until = Date.Now.AddSeconds(20)
