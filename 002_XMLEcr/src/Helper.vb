@@ -239,7 +239,7 @@ Module Helper
                 If Not First Then Tmp = Tmp + ", "
                 ' Every value, whatever its type, is written as a quoted string with single quotes
                 ' doubled.
-                Tmp = Tmp + String.Format("{0}='{1}'", Gv.Columns(Index).FieldName, Row(Gv.Columns(Index).ColumnHandle).ToString().Replace("'", "''"))
+                Tmp = Tmp + String.Format("{0}='{1}'", ReservedToNormal(Gv.Columns(Index).FieldName), Row(Gv.Columns(Index).ColumnHandle).ToString().Replace("'", "''"))
                 First = False
             End If
         Next

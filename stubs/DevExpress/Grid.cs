@@ -240,8 +240,9 @@ namespace DevExpress.XtraGrid.Views.Grid
                     DataGridViewColumn v;
                     var dc = data?.Columns[c.FieldName ?? ""];
                     if (c.ColumnEdit is RepositoryItemCheckEdit || dc?.DataType == typeof(bool)) v = new DataGridViewCheckBoxColumn();
+                    else if (c.ColumnEdit is RepositoryItemLookUpEdit lk) v = new DataGridViewComboBoxColumn { FlatStyle = FlatStyle.Flat, DataSource = lk.DataSource, DisplayMember = lk.DisplayMember, ValueMember = lk.ValueMember };
                     else if (c.ColumnEdit is RepositoryItemComboBox cb) { var x = new DataGridViewComboBoxColumn { FlatStyle = FlatStyle.Flat }; foreach (var i in cb.Items) x.Items.Add(i); v = x; }
-                    else v = new DataGridViewTextBoxColumn { MaxInputLength = c.MaxLength > 0 ? c.MaxLength : 32767 };
+                    else v = new DataGridViewTextBoxColumn { MaxInputLength = (c.ColumnEdit as RepositoryItemTextEdit)?.MaxLength > 0 ? ((RepositoryItemTextEdit)c.ColumnEdit).MaxLength : c.MaxLength > 0 ? c.MaxLength : 32767 };
                     v.DataPropertyName = c.FieldName;
                     v.Name = c.FieldName ?? c.Name;
                     v.HeaderText = c.Caption ?? c.FieldName;
