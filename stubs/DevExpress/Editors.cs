@@ -164,7 +164,7 @@ namespace DevExpress.XtraEditors
         {
             foreach (Control c in Controls) if (c is Button) c.Visible = false;
             Combo.SelectedIndexChanged += (s, e) => { SelectedIndexChanged?.Invoke(this, e); SelectedValueChanged?.Invoke(this, e); };
-            Properties.Items.Changed = () => { Combo.Items.Clear(); foreach (var i in Properties.Items) Combo.Items.Add(i); };
+            if (properties is RepositoryItemComboBox items) items.Items.Changed = () => { Combo.Items.Clear(); foreach (var i in items.Items) Combo.Items.Add(i); };
         }
         protected ComboBox Combo => (ComboBox)Inner;
         protected override Control CreateInner() => new ComboBox();

@@ -1,0 +1,228 @@
+Imports XMLEcr
+
+''' <summary>The tables of a device (frmPLU), statistics, export and print: jobs J11, J12, J19, J14, J15.</summary>
+Public Class TableTests
+
+    ''' <summary>The main window with the device DNF saved, as a user who chose it before has it.</summary>
+    Private Shared Function StartWithDevice(Optional device As String = "DNF") As frmMain
+        FreshProgramFolder()
+        XMLEcr.My.MySettings.Default.LoadXml = device
+        Return StartMain()
+    End Function
+
+    ''' <summary>Chooses a profile in frmSelectProfile as the user does: the list, then OK.</summary>
+    Private Shared Sub ChooseProfile(id As Integer)
+        Dim f As New frmSelectProfile
+        f.Show()
+        f.lkProfile.EditValue = id
+        f.btnOk.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Connects over TCP to the register stand-in through frmConnection.</summary>
+    Private Shared Sub Connect()
+        Dim c As New frmConnection
+        c.Show()
+        c.rdVia.SelectedIndex = frmMain.ConnectVia.EthernetTCP
+        c.txtIP.Text = "127.0.0.1"
+        Answer(DialogResult.OK)
+        c.btnConnect.PerformClick()
+        Application.DoEvents()
+        Assert.True(MACHINE_CONNECTED)
+    End Sub
+
+    Private Shared Function Link(main As frmMain, tag As String) As DevExpress.XtraNavBar.NavBarItemLink
+        Return main.NAVBAR.Groups.SelectMany(Function(g) g.ItemLinks).First(Function(l) CStr(l.Item.Tag) = tag)
+    End Function
+
+    Private Shared Function OpenTable(main As frmMain, tag As String) As frmPLU
+        main.NAVBAR.OnLinkClicked(Link(main, tag))
+        Application.DoEvents()
+        Return main.MdiChildren.OfType(Of frmPLU).First(Function(f) CStr(f.Tag) = tag)
+    End Function
+
+    Private Shared Function Cells(f As Form) As DataGridView
+        Return f.Controls.Find("Grid1", True).Cast(Of Control).First().Controls.OfType(Of DataGridView).First()
+    End Function
+
+    ''' <summary>Types a value into a cell and leaves the row, as the user does (validation saves it).</summary>
+    Private Shared Sub Edit(g As DataGridView, row As Integer, field As String, value As Object)
+        g.CurrentCell = g(field, row)
+        g(field, row).Value = value
+        g.CurrentCell = g(field, If(row = 0, 1, 0))
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Rows(table As String, Optional where As String = "") As DataTable
+        Return GetDataTable("SELECT * FROM " & table & where, XMLEcr.My.MySettings.Default.LoadXml)
+    End Function
+
+    ''' <summary>The register's reply to a request, asked over the program's TCP connection.</summary>
+    Private Shared Function Register(request As String) As String
+        Dim code As Byte
+        Return frmMain.ethTCP.GetEthernetResponse(request, code)
+    End Function
+
+    <Fact>
+    Public Sub J11_ItemsOfTheChosenProfileAreShownEditedAndKept()
+        OnUiThread(Sub()
+                       Dim main = StartWithDevice()
+                       Try
+                       ' No profile chosen: the code asks for one and opens no table.
+                       Answer(DialogResult.OK)
+                       main.NAVBAR.OnLinkClicked(Link(main, "PLU"))
+                       Application.DoEvents()
+                       Assert.Contains("Παρακαλώ επιλέξτε Προφίλ", Shown(0))
+                       Assert.Empty(main.MdiChildren)
+
+                       ExecuteSql("INSERT INTO PROFILE (ProfileName) VALUES ('SHOP2')")
+                       ChooseProfile(1)
+                       Dim f = OpenTable(main, "PLU")
+                       Dim g = Cells(f)
+                       Assert.Equal("Barcode", g.Columns("Barcode").HeaderText)
+                       Assert.Equal("VAT", g.Columns("VatClass").HeaderText)
+                       Assert.IsType(Of DataGridViewComboBoxColumn)(g.Columns("VatClass"))
+                       Assert.IsType(Of DataGridViewCheckBoxColumn)(g.Columns("Active"))
+                       Assert.Equal(13, CType(g.Columns("Barcode"), DataGridViewTextBoxColumn).MaxInputLength)
+                       Assert.True(g.Columns("Code").ReadOnly)
+                       Assert.False(g.Columns("PLU_ID").Visible)
+
+                       ' Three new rows, one changed, one deleted.
+                       For Each d In {"TEA", "MILK", "SUGAR"}
+                           g.CurrentCell = g("Description", g.NewRowIndex)
+                           g.BeginEdit(True)
+                           g.EditingControl.Text = d
+                           g.CurrentCell = g("Description", 0)
+                           Application.DoEvents()
+                       Next
+                       Edit(g, 1, "Description", "HONEY")
+                       g.CurrentCell = g("Description", 2)
+                       Answer(DialogResult.Yes)
+                       GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New KeyEventArgs(Keys.Delete)})
+                       f.Close()
+
+                       f = OpenTable(main, "PLU")
+                       Dim kept = Rows("PLU", " WHERE PROFILE_ID = 1 ORDER BY Code")
+                       Assert.Equal({"TEA", "HONEY"}, kept.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Description"))))
+                       Assert.Equal({1.0, 2.0}, kept.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("Code"))))
+                       Assert.True(CBool(kept.Rows(0)("Active")))
+                       Assert.Equal("1", kept.Rows(0)("VatClass"))
+                       Assert.Equal(2, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                       f.Close()
+
+                       ' Another profile shows its own rows.
+                       ChooseProfile(2)
+                       f = OpenTable(main, "PLU")
+                       Assert.Equal(0, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                       Finally
+                           CloseMain(main)
+                       End Try
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J12_EveryTableDownloadsAndUploadsEditedThenAllRows()
+        Using New RegisterStandIn()
+            OnUiThread(Sub()
+                           Dim main = StartWithDevice()
+                       Try
+                           Connect()
+                           ChooseProfile(1)
+                           For Each t In {("PLU", "p", "Description", 3), ("DEPARTMENT", "d", "Description", 3), ("CLERK", "k", "ClerkName", 2),
+                                          ("CUSTOMERS", "c", "ClientDescription", 2), ("FOOTER", "f", "LineText", 2)}
+                               Dim f = OpenTable(main, t.Item1)
+                               f.btnDownload.PerformClick()
+                               Dim g = Cells(f)
+                               Assert.Equal(t.Item4, Rows(t.Item1).Rows.Count)
+                               Assert.Equal(t.Item4, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+
+                               Edit(g, 0, t.Item3, "FIRST/ONE")
+                               Edit(g, 1, t.Item3, "SECOND")
+                               f.rdRowsAffected.SelectedIndex = 1
+                               f.btnUpload.PerformClick()
+                               Dim sent = f.txtDebug.Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(l) l.StartsWith("> ")).ToList()
+                               Assert.Equal(2, sent.Count)
+                               Assert.EndsWith("/", sent(0))
+                               Assert.Contains("/FIRST~ONE/", Register(t.Item2 & "/1/"))
+                               Assert.Contains("/SECOND/", Register(t.Item2 & "/2/"))
+
+                               f.rdRowsAffected.SelectedIndex = 0
+                               f.btnUpload.PerformClick()
+                               Assert.Equal(t.Item4, f.txtDebug.Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Count(Function(l) l.StartsWith("> ")))
+                               Assert.Equal("SECOND", Rows(t.Item1, " WHERE " & t.Item3 & " = 'SECOND'").Rows(0)(t.Item3))
+                               f.Close()
+                           Next
+                           Finally
+                               CloseMain(main)
+                           End Try
+                       End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J19_StatisticsAreReadShownAndKept()
+        Using New RegisterStandIn()
+            OnUiThread(Sub()
+                           Dim main = StartWithDevice()
+                       Try
+                           Connect()
+                           main.NAVBAR.OnLinkClicked(Link(main, "STATS"))
+                           Application.DoEvents()
+                           Dim f = main.MdiChildren.OfType(Of frmStatistics).First()
+                           f.btnRead.PerformClick()
+                           f.btnRead.PerformClick()
+                           Dim kept = Rows("STATS", " ORDER BY AA")
+                           Assert.Equal(3, kept.Rows.Count)
+                           Assert.Equal("COFFEE", kept.Rows(0)("DESCRIPTION"))
+                           Assert.Equal("127.0.0.1", kept.Rows(0)("MACHINE"))
+                           Assert.Equal(3, Cells(f).Rows.Count)
+                           Finally
+                               CloseMain(main)
+                           End Try
+                       End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J14_J15_OpenTableExportsToEachFormatAndPrints()
+        OnUiThread(Sub()
+                       Dim main = StartWithDevice()
+                       Try
+                       Answer()
+                       main.btnXls.PerformClick()
+                       Assert.Contains("Δεν βρέθηκε πληροφορία προς εξαγωγή.", Shown(0))
+                       Answer()
+                       main.btnPrint.PerformClick()
+                       Assert.Contains("Δεν βρέθηκε πληροφορία προς εκτύπωση.", Shown(0))
+
+                       ExecuteSql("INSERT INTO PLU (PROFILE_ID, Code, Barcode, [Description], Price, Dept, Stock, VatClass, Active, FreePrice, Weighed) VALUES (1, 1, '520', 'COFFEE', 1.5, 2, 10, '2', 1, 0, 0)")
+                       ChooseProfile(1)
+                       Dim f = OpenTable(main, "PLU")
+                       For Each b In {main.btnXls, main.btnXlsX, main.btnPdf, main.btnTxt, main.btnCsv, main.btnRtf, main.btnHtml}
+                           Answer(DialogResult.OK, DialogResult.No)
+                           b.PerformClick()
+                           Dim file = IO.Directory.GetFiles(Environment.CurrentDirectory, "DEFAULT_" & f.Text & "_*").Single()
+                           Dim bytes = IO.File.ReadAllBytes(file)
+                           Select Case b.Name
+                               Case "btnXls"
+                                   Assert.Equal(&HD0, bytes(0))
+                               Case "btnXlsX"
+                                   Assert.Equal("PK", Text.Encoding.ASCII.GetString(bytes, 0, 2))
+                               Case "btnPdf"
+                                   Assert.StartsWith("%PDF", Text.Encoding.ASCII.GetString(bytes))
+                                   Assert.Contains("COFFEE", Text.Encoding.ASCII.GetString(bytes))
+                               Case Else
+                                   Assert.Contains("COFFEE", Text.Encoding.UTF8.GetString(bytes))
+                                   Assert.Contains("Barcode", Text.Encoding.UTF8.GetString(bytes))
+                           End Select
+                           IO.File.Delete(file)
+                       Next
+                       Answer()
+                       main.btnPrint.PerformClick()
+                       Assert.Single(Shown)
+                       Finally
+                           CloseMain(main)
+                       End Try
+                   End Sub)
+    End Sub
+End Class
