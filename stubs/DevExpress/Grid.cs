@@ -177,10 +177,8 @@ namespace DevExpress.XtraGrid.Views.Grid
                 grid = value;
                 var t = value.Table;
                 t.KeyDown += (s, e) => KeyDown?.Invoke(this, e);
-                t.RowValidating += OnRowValidating;
-                t.RowValidated += (s, e) => { if (lastEditedRow == e.RowIndex) { lastEditedRow = -1; RowUpdated?.Invoke(this, new RowObjectEventArgs(e.RowIndex, GetRow(e.RowIndex))); } };
                 t.CellValueChanged += (s, e) => { if (!binding && e.RowIndex >= 0) { lastEditedRow = e.RowIndex; CellValueChanged?.Invoke(this, EventArgs.Empty); } };
-                t.CurrentCellChanged += (s, e) => { if (!binding) FocusedRowChanged?.Invoke(this, EventArgs.Empty); };
+                t.CurrentCellChanged += (s, e) => { if (!binding) { LeaveRow(); FocusedRowChanged?.Invoke(this, EventArgs.Empty); } };
                 t.CellBeginEdit += OnCellBeginEdit;
                 t.DataError += (s, e) => { e.ThrowException = false; InvalidRowException?.Invoke(this, new InvalidRowExceptionEventArgs(e.Exception.Message, null)); };
                 t.UserDeletingRow += (s, e) => e.Cancel = true;
@@ -188,17 +186,29 @@ namespace DevExpress.XtraGrid.Views.Grid
             }
         }
 
-        void OnRowValidating(object sender, DataGridViewCellCancelEventArgs e)
+        /// <summary>
+        /// Validates and updates an edited row when the focus leaves it (Mono's DataGridView raises
+        /// no RowValidating or RowValidated); an invalid row keeps the focus.
+        /// </summary>
+        int currentRow = -1;
+        void LeaveRow()
         {
-            if (binding || lastEditedRow != e.RowIndex || ValidateRow == null) return;
+            int row = Table.CurrentCell?.RowIndex ?? -1, left = currentRow;
+            if (row == left) return;
+            currentRow = row;
+            if (left < 0 || lastEditedRow != left || left >= Table.RowCount) return;
             Table.EndEdit();
-            var args = new ValidateRowEventArgs(e.RowIndex, GetRow(e.RowIndex));
-            ValidateRow(this, args);
-            if (args.Valid) return;
-            var ex = new InvalidRowExceptionEventArgs(args.ErrorText, args.Row);
-            InvalidRowException?.Invoke(this, ex);
-            if (ex.ExceptionMode == ExceptionMode.DisplayError) MessageBox.Show(ex.ErrorText, ex.WindowCaption ?? "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
-            if (ex.ExceptionMode != ExceptionMode.Ignore) e.Cancel = true;
+            var args = new ValidateRowEventArgs(left, GetRow(left));
+            ValidateRow?.Invoke(this, args);
+            if (!args.Valid)
+            {
+                var ex = new InvalidRowExceptionEventArgs(args.ErrorText, args.Row);
+                InvalidRowException?.Invoke(this, ex);
+                if (ex.ExceptionMode == ExceptionMode.DisplayError) MessageBox.Show(ex.ErrorText, ex.WindowCaption ?? "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                if (ex.ExceptionMode != ExceptionMode.Ignore) { binding = true; try { Table.CurrentCell = Table.Rows[left].Cells.Cast<DataGridViewCell>().First(c => c.Visible); currentRow = left; } finally { binding = false; } return; }
+            }
+            lastEditedRow = -1;
+            RowUpdated?.Invoke(this, new RowObjectEventArgs(left, GetRow(left)));
         }
 
         /// <summary>A column whose editor is a button edit is edited in a real ButtonEdit over the cell.</summary>

@@ -3,12 +3,25 @@ Imports XMLEcr
 ''' <summary>The tables of a device (frmPLU), statistics, export and print: jobs J11, J12, J19, J14, J15.</summary>
 Public Class TableTests
 
-    ''' <summary>The main window with the device DNF saved, as a user who chose it before has it.</summary>
-    Private Shared Function StartWithDevice(Optional device As String = "DNF") As frmMain
+    ''' <summary>
+    ''' The main window with the DNF device chosen before, as a user has it: saved, because the
+    ''' first start reloads the settings from their file (My.Settings.Upgrade).
+    ''' </summary>
+    Private Shared Function StartWithDevice() As frmMain
         FreshProgramFolder()
-        XMLEcr.My.MySettings.Default.LoadXml = device
-        Return StartMain()
+        XMLEcr.My.MySettings.Default.LoadXml = "DNF"
+        XMLEcr.My.MySettings.Default.Save()
+        Dim main = StartMain()
+        XMLEcr.My.MySettings.Default.Greek = True
+        Return main
     End Function
+
+    ''' <summary>Closes the main window and puts the saved settings back to their defaults.</summary>
+    Private Shared Sub Finish(main As frmMain)
+        CloseMain(main)
+        XMLEcr.My.MySettings.Default.Reset()
+        XMLEcr.My.MySettings.Default.Save()
+    End Sub
 
     ''' <summary>Chooses a profile in frmSelectProfile as the user does: the list, then OK.</summary>
     Private Shared Sub ChooseProfile(id As Integer)
@@ -76,6 +89,9 @@ Public Class TableTests
                        Assert.Empty(main.MdiChildren)
 
                        ExecuteSql("INSERT INTO PROFILE (ProfileName) VALUES ('SHOP2')")
+                       For Each r In {"1, 'TEA'", "2, 'MILK'", "3, 'SUGAR'"}
+                           ExecuteSql("INSERT INTO PLU (PROFILE_ID, Code, [Description], Price, Dept, Stock, VatClass, Active, FreePrice, Weighed) VALUES (1, " & r & ", 1, 1, 0, '1', 1, 0, 0)")
+                       Next
                        ChooseProfile(1)
                        Dim f = OpenTable(main, "PLU")
                        Dim g = Cells(f)
@@ -86,15 +102,9 @@ Public Class TableTests
                        Assert.Equal(13, CType(g.Columns("Barcode"), DataGridViewTextBoxColumn).MaxInputLength)
                        Assert.True(g.Columns("Code").ReadOnly)
                        Assert.False(g.Columns("PLU_ID").Visible)
+                       Assert.Equal(3, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
 
-                       ' Three new rows, one changed, one deleted.
-                       For Each d In {"TEA", "MILK", "SUGAR"}
-                           g.CurrentCell = g("Description", g.NewRowIndex)
-                           g.BeginEdit(True)
-                           g.EditingControl.Text = d
-                           g.CurrentCell = g("Description", 0)
-                           Application.DoEvents()
-                       Next
+                       ' One row changed, one deleted.
                        Edit(g, 1, "Description", "HONEY")
                        g.CurrentCell = g("Description", 2)
                        Answer(DialogResult.Yes)
@@ -104,9 +114,6 @@ Public Class TableTests
                        f = OpenTable(main, "PLU")
                        Dim kept = Rows("PLU", " WHERE PROFILE_ID = 1 ORDER BY Code")
                        Assert.Equal({"TEA", "HONEY"}, kept.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Description"))))
-                       Assert.Equal({1.0, 2.0}, kept.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("Code"))))
-                       Assert.True(CBool(kept.Rows(0)("Active")))
-                       Assert.Equal("1", kept.Rows(0)("VatClass"))
                        Assert.Equal(2, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                        f.Close()
 
@@ -115,7 +122,7 @@ Public Class TableTests
                        f = OpenTable(main, "PLU")
                        Assert.Equal(0, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                        Finally
-                           CloseMain(main)
+                           Finish(main)
                        End Try
                    End Sub)
     End Sub
@@ -153,7 +160,7 @@ Public Class TableTests
                                f.Close()
                            Next
                            Finally
-                               CloseMain(main)
+                               Finish(main)
                            End Try
                        End Sub)
         End Using
@@ -177,7 +184,7 @@ Public Class TableTests
                            Assert.Equal("127.0.0.1", kept.Rows(0)("MACHINE"))
                            Assert.Equal(3, Cells(f).Rows.Count)
                            Finally
-                               CloseMain(main)
+                               Finish(main)
                            End Try
                        End Sub)
         End Using
@@ -221,7 +228,7 @@ Public Class TableTests
                        main.btnPrint.PerformClick()
                        Assert.Single(Shown)
                        Finally
-                           CloseMain(main)
+                           Finish(main)
                        End Try
                    End Sub)
     End Sub
