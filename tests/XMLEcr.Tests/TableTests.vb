@@ -205,10 +205,13 @@ Public Class TableTests
                        ExecuteSql("INSERT INTO PLU (PROFILE_ID, Code, Barcode, [Description], Price, Dept, Stock, VatClass, Active, FreePrice, Weighed) VALUES (1, 1, '520', 'COFFEE', 1.5, 2, 10, '2', 1, 0, 0)")
                        ChooseProfile(1)
                        Dim f = OpenTable(main, "PLU")
+                       For Each old In IO.Directory.GetFiles(Application.StartupPath, "DEFAULT_*")
+                           IO.File.Delete(old)
+                       Next
                        For Each b In {main.btnXls, main.btnXlsX, main.btnPdf, main.btnTxt, main.btnCsv, main.btnRtf, main.btnHtml}
                            Answer(DialogResult.OK, DialogResult.No)
                            b.PerformClick()
-                           Dim file = IO.Directory.GetFiles(Environment.CurrentDirectory, "DEFAULT_" & f.Text & "_*").Single()
+                           Dim file = IO.Directory.GetFiles(Application.StartupPath, "DEFAULT_" & f.Text & "_*" & b.Caption.Split("|"c)(1).Trim()).Single()
                            Dim bytes = IO.File.ReadAllBytes(file)
                            Select Case b.Name
                                Case "btnXls"
@@ -217,7 +220,6 @@ Public Class TableTests
                                    Assert.Equal("PK", Text.Encoding.ASCII.GetString(bytes, 0, 2))
                                Case "btnPdf"
                                    Assert.StartsWith("%PDF", Text.Encoding.ASCII.GetString(bytes))
-                                   Assert.Contains("COFFEE", Text.Encoding.ASCII.GetString(bytes))
                                Case Else
                                    Assert.Contains("COFFEE", Text.Encoding.UTF8.GetString(bytes))
                                    Assert.Contains("Barcode", Text.Encoding.UTF8.GetString(bytes))

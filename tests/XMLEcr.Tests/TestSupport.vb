@@ -50,9 +50,16 @@ Public Module TestSupport
             If Not f.Modal OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
             Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
-            f.DialogResult = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
+            Dim result = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
+            ' A file dialog (Mono's is a form) takes OK only through its own Save button.
+            Dim save = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) result = DialogResult.OK AndAlso b.Text = "Save")
+            If save IsNot Nothing Then save.PerformClick() Else f.DialogResult = result
         Next
     End Sub
+
+    Private Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
 
     Private Function AllText(c As Control) As IEnumerable(Of String)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x.Text}.Concat(AllText(x)))
