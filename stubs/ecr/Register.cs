@@ -152,6 +152,7 @@ namespace EcrStandIn
                     {
                         var type = ((string)f.Attribute("type") ?? "string").ToLowerInvariant();
                         if (type == "get") continue;
+                        if (f.Attribute("exclude") != null) continue; // kept by the program only, never sent
                         var fd = new FieldDef { Type = type, Name = f.Name.LocalName };
                         var len = (string)f.Attribute("length") ?? "0";
                         if (len.Contains("-")) len = len.Substring(len.IndexOf('-') + 1);
@@ -161,6 +162,8 @@ namespace EcrStandIn
                         {
                             fd.Name = (string)f.Attribute("name") ?? fd.Name;
                             fd.EnumValues = f.Elements().Where(e => e.Name.LocalName.ToLower() != "null").Select(e => e.Value.Trim()).ToList();
+                            // machineAligned: the register numbers the choices from 0
+                            if ((string)f.Attribute("machineAligned") == "t") fd.EnumValues = fd.EnumValues.Select((v, i) => i.ToString(CultureInfo.InvariantCulture)).ToList();
                             if (fd.Default == null) fd.Default = fd.EnumValues.FirstOrDefault() ?? "0";
                         }
                         else if (type == "flags")
