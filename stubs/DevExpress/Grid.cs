@@ -429,21 +429,29 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         public override void ExportToPdf(string path) => PdfWriter.Write(path, Pages(60));
 
+        /// <summary>
+        /// The pages drawn as pictures and shown one under another (Mono's print preview refuses to run
+        /// without a printer); each picture's Text is its page's text.
+        /// </summary>
         public void ShowPrintPreview()
         {
-            var pages = Pages(55);
-            int index = 0;
-            using (var doc = new PrintDocument())
+            using (var dlg = new Form { Text = "Preview", Width = 900, Height = 700, StartPosition = FormStartPosition.CenterScreen })
             using (var font = new Font(FontFamily.GenericMonospace, 8))
             {
-                doc.BeginPrint += (s, e) => index = 0;
-                doc.PrintPage += (s, e) =>
+                var panel = new FlowLayoutPanel { Dock = DockStyle.Fill, AutoScroll = true, FlowDirection = FlowDirection.TopDown, WrapContents = false, BackColor = Color.Gray };
+                foreach (var page in Pages(55))
                 {
-                    float y = e.MarginBounds.Top;
-                    foreach (var line in pages[index]) { e.Graphics.DrawString(line, font, Brushes.Black, e.MarginBounds.Left, y); y += font.GetHeight(e.Graphics); }
-                    e.HasMorePages = ++index < pages.Count;
-                };
-                using (var dlg = new PrintPreviewDialog { Document = doc, Width = 900, Height = 700 }) dlg.ShowDialog();
+                    var bmp = new Bitmap(850, 1100);
+                    using (var g = Graphics.FromImage(bmp))
+                    {
+                        g.Clear(Color.White);
+                        float y = 50;
+                        foreach (var line in page) { g.DrawString(line, font, Brushes.Black, 50, y); y += font.GetHeight(g); }
+                    }
+                    panel.Controls.Add(new PictureBox { Image = bmp, Text = string.Join("\n", page), Size = bmp.Size, Margin = new Padding(10) });
+                }
+                dlg.Controls.Add(panel);
+                dlg.ShowDialog();
             }
         }
     }

@@ -228,7 +228,7 @@ Public Class TableTests
                        Next
                        Answer()
                        main.btnPrint.PerformClick()
-                       Assert.Single(Shown)
+                       Assert.Contains("COFFEE", Shown.Single())
                        Finally
                            Finish(main)
                        End Try
