@@ -355,7 +355,6 @@ Partial Class frmMain
         Me.btnUploadSFiles.Caption = "Διαβίβαση αρχείων ημέρας στη Γ.Γ.Π.Σ."
         Me.btnUploadSFiles.Id = 41
         Me.btnUploadSFiles.Name = "btnUploadSFiles"
-        Me.btnUploadSFiles.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
         '
         'btnSendCommand
         '

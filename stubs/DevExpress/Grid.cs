@@ -177,10 +177,8 @@ namespace DevExpress.XtraGrid.Views.Grid
                 grid = value;
                 var t = value.Table;
                 t.KeyDown += (s, e) => KeyDown?.Invoke(this, e);
-                t.RowValidating += OnRowValidating;
-                t.RowValidated += (s, e) => { if (lastEditedRow == e.RowIndex) { lastEditedRow = -1; RowUpdated?.Invoke(this, new RowObjectEventArgs(e.RowIndex, GetRow(e.RowIndex))); } };
                 t.CellValueChanged += (s, e) => { if (!binding && e.RowIndex >= 0) { lastEditedRow = e.RowIndex; CellValueChanged?.Invoke(this, EventArgs.Empty); } };
-                t.CurrentCellChanged += (s, e) => { if (!binding) FocusedRowChanged?.Invoke(this, EventArgs.Empty); };
+                t.CurrentCellChanged += (s, e) => { if (!binding) { LeaveRow(); FocusedRowChanged?.Invoke(this, EventArgs.Empty); } };
                 t.CellBeginEdit += OnCellBeginEdit;
                 t.DataError += (s, e) => { e.ThrowException = false; InvalidRowException?.Invoke(this, new InvalidRowExceptionEventArgs(e.Exception.Message, null)); };
                 t.UserDeletingRow += (s, e) => e.Cancel = true;
@@ -188,17 +186,29 @@ namespace DevExpress.XtraGrid.Views.Grid
             }
         }
 
-        void OnRowValidating(object sender, DataGridViewCellCancelEventArgs e)
+        /// <summary>
+        /// Validates and updates an edited row when the focus leaves it (Mono's DataGridView raises
+        /// no RowValidating or RowValidated); an invalid row keeps the focus.
+        /// </summary>
+        int currentRow = -1;
+        void LeaveRow()
         {
-            if (binding || lastEditedRow != e.RowIndex || ValidateRow == null) return;
+            int row = Table.CurrentCell?.RowIndex ?? -1, left = currentRow;
+            if (row == left) return;
+            currentRow = row;
+            if (left < 0 || lastEditedRow != left || left >= Table.RowCount) return;
             Table.EndEdit();
-            var args = new ValidateRowEventArgs(e.RowIndex, GetRow(e.RowIndex));
-            ValidateRow(this, args);
-            if (args.Valid) return;
-            var ex = new InvalidRowExceptionEventArgs(args.ErrorText, args.Row);
-            InvalidRowException?.Invoke(this, ex);
-            if (ex.ExceptionMode == ExceptionMode.DisplayError) MessageBox.Show(ex.ErrorText, ex.WindowCaption ?? "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
-            if (ex.ExceptionMode != ExceptionMode.Ignore) e.Cancel = true;
+            var args = new ValidateRowEventArgs(left, GetRow(left));
+            ValidateRow?.Invoke(this, args);
+            if (!args.Valid)
+            {
+                var ex = new InvalidRowExceptionEventArgs(args.ErrorText, args.Row);
+                InvalidRowException?.Invoke(this, ex);
+                if (ex.ExceptionMode == ExceptionMode.DisplayError) MessageBox.Show(ex.ErrorText, ex.WindowCaption ?? "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                if (ex.ExceptionMode != ExceptionMode.Ignore) { binding = true; try { Table.CurrentCell = Table.Rows[left].Cells.Cast<DataGridViewCell>().First(c => c.Visible); currentRow = left; } finally { binding = false; } return; }
+            }
+            lastEditedRow = -1;
+            RowUpdated?.Invoke(this, new RowObjectEventArgs(left, GetRow(left)));
         }
 
         /// <summary>A column whose editor is a button edit is edited in a real ButtonEdit over the cell.</summary>
@@ -240,8 +250,9 @@ namespace DevExpress.XtraGrid.Views.Grid
                     DataGridViewColumn v;
                     var dc = data?.Columns[c.FieldName ?? ""];
                     if (c.ColumnEdit is RepositoryItemCheckEdit || dc?.DataType == typeof(bool)) v = new DataGridViewCheckBoxColumn();
+                    else if (c.ColumnEdit is RepositoryItemLookUpEdit lk) v = new DataGridViewComboBoxColumn { FlatStyle = FlatStyle.Flat, DataSource = lk.DataSource, DisplayMember = lk.DisplayMember, ValueMember = lk.ValueMember };
                     else if (c.ColumnEdit is RepositoryItemComboBox cb) { var x = new DataGridViewComboBoxColumn { FlatStyle = FlatStyle.Flat }; foreach (var i in cb.Items) x.Items.Add(i); v = x; }
-                    else v = new DataGridViewTextBoxColumn { MaxInputLength = c.MaxLength > 0 ? c.MaxLength : 32767 };
+                    else v = new DataGridViewTextBoxColumn { MaxInputLength = (c.ColumnEdit as RepositoryItemTextEdit)?.MaxLength > 0 ? ((RepositoryItemTextEdit)c.ColumnEdit).MaxLength : c.MaxLength > 0 ? c.MaxLength : 32767 };
                     v.DataPropertyName = c.FieldName;
                     v.Name = c.FieldName ?? c.Name;
                     v.HeaderText = c.Caption ?? c.FieldName;
@@ -418,21 +429,29 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         public override void ExportToPdf(string path) => PdfWriter.Write(path, Pages(60));
 
+        /// <summary>
+        /// The pages drawn as pictures and shown one under another (Mono's print preview refuses to run
+        /// without a printer); each picture's Text is its page's text.
+        /// </summary>
         public void ShowPrintPreview()
         {
-            var pages = Pages(55);
-            int index = 0;
-            using (var doc = new PrintDocument())
+            using (var dlg = new Form { Text = "Preview", Width = 900, Height = 700, StartPosition = FormStartPosition.CenterScreen })
             using (var font = new Font(FontFamily.GenericMonospace, 8))
             {
-                doc.BeginPrint += (s, e) => index = 0;
-                doc.PrintPage += (s, e) =>
+                var panel = new FlowLayoutPanel { Dock = DockStyle.Fill, AutoScroll = true, FlowDirection = FlowDirection.TopDown, WrapContents = false, BackColor = Color.Gray };
+                foreach (var page in Pages(55))
                 {
-                    float y = e.MarginBounds.Top;
-                    foreach (var line in pages[index]) { e.Graphics.DrawString(line, font, Brushes.Black, e.MarginBounds.Left, y); y += font.GetHeight(e.Graphics); }
-                    e.HasMorePages = ++index < pages.Count;
-                };
-                using (var dlg = new PrintPreviewDialog { Document = doc, Width = 900, Height = 700 }) dlg.ShowDialog();
+                    var bmp = new Bitmap(850, 1100);
+                    using (var g = Graphics.FromImage(bmp))
+                    {
+                        g.Clear(Color.White);
+                        float y = 50;
+                        foreach (var line in page) { g.DrawString(line, font, Brushes.Black, 50, y); y += font.GetHeight(g); }
+                    }
+                    panel.Controls.Add(new PictureBox { Image = bmp, Text = string.Join("\n", page), Size = bmp.Size, Margin = new Padding(10) });
+                }
+                dlg.Controls.Add(panel);
+                dlg.ShowDialog();
             }
         }
     }

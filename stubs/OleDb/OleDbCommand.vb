@@ -19,6 +19,11 @@ Namespace Global.System.Data.OleDb
             Me.Connection = connection
         End Sub
 
+        Public Sub New(cmdText As String, connection As OleDbConnection, transaction As OleDbTransaction)
+            Me.New(cmdText, connection)
+            Me.Transaction = transaction
+        End Sub
+
         Public Property CommandText As String = ""
         Public Property CommandType As CommandType = CommandType.Text
         Public Property Connection As OleDbConnection
@@ -29,6 +34,16 @@ Namespace Global.System.Data.OleDb
             Using command As SqliteCommand = CreateInner("ExecuteNonQuery")
                 Try
                     Return command.ExecuteNonQuery()
+                Catch ex As SqliteException
+                    Throw New OleDbException(ex)
+                End Try
+            End Using
+        End Function
+
+        Public Function ExecuteScalar() As Object
+            Using command As SqliteCommand = CreateInner("ExecuteScalar")
+                Try
+                    Return command.ExecuteScalar()
                 Catch ex As SqliteException
                     Throw New OleDbException(ex)
                 End Try

@@ -60,23 +60,28 @@ Public Module TestSupport
             If Drive IsNot Nothing AndAlso Drive(f) Then Continue For
             Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
             ' Mono's file dialogs take OK only from their Open/Save button; a name to choose is typed in first.
-            Dim isFileDialog = f.GetType().Name = "DialogForm" AndAlso f.AcceptButton IsNot Nothing
+            Dim accept = If(TryCast(f.AcceptButton, Button), AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open"))
+            Dim isFileDialog = f.GetType().Name = "DialogForm" AndAlso accept IsNot Nothing
             If isFileDialog AndAlso FileToChoose IsNot Nothing Then
                 For Each c In f.Controls.OfType(Of ComboBox).Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
                     c.Text = FileToChoose
                 Next
                 FileToChoose = Nothing
-                f.AcceptButton.PerformClick()
+                accept.PerformClick()
                 Continue For
             End If
             Dim result = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
             If isFileDialog AndAlso result = DialogResult.OK Then
-                f.AcceptButton.PerformClick()
+                accept.PerformClick()
             Else
                 f.DialogResult = result
             End If
         Next
     End Sub
+
+    Private Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
 
     Private Function AllText(c As Control) As IEnumerable(Of String)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x.Text}.Concat(AllText(x)))
