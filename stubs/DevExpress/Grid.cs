@@ -429,16 +429,11 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         public override void ExportToPdf(string path) => PdfWriter.Write(path, Pages(60));
 
-        /// <summary>
-        /// The pages drawn as pictures and shown one under another (Mono's print preview refuses to run
-        /// without a printer); each picture's Text is its page's text.
-        /// </summary>
+        /// <summary>The rows drawn as pages and shown in the page preview.</summary>
         public void ShowPrintPreview()
         {
-            using (var dlg = new Form { Text = "Preview", Width = 900, Height = 700, StartPosition = FormStartPosition.CenterScreen })
+            var pages = new List<KeyValuePair<Bitmap, string>>();
             using (var font = new Font(FontFamily.GenericMonospace, 8))
-            {
-                var panel = new FlowLayoutPanel { Dock = DockStyle.Fill, AutoScroll = true, FlowDirection = FlowDirection.TopDown, WrapContents = false, BackColor = Color.Gray };
                 foreach (var page in Pages(55))
                 {
                     var bmp = new Bitmap(850, 1100);
@@ -448,11 +443,9 @@ namespace DevExpress.XtraGrid.Views.Grid
                         float y = 50;
                         foreach (var line in page) { g.DrawString(line, font, Brushes.Black, 50, y); y += font.GetHeight(g); }
                     }
-                    panel.Controls.Add(new PictureBox { Image = bmp, Text = string.Join("\n", page), Size = bmp.Size, Margin = new Padding(10) });
+                    pages.Add(new KeyValuePair<Bitmap, string>(bmp, string.Join("\n", page)));
                 }
-                dlg.Controls.Add(panel);
-                dlg.ShowDialog();
-            }
+            PagePreview.Show(pages);
         }
     }
 }

@@ -34,6 +34,26 @@ namespace DevExpress.XtraPrinting
         public int Bottom { get; set; }
     }
 
+    /// <summary>
+    /// Shows pages drawn as pictures one under another (Mono's print preview refuses to run without a
+    /// printer); each picture's Text is its page's text.
+    /// </summary>
+    internal static class PagePreview
+    {
+        public static void Show(IEnumerable<KeyValuePair<Bitmap, string>> pages)
+        {
+            using (var dlg = new Form { Text = "Preview", Width = 900, Height = 700, StartPosition = FormStartPosition.CenterScreen })
+            {
+                var panel = new FlowLayoutPanel { Dock = DockStyle.Fill, AutoScroll = true, FlowDirection = FlowDirection.TopDown, WrapContents = false, BackColor = Color.Gray };
+                foreach (var p in pages)
+                    panel.Controls.Add(new PictureBox { Image = p.Key, Text = p.Value, Size = p.Key.Size, Margin = new Padding(10) });
+                dlg.Controls.Add(panel);
+                dlg.ShowDialog();
+                foreach (Control c in panel.Controls) ((PictureBox)c).Image.Dispose();
+            }
+        }
+    }
+
     /// <summary>Writes pages of text lines as a PDF whose pages are JPEG pictures of the text.</summary>
     internal static class PdfWriter
     {
@@ -303,18 +323,7 @@ namespace DevExpress.XtraReports.UI
         public ReportPrintTool(XtraReport report, bool createDocument) { Report = report; if (createDocument) report.CreateDocument(); }
         public XtraReport Report { get; }
         /// <summary>The pages one under another; each picture's Text is its page's text, as a screen reader gets it.</summary>
-        public void ShowPreviewDialog()
-        {
-            using (var dlg = new Form { Text = "Preview", Width = 900, Height = 700, StartPosition = FormStartPosition.CenterScreen })
-            {
-                var panel = new FlowLayoutPanel { Dock = DockStyle.Fill, AutoScroll = true, FlowDirection = FlowDirection.TopDown, WrapContents = false, BackColor = Color.Gray };
-                foreach (var p in Report.Pages())
-                    panel.Controls.Add(new PictureBox { Image = p.Key, Text = p.Value, Size = p.Key.Size, Margin = new Padding(10) });
-                dlg.Controls.Add(panel);
-                dlg.ShowDialog();
-                foreach (Control c in panel.Controls) ((PictureBox)c).Image.Dispose();
-            }
-        }
+        public void ShowPreviewDialog() => DevExpress.XtraPrinting.PagePreview.Show(Report.Pages());
         public void Dispose() { }
     }
 }
