@@ -178,7 +178,7 @@ Public Class RegisterTests
         COMPORT = "" : BAUD_RATE = "" : IP_ADDRESS = ""
     End Sub
 
-    <Fact(Skip:="hangs under the test host since the tables merge; cause not found yet")>
+    <Fact>
     Public Sub J21_SendCommandAnswersCompletedOrTheErrorText()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30")
