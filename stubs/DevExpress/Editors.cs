@@ -195,7 +195,15 @@ namespace DevExpress.XtraEditors
         {
             foreach (Control c in Controls) if (c is Button) c.Visible = false;
             Combo.SelectedIndexChanged += (s, e) => { SelectedIndexChanged?.Invoke(this, e); SelectedValueChanged?.Invoke(this, e); };
-            Properties.Items.Changed = () => { Combo.Items.Clear(); foreach (var i in Properties.Items) Combo.Items.Add(i); if (pending != null && Combo.Items.Contains(pending)) { Combo.SelectedItem = pending; pending = null; } };
+            Properties.Items.Changed = () =>
+            {
+                // As in DevExpress, the edit value outlives a change of the items; an item showing it is chosen.
+                if (pending == null && Combo.SelectedIndex >= 0) pending = Combo.SelectedItem;
+                Combo.Items.Clear(); foreach (var i in Properties.Items) Combo.Items.Add(i);
+                int k = pending == null ? -1 : Combo.Items.IndexOf(pending);
+                if (k < 0 && pending != null) k = Combo.FindStringExact(Convert.ToString(pending));
+                if (k >= 0) { Combo.SelectedIndex = k; pending = null; }
+            };
         }
         protected ComboBox Combo => (ComboBox)Inner;
         protected override Control CreateInner() => new ComboBox();

@@ -6,7 +6,7 @@ Public Class RegisterTests
     Const CloudPort As String = "9181"
 
     ''' <summary>The main window with the device chosen (none for ""), as a user has it after choosing it.</summary>
-    Private Function StartWithDevice(Optional device As String = "DNF") As frmMain
+    Friend Shared Function StartWithDevice(Optional device As String = "DNF") As frmMain
         FreshProgramFolder()
         XMLEcr.My.MySettings.Default.LoadXml = device
         ' Saved, as frmSelectDevice saves it, by a program that has run before (no settings upgrade).
@@ -16,7 +16,7 @@ Public Class RegisterTests
     End Function
 
     ''' <summary>The connection dialog filled in and its Connect clicked; the texts of the boxes it showed.</summary>
-    Private Function Connect(via As frmMain.ConnectVia, Optional ip As String = "127.0.0.1", Optional port As String = "") As String
+    Friend Shared Function Connect(via As frmMain.ConnectVia, Optional ip As String = "127.0.0.1", Optional port As String = "") As String
         Dim f As New frmConnection
         f.Show()
         f.rdVia.SelectedIndex = CInt(via)
