@@ -329,7 +329,7 @@ Partial Class frmMain
         '
         Me.btnDevice.Caption = "Συσκευή"
         Me.btnDevice.Id = 10
-        Me.btnDevice.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.btnCheckComPort), New DevExpress.XtraBars.LinkPersistInfo(Me.btnActivateWebPages), New DevExpress.XtraBars.LinkPersistInfo(Me.btnSyncGGPS), New DevExpress.XtraBars.LinkPersistInfo(Me.btnUploadSFiles), New DevExpress.XtraBars.LinkPersistInfo(Me.btnSendCommand), New DevExpress.XtraBars.LinkPersistInfo(Me.btnProgramKeyboard), New DevExpress.XtraBars.LinkPersistInfo(Me.BtnEftPos), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem2)})
+        Me.btnDevice.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.btnCheckComPort), New DevExpress.XtraBars.LinkPersistInfo(Me.btnActivateWebPages), New DevExpress.XtraBars.LinkPersistInfo(Me.btnSyncGGPS), New DevExpress.XtraBars.LinkPersistInfo(Me.btnSyncClock), New DevExpress.XtraBars.LinkPersistInfo(Me.btnUploadSFiles), New DevExpress.XtraBars.LinkPersistInfo(Me.btnSendCommand), New DevExpress.XtraBars.LinkPersistInfo(Me.btnProgramKeyboard), New DevExpress.XtraBars.LinkPersistInfo(Me.BtnEftPos), New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem2)})
         Me.btnDevice.Name = "btnDevice"
         '
         'btnCheckComPort

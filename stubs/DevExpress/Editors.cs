@@ -282,6 +282,8 @@ namespace DevExpress.XtraEditors
         public int Position { get => Value; set => Value = Math.Max(Minimum, Math.Min(Maximum, value)); }
         public object EditValue { get => Value; set => Position = Convert.ToInt32(value); }
         public new void Increment(int value) => Position = Value + value;
+        // As in DevExpress, the text is the position.
+        public override string Text { get => Value.ToString(); set { if (int.TryParse(value, out int v)) Position = v; } }
     }
 
     public class TrackBarControl : TrackBar, IEditValue
@@ -319,8 +321,9 @@ namespace DevExpress.XtraEditors
                 selected = value;
                 pending = value < 0 ? null : Properties.Items[value].Value;
                 for (int i = 0; i < buttons.Count; i++) buttons[i].Checked = i == value;
-                SelectedIndexChanged?.Invoke(this, EventArgs.Empty);
+                // As in DevExpress, the edit value's change is told first.
                 EditValueChanged?.Invoke(this, EventArgs.Empty);
+                SelectedIndexChanged?.Invoke(this, EventArgs.Empty);
             }
         }
         object pending;

@@ -9,16 +9,30 @@ Public Class IconTests
         Return String.Concat(Enumerable.Range(0, bits.Length \ 4).Select(Function(i) Convert.ToInt32(bits.Substring(i * 4, 4), 2).ToString("X")))
     End Function
 
+    Private Shared Function Colours(img As Bitmap) As Integer
+        Return Enumerable.Range(0, img.Width * img.Height).Select(Function(i) img.GetPixel(i Mod img.Width, i \ img.Width).ToArgb()).Distinct().Count()
+    End Function
+
     Private Shared Function Held(query As String) As String()
         Dim status As Byte
         Return frmMain.ethTCP.GetEthernetResponse(query, status).Split("/"c)
     End Function
 
-    Private Shared Sub Send(f As frmImages)
-        f.btnDownload.PerformClick()
-        Do While f.BackgroundWorker1.IsBusy OrElse f.btnDownload.Text = "Ακύρωση"
+    ''' <summary>Pumps the UI thread until the condition holds; False after 30 seconds.</summary>
+    Private Shared Function WaitFor(condition As Func(Of Boolean)) As Boolean
+        Dim until = Date.Now.AddSeconds(30)
+        Do Until condition()
+            If Date.Now > until Then Return False
             Application.DoEvents()
         Loop
+        Return True
+    End Function
+
+    ''' <summary>Presses the send button and waits until the send has ended and the button says send again.</summary>
+    Private Shared Sub Send(f As frmImages, Optional caption As String = Nothing)
+        caption = If(caption, f.btnDownload.Text)
+        f.btnDownload.PerformClick()
+        Assert.True(WaitFor(Function() Not f.BackgroundWorker1.IsBusy AndAlso f.btnDownload.Text = caption), "the send did not end: " & String.Join("|", Shown))
     End Sub
 
     <Fact>
@@ -48,7 +62,7 @@ Public Class IconTests
                                f.rdDimensions.SelectedIndex = 0
                                Dim preview = CType(f.picPreview1.Image, Bitmap)
                                Assert.Equal(New Size(128, 64), preview.Size)
-                               Assert.Equal(2, Enumerable.Range(0, 128 * 64).Select(Function(i) preview.GetPixel(i Mod 128, i \ 128).ToArgb()).Distinct().Count())
+                               Assert.Equal(2, Colours(preview))
                                ' The algorithms spread the grey differently; a higher intensity makes it darker.
                                Dim rows = Function() String.Concat(Enumerable.Range(0, 64).Select(Function(y) HexRow(CType(f.picPreview1.Image, Bitmap), y)))
                                Dim floyd = rows()
@@ -67,12 +81,13 @@ Public Class IconTests
                                ' Cancel: the button's second press while sending.
                                f.cmbImagePosition.SelectedIndex = 1
                                f.rdDimensions.SelectedIndex = 1
+                               ' Dithered again at the new size, after a send too.
+                               Assert.Equal(2, Colours(CType(f.picPreview1.Image, Bitmap)))
                                Answer()
+                               Dim caption = f.btnDownload.Text
                                f.btnDownload.PerformClick()
-                               Do Until f.btnDownload.Text = "Ακύρωση"
-                                   Application.DoEvents()
-                               Loop
-                               Send(f)
+                               Assert.True(WaitFor(Function() f.btnDownload.Text <> caption), "the send did not start")
+                               Send(f, caption)
                                Assert.True(CInt(f.Progress.Text) < 96)
                                Assert.True(CInt(Held("n/2/")(5)) < 96)
                            Finally

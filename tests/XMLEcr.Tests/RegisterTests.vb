@@ -200,6 +200,7 @@ Public Class RegisterTests
                                Assert.Contains("{1} Unknown command", Shown.Single())
                                pad.Close()
                            Finally
+                               XMLEcr.My.MySettings.Default.Greek = True
                                CloseMain(main)
                            End Try
                        End Using
