@@ -10,46 +10,51 @@ Public Module TestSupport
     Public ReadOnly Shown As New List(Of String)
     Private ReadOnly Pending As New Queue(Of DialogResult)
 
-    ''' <summary>The bodies OnUiThread runs, in turn, on the one UI thread.</summary>
-    Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
-    Private UiThread As Thread
-
     ''' <summary>
-    ''' Runs the body on the one STA thread all tests share, as the program's own UI thread is. One
-    ''' thread, because Mono's WinForms posts every BackgroundWorker report and completion to the
-    ''' thread that first made a control, and a thread that has ended never runs them.
+    ''' Posts to the thread that made it. Mono's own WinForms context posts to the thread that first
+    ''' made a control, so a BackgroundWorker's reports and completion never came to a later test.
     ''' </summary>
+    Private Class ThisThreadContext
+        Inherits SynchronizationContext
+        Private ReadOnly marshal As New Control
+
+        Sub New()
+            marshal.CreateControl()
+        End Sub
+
+        Public Overrides Sub Post(d As SendOrPostCallback, state As Object)
+            marshal.BeginInvoke(d, state)
+        End Sub
+
+        Public Overrides Sub Send(d As SendOrPostCallback, state As Object)
+            marshal.Invoke(d, state)
+        End Sub
+
+        Public Overrides Function CreateCopy() As SynchronizationContext
+            Return Me
+        End Function
+    End Class
+
+    ''' <summary>Runs the body on an STA thread, as the program's own UI thread is.</summary>
     Public Sub OnUiThread(body As Action)
         Dim failure As Exception = Nothing
-        Dim done As New ManualResetEventSlim
-        SyncLock Work
-            If UiThread Is Nothing Then
-                UiThread = New Thread(Sub()
-                                          SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-                                          For Each w In Work.GetConsumingEnumerable()
-                                              w()
-                                          Next
-                                      End Sub) With {.IsBackground = True}
-                UiThread.SetApartmentState(ApartmentState.STA)
-                UiThread.Start()
-            End If
-        End SyncLock
-        Work.Add(Sub()
-                     Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
-                     Try
-                         AddHandler timer.Tick, AddressOf CloseModal
-                         timer.Start()
-                         Answer()
-                         Drive = Nothing
-                         body()
-                     Catch ex As Exception
-                         failure = ex
-                     Finally
-                         timer.Dispose()
-                         done.Set()
-                     End Try
-                 End Sub)
-        If Not done.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("UI thread did not finish")
+        Dim t As New Thread(Sub()
+                                Try
+                                    WindowsFormsSynchronizationContext.AutoInstall = False
+                                    SynchronizationContext.SetSynchronizationContext(New ThisThreadContext())
+                                    Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+                                    AddHandler timer.Tick, AddressOf CloseModal
+                                    timer.Start()
+                                    Answer()
+                                    Drive = Nothing
+                                    body()
+                                Catch ex As Exception
+                                    failure = ex
+                                End Try
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        If Not t.Join(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("UI thread did not finish")
         If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 
