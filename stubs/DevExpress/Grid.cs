@@ -28,7 +28,7 @@ namespace DevExpress.XtraGrid
         BaseView mainView;
         internal readonly DataGridView Table = new DataGridView
         {
-            Dock = DockStyle.Fill, AllowUserToAddRows = false, AutoGenerateColumns = false,
+            Dock = DockStyle.Fill, AllowUserToAddRows = false, AllowUserToDeleteRows = false, AutoGenerateColumns = false,
             SelectionMode = DataGridViewSelectionMode.FullRowSelect, MultiSelect = false, RowHeadersWidth = 24,
         };
         public GridControl() { Controls.Add(Table); }
@@ -178,37 +178,79 @@ namespace DevExpress.XtraGrid.Views.Grid
                 var t = value.Table;
                 t.KeyDown += (s, e) => KeyDown?.Invoke(this, e);
                 t.CellValueChanged += (s, e) => { if (!binding && e.RowIndex >= 0) { lastEditedRow = e.RowIndex; CellValueChanged?.Invoke(this, EventArgs.Empty); } };
-                t.CurrentCellChanged += (s, e) => { if (!binding) { LeaveRow(); FocusedRowChanged?.Invoke(this, EventArgs.Empty); } };
+                t.RowLeave += (s, e) => { if (!binding) LeaveRow(e.RowIndex); };
+                t.CurrentCellChanged += (s, e) => { if (!binding) { KeepFocusLater(); FocusedRowChanged?.Invoke(this, EventArgs.Empty); } };
                 t.CellBeginEdit += OnCellBeginEdit;
                 t.DataError += (s, e) => { e.ThrowException = false; InvalidRowException?.Invoke(this, new InvalidRowExceptionEventArgs(e.Exception.Message, null)); };
-                t.UserDeletingRow += (s, e) => e.Cancel = true;
                 Bind();
             }
         }
 
         /// <summary>
         /// Validates and updates an edited row when the focus leaves it (Mono's DataGridView raises
-        /// no RowValidating or RowValidated); an invalid row keeps the focus.
+        /// no RowValidating or RowValidated); an invalid row keeps the focus. The new-item row is
+        /// the view's own pending row (Mono's DataGridView adds rows of its own to a bound table),
+        /// added to the table once it is valid.
         /// </summary>
-        int currentRow = -1;
-        void LeaveRow()
+        int validating = -1;
+        DataRowView pending;
+        DataRow invalid; bool invalidNew, stale;
+        bool NewItemRow()
         {
-            int row = Table.CurrentCell?.RowIndex ?? -1, left = currentRow;
-            if (row == left) return;
-            currentRow = row;
-            if (left < 0 || lastEditedRow != left || left >= Table.RowCount) return;
-            Table.EndEdit();
+            if (pending != null || !(Table.DataSource is DataView view) || OptionsView.NewItemRowPosition == NewItemRowPosition.None || !OptionsBehavior.Editable) return false;
+            pending = view.AddNew();
+            return true;
+        }
+        void LeaveRow(int left)
+        {
+            if (lastEditedRow != left || left >= Table.RowCount) return;
+            lastEditedRow = -1;
             var args = new ValidateRowEventArgs(left, GetRow(left));
-            ValidateRow?.Invoke(this, args);
+            validating = left;
+            try { ValidateRow?.Invoke(this, args); } finally { validating = -1; }
             if (!args.Valid)
             {
                 var ex = new InvalidRowExceptionEventArgs(args.ErrorText, args.Row);
                 InvalidRowException?.Invoke(this, ex);
                 if (ex.ExceptionMode == ExceptionMode.DisplayError) MessageBox.Show(ex.ErrorText, ex.WindowCaption ?? "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
-                if (ex.ExceptionMode != ExceptionMode.Ignore) { binding = true; try { Table.CurrentCell = Table.Rows[left].Cells.Cast<DataGridViewCell>().First(c => c.Visible); currentRow = left; } finally { binding = false; } return; }
+                if (ex.ExceptionMode != ExceptionMode.Ignore) { invalid = GetDataRow(left); invalidNew = args.Row == pending; return; }
             }
-            lastEditedRow = -1;
-            RowUpdated?.Invoke(this, new RowObjectEventArgs(left, GetRow(left)));
+            if (args.Row == pending && pending != null) { pending.EndEdit(); pending = null; }
+            RowUpdated?.Invoke(this, new RowObjectEventArgs(left, args.Row));
+        }
+        /// <summary>
+        /// After the move: the invalid row, still new if it was new, gets the focus back; a new
+        /// pending row follows a row added or left untouched.
+        /// </summary>
+        void KeepFocusLater() { if (Table.IsHandleCreated) Table.BeginInvoke((Action)KeepFocus); }
+        void KeepFocus()
+        {
+            var row = invalid;
+            invalid = null;
+            binding = true;
+            try
+            {
+                var values = row?.ItemArray;
+                if (row != null && invalidNew && row.RowState != DataRowState.Detached) { Data.Rows.Remove(row); pending = null; }
+                // The grid's move ends the pending row's edit: one left untouched is no row.
+                // Its numbers go to the next one, so that the table's numbers keep step with the database's.
+                object[] numbers = null;
+                if (pending != null && !pending.IsNew) { numbers = pending.Row.ItemArray; if (pending.Row.RowState == DataRowState.Added) Data.Rows.Remove(pending.Row); pending = null; stale = true; }
+                int col = row == null ? Table.CurrentCell?.ColumnIndex ?? -1 : -1;
+                var focus = row ?? (GetRow(Table.CurrentCell?.RowIndex ?? -1) as DataRowView)?.Row;
+                if (NewItemRow() | stale)
+                {
+                    stale = false;
+                    if (row?.RowState == DataRowState.Detached) { for (int i = 0; i < values.Length; i++) if (!Data.Columns[i].ReadOnly) pending[i] = values[i]; focus = pending.Row; }
+                    else if (numbers != null) foreach (DataColumn c in Data.Columns) if (c.AutoIncrement && !c.ReadOnly) pending[c.Ordinal] = numbers[c.Ordinal];
+                    // Mono's grid shows a row added to the table and the new pending row twice.
+                    (Table.BindingContext?[Table.DataSource] as CurrencyManager)?.Refresh();
+                }
+                else if (row == null) return;
+                var r = Table.Rows.Cast<DataGridViewRow>().FirstOrDefault(x => focus != null && (x.DataBoundItem as DataRowView)?.Row == focus);
+                if (r != null) Table.CurrentCell = col >= 0 ? r.Cells[col] : r.Cells.Cast<DataGridViewCell>().First(c => c.Visible);
+            }
+            finally { binding = false; }
         }
 
         /// <summary>A column whose editor is a button edit is edited in a real ButtonEdit over the cell.</summary>
@@ -239,7 +281,6 @@ namespace DevExpress.XtraGrid.Views.Grid
             try
             {
                 t.MultiSelect = OptionsSelection.MultiSelect;
-                t.AllowUserToAddRows = OptionsView.NewItemRowPosition != NewItemRowPosition.None && OptionsBehavior.Editable;
                 t.DataSource = null;
                 t.Columns.Clear();
                 var data = Data;
@@ -261,7 +302,9 @@ namespace DevExpress.XtraGrid.Views.Grid
                     v.Width = c.Width;
                     t.Columns.Add(v);
                 }
-                if (grid.DataSource != null) t.DataSource = grid.DataSource;
+                if (grid.DataSource != null) t.DataSource = grid.DataSource as DataView ?? data?.DefaultView ?? grid.DataSource;
+                if (pending != null && pending.DataView != t.DataSource) { pending.CancelEdit(); pending = null; }
+                NewItemRow();
             }
             finally { binding = false; }
         }
@@ -270,7 +313,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public int DataRowCount => Data?.Rows.Count ?? 0;
         public int FocusedRowHandle
         {
-            get => Table?.CurrentCell?.RowIndex ?? -1;
+            get => validating >= 0 ? validating : Table?.CurrentCell?.RowIndex ?? -1;
             set { if (Table != null && value >= 0 && value < Table.RowCount) Table.CurrentCell = Table.Rows[value].Cells.Cast<DataGridViewCell>().FirstOrDefault(c => c.Visible); }
         }
         public int SelectedRowsCount => Table?.SelectedRows.Count > 0 ? Table.SelectedRows.Count : FocusedRowHandle >= 0 ? 1 : 0;
@@ -278,8 +321,8 @@ namespace DevExpress.XtraGrid.Views.Grid
         public int[] GetSelectedRows()
         {
             if (Table == null) return new int[0];
-            var rows = Table.SelectedRows.Cast<DataGridViewRow>().Select(r => r.Index).Where(i => !Table.Rows[i].IsNewRow).OrderBy(i => i).ToArray();
-            return rows.Length > 0 || FocusedRowHandle < 0 ? rows : new[] { FocusedRowHandle };
+            var rows = Table.SelectedRows.Cast<DataGridViewRow>().Select(r => r.Index).Where(i => Table.Rows[i].DataBoundItem != pending).OrderBy(i => i).ToArray();
+            return rows.Length > 0 || FocusedRowHandle < 0 || GetRow(FocusedRowHandle) == pending ? rows : new[] { FocusedRowHandle };
         }
 
         public object GetRow(int rowHandle) => Table != null && rowHandle >= 0 && rowHandle < Table.RowCount ? Table.Rows[rowHandle].DataBoundItem : null;
@@ -310,8 +353,9 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void DeleteSelectedRows()
         {
             foreach (var h in GetSelectedRows().OrderByDescending(i => i)) GetDataRow(h)?.Delete();
+            stale = true;
+            KeepFocusLater();
         }
-        public void DeleteRow(int rowHandle) => GetDataRow(rowHandle)?.Delete();
         public void AddNewRow() { Data?.Rows.Add(Data.NewRow()); }
         public void RefreshData() { Table?.Refresh(); }
         public void LayoutChanged() { Table?.Refresh(); }
@@ -319,7 +363,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void PopulateColumns() { Columns.ClearSilently(); Bind(); }
         public void CloseEditor() { Table?.EndEdit(); }
         public bool PostEditor() => Table?.EndEdit() ?? true;
-        public void UpdateCurrentRow() { Table?.EndEdit(); }
+        public void UpdateCurrentRow() { Table?.EndEdit(); if (Table?.DataSource != null && GetRow(FocusedRowHandle) != pending) Table.BindingContext[Table.DataSource].EndCurrentEdit(); }
         public void SelectAll() { Table?.SelectAll(); }
         public void BeginSort() { }
         public void EndSort()
