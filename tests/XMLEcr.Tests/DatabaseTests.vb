@@ -297,4 +297,48 @@ Public Class DatabaseTests
                        CloseMain(main)
                    End Sub)
     End Sub
+    <Fact>
+    Public Sub J10_ProfilesAddedRenamedAndDeletedWithTheirNamesChecked()
+        OnUiThread(Sub()
+                       Dim main = StartWithDevice()
+                       main.NAVBAR.OnLinkClicked(Link(main, main.btnProfileEdit))
+                       Application.DoEvents()
+                       Dim f = main.MdiChildren.OfType(Of frmProfile).Single()
+                       Dim g = f.Grid1.Controls.OfType(Of DataGridView).First()
+                       ' A name typed into a row, which is then left for the first row, as the user does.
+                       Dim Type = Sub(row As Integer, name As String)
+                                      g.CurrentCell = g("ProfileName", row)
+                                      g("ProfileName", row).Value = name
+                                      g.CurrentCell = g("ProfileName", 0)
+                                      Application.DoEvents()
+                                  End Sub
+                       Dim Delete = Sub(row As Integer)
+                                        g.CurrentCell = g("ProfileName", row)
+                                        f.GetType().GetMethod("GridView1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.GridView1, New KeyEventArgs(Keys.Delete)})
+                                        Application.DoEvents()
+                                    End Sub
+                       Answer()
+                       Type(1, "Shop1")
+                       Type(2, "Shop2")
+                       Type(3, "default")
+                       Type(3, "Shop1")
+                       Type(3, " ")
+                       Assert.Equal(3, Shown.Count)
+                       Assert.Contains("δεσμευμένη", Shown(0))
+                       Assert.Contains("υπάρχει ήδη", Shown(1))
+                       Assert.Contains("έγκυρη ονομασία", Shown(2))
+                       Type(3, "Shop3")
+                       Type(2, "Shop2b")
+                       Answer(DialogResult.Yes)
+                       Delete(3)
+                       Assert.Equal({"DEFAULT", "Shop1", "Shop2b"}, Rows("SELECT ProfileName FROM PROFILE").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+
+                       main.barProfile.Caption = "Shop1"
+                       Answer(DialogResult.Yes)
+                       Delete(1)
+                       Assert.Contains("είναι ενεργό", Shown.Last())
+                       Assert.Equal(3, Rows("SELECT * FROM PROFILE").Rows.Count)
+                       CloseMain(main)
+                   End Sub)
+    End Sub
 End Class
