@@ -89,6 +89,7 @@ Public Class frmRestoreDatabases
     ''' </summary>
     Private Sub btnRestore_Click(sender As Object, e As EventArgs) Handles btnRestore.Click
         GridView1.PostEditor()
+        GridView1.UpdateCurrentRow()
         Dim rows = CType(gridRestore.DataSource, DataTable).Select("Restore = True")
         If rows.Length = 0 Then
             XtraMessageBox.Show(If(My.Settings.Greek, "Παρακαλώ επιλέξτε αντίγραφο", "Please choose a backup"), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -12,9 +12,11 @@ Public Class frmSelectDevice
         chkWorkOffline.Text = IIf(My.Settings.Greek, "Εργασία χωρίς σύνδεση", "Work offline")
         rdSelect.Properties.Items.Clear()
         LayoutControl2.Clear()
+        ' A device chosen before the form is shown (Add device's "use it now") stays chosen.
+        Dim chosen As String = If(String.IsNullOrEmpty(rdSelect.Text), My.Settings.LoadXml, rdSelect.Text)
         Info()
         For Each item As DevExpress.XtraEditors.Controls.RadioGroupItem In rdSelect.Properties.Items
-            If item.Value = My.Settings.LoadXml Then
+            If item.Value = chosen Then
                 rdSelect.EditValue = item.Value
                 Exit For
             End If

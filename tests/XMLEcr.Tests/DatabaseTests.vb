@@ -59,8 +59,9 @@ Public Class DatabaseTests
     <Fact>
     Public Sub J7_AddDeviceMakesItsDatabaseCopiesTheFileAndOffersItChosen()
         OnUiThread(Sub()
-                       Dim dir = FreshProgramFolder()
-                       Dim main = StartMain()
+                       ' A device is chosen already: the new one is offered chosen all the same.
+                       Dim main = StartWithDevice()
+                       Dim dir = Application.StartupPath
                        Dim source = Path.Combine(Path.GetTempPath(), "DNK.xml")
                        File.WriteAllText(source, File.ReadAllText(Path.Combine(dir, "XML", "DNF.xml")).Replace("db=""DNF""", "db=""DNK""").Replace("NOVA II (DNF)", "MIRKA III (DNK)"))
                        Dim chosen As Object = Nothing
@@ -134,9 +135,10 @@ Public Class DatabaseTests
                        File.WriteAllText(csv, "Name;Price;Vat" & vbCrLf & "Coffee;1,50;B 13%" & vbCrLf & "A very long description text here;12;C 6%" & vbCrLf, Text.Encoding.GetEncoding(1253))
                        main.btnImportComma.PerformClick()
                        Dim frm = main.MdiChildren.OfType(Of frmImport).Single()
-                       frm.FileDlg.FileName = csv
                        frm.cmbLook.EditValue = "Είδη"
                        frm.chkOnomasies.Checked = True
+                       FileToChoose = csv
+                       frm.btnImport.Controls.OfType(Of Button).Single().PerformClick()
                        Assert.True(frm.LayoutControl2.Items.Count > 1, String.Join("|", Shown))
                        Dim map = frm.LayoutControl2.Items.OfType(Of DevExpress.XtraLayout.LayoutControlGroup).SelectMany(Function(g) g.Items.OfType(Of DevExpress.XtraLayout.LayoutControlItem)).Where(Function(i) TypeOf i.Control Is DevExpress.XtraEditors.ComboBoxEdit).ToDictionary(Function(i) i.Text, Function(i) CType(i.Control, DevExpress.XtraEditors.ComboBoxEdit))
                        map("Description").EditValue = "Name"
