@@ -70,11 +70,17 @@ Public Class EftposTests
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn()
                            Dim main = Connected("DNF")
+                           Dim sent As String() = Nothing
                            WithDialog(Of frmEftPos)(Sub() main.BtnEftPos.PerformClick(),
                                Sub(f)
                                    Assert.IsType(Of frmEftPosNEW)(f)
                                    Fill(f, 1, "BANK A", "10.0.0.5", 2000, 2, 3, 2)
                                    Fill(f, 3, "BANK C", "10.0.0.7", 3000, 1, 0, 4)
+                                   f.upTimeout1.Value = 60
+                                   f.bitmapIndex1_3.Value = 4
+                                   f.chkSynallages1.SetItemChecked(2, True)
+                                   f.chkSynallages3.SetItemChecked(0, True)
+                                   sent = {f.SlotFields(1), f.SlotFields(3)}
                                    f.btnProgram1.PerformClick()
                                    f.btnProgram3.PerformClick()
                                End Sub)
@@ -82,8 +88,8 @@ Public Class EftposTests
                                Sub(f)
                                    f.btnRead1.PerformClick()
                                    f.btnRead3.PerformClick()
-                                   Assert.Equal({"BANK A", "10.0.0.5", "2000", "BANK C", "10.0.0.7", "3000"},
-                                                {f.eftPosDesc1.Text, f.txtIpAddress1.Text, CStr(f.upPort1.Value), f.eftPosDesc3.Text, f.txtIpAddress3.Text, CStr(f.upPort3.Value)})
+                                   ' Every field of both slots comes back as it was sent, in a form opened afresh.
+                                   Assert.Equal(sent, {f.SlotFields(1), f.SlotFields(3)})
                                    Assert.Equal(CShort(2), f.radioProtocol1.EditValue)
                                    Assert.True(f.bitmapIndex1_1.Enabled AndAlso f.bitmapIndex1_1.Value = 3)
                                    Assert.False(f.bitmapIndex3_1.Enabled)
