@@ -190,7 +190,7 @@ Public Class TableTests
         End Using
     End Sub
 
-    <Fact(Skip:="the save dialog is not answered under the test host since the merge; cause not found yet")>
+    <Fact>
     Public Sub J14_J15_OpenTableExportsToEachFormatAndPrints()
         OnUiThread(Sub()
                        Dim main = StartWithDevice()
@@ -205,13 +205,12 @@ Public Class TableTests
                        ExecuteSql("INSERT INTO PLU (PROFILE_ID, Code, Barcode, [Description], Price, Dept, Stock, VatClass, Active, FreePrice, Weighed) VALUES (1, 1, '520', 'COFFEE', 1.5, 2, 10, '2', 1, 0, 0)")
                        ChooseProfile(1)
                        Dim f = OpenTable(main, "PLU")
-                       For Each old In IO.Directory.GetFiles(Application.StartupPath, "DEFAULT_*")
-                           IO.File.Delete(old)
-                       Next
                        For Each b In {main.btnXls, main.btnXlsX, main.btnPdf, main.btnTxt, main.btnCsv, main.btnRtf, main.btnHtml}
-                           Answer(DialogResult.OK, DialogResult.No)
+                           Dim file = IO.Path.Combine(Application.StartupPath, f.Text & b.Caption.Split("|"c)(1).Trim())
+                           IO.File.Delete(file)
+                           FileToChoose = file
+                           Answer(DialogResult.No)
                            b.PerformClick()
-                           Dim file = IO.Directory.GetFiles(Application.StartupPath, "DEFAULT_" & f.Text & "_*" & b.Caption.Split("|"c)(1).Trim()).Single()
                            Dim bytes = IO.File.ReadAllBytes(file)
                            Select Case b.Name
                                Case "btnXls"

@@ -62,17 +62,20 @@ Public Module TestSupport
             ' Mono's file dialogs take OK only from their Open/Save button; a name to choose is typed in first.
             Dim accept = If(TryCast(f.AcceptButton, Button), AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open"))
             Dim isFileDialog = f.GetType().Name = "DialogForm" AndAlso accept IsNot Nothing
+            ' Pressed after this tick: Mono fires no timer again while its tick runs, so a box the
+            ' button opens (overwrite, file not found) would never be answered.
+            Dim press As Action = Sub() f.BeginInvoke(New Action(AddressOf accept.PerformClick))
             If isFileDialog AndAlso FileToChoose IsNot Nothing Then
                 For Each c In f.Controls.OfType(Of ComboBox).Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
                     c.Text = FileToChoose
                 Next
                 FileToChoose = Nothing
-                accept.PerformClick()
+                press()
                 Continue For
             End If
             Dim result = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
             If isFileDialog AndAlso result = DialogResult.OK Then
-                accept.PerformClick()
+                press()
             Else
                 f.DialogResult = result
             End If
