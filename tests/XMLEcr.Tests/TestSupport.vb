@@ -52,11 +52,12 @@ Public Module TestSupport
 
     ''' <summary>A box that no answer was queued for is closed with Cancel, so no test hangs.</summary>
     Private Sub CloseModal(sender As Object, e As EventArgs)
-        ' A closed dialog may be shown again (default instances): it is answered again then.
-        Closing.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Not f.Visible OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
+            ' A closed dialog may be shown again (default instances, reused file dialogs), even
+            ' before the next tick: it is answered again then.
+            AddHandler f.VisibleChanged, Sub() If Not f.Visible Then Closing.Remove(f)
             If Drive IsNot Nothing AndAlso Drive(f) Then Continue For
             Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
             ' Mono's file dialogs take OK only from their Open/Save button; a name to choose is typed in first.
