@@ -250,7 +250,19 @@ namespace DevExpress.XtraGrid.Views.Grid
                     DataGridViewColumn v;
                     var dc = data?.Columns[c.FieldName ?? ""];
                     if (c.ColumnEdit is RepositoryItemCheckEdit || dc?.DataType == typeof(bool)) v = new DataGridViewCheckBoxColumn();
-                    else if (c.ColumnEdit is RepositoryItemLookUpEdit lk) v = new DataGridViewComboBoxColumn { FlatStyle = FlatStyle.Flat, DataSource = lk.DataSource, DisplayMember = lk.DisplayMember, ValueMember = lk.ValueMember };
+                    else if (c.ColumnEdit is RepositoryItemLookUpEdit lk)
+                    {
+                        v = new DataGridViewComboBoxColumn { FlatStyle = FlatStyle.Flat, DataSource = lk.DataSource, DisplayMember = lk.DisplayMember, ValueMember = lk.ValueMember };
+                        // Mono's combo cell shows the stored value: the caption is looked up here.
+                        void Caption(object s, DataGridViewCellFormattingEventArgs e)
+                        {
+                            if (e.ColumnIndex < 0 || !(((DataGridView)s).Columns[e.ColumnIndex] is DataGridViewComboBoxColumn x) || !(x.DataSource is IEnumerable items)) return;
+                            foreach (var i in items)
+                                if (Convert.ToString(TypeDescriptor.GetProperties(i)[x.ValueMember].GetValue(i)) == Convert.ToString(e.Value)) { e.Value = TypeDescriptor.GetProperties(i)[x.DisplayMember].GetValue(i); e.FormattingApplied = true; }
+                        }
+                        t.CellFormatting -= Caption;
+                        t.CellFormatting += Caption;
+                    }
                     else if (c.ColumnEdit is RepositoryItemComboBox cb) { var x = new DataGridViewComboBoxColumn { FlatStyle = FlatStyle.Flat }; foreach (var i in cb.Items) x.Items.Add(i); v = x; }
                     else v = new DataGridViewTextBoxColumn { MaxInputLength = (c.ColumnEdit as RepositoryItemTextEdit)?.MaxLength > 0 ? ((RepositoryItemTextEdit)c.ColumnEdit).MaxLength : c.MaxLength > 0 ? c.MaxLength : 32767 };
                     v.DataPropertyName = c.FieldName;

@@ -98,6 +98,7 @@ Public Class TableTests
                        Assert.Equal("Barcode", g.Columns("Barcode").HeaderText)
                        Assert.Equal("VAT", g.Columns("VatClass").HeaderText)
                        Assert.IsType(Of DataGridViewComboBoxColumn)(g.Columns("VatClass"))
+                       Assert.Equal("A 24%", g("VatClass", 0).FormattedValue)
                        Assert.IsType(Of DataGridViewCheckBoxColumn)(g.Columns("Active"))
                        Assert.Equal(13, CType(g.Columns("Barcode"), DataGridViewTextBoxColumn).MaxInputLength)
                        Assert.True(g.Columns("Code").ReadOnly)
