@@ -52,27 +52,31 @@ Public Module TestSupport
 
     ''' <summary>A box that no answer was queued for is closed with Cancel, so no test hangs.</summary>
     Private Sub CloseModal(sender As Object, e As EventArgs)
-        ' A closed dialog may be shown again (default instances): it is answered again then.
-        Closing.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Not f.Visible OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
+            ' A closed dialog may be shown again (default instances, reused file dialogs), even
+            ' before the next tick: it is answered again then.
+            AddHandler f.VisibleChanged, Sub() If Not f.Visible Then Closing.Remove(f)
             If Drive IsNot Nothing AndAlso Drive(f) Then Continue For
             Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
             ' Mono's file dialogs take OK only from their Open/Save button; a name to choose is typed in first.
             Dim accept = If(TryCast(f.AcceptButton, Button), AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open"))
             Dim isFileDialog = f.GetType().Name = "DialogForm" AndAlso accept IsNot Nothing
+            ' Pressed after this tick: Mono fires no timer again while its tick runs, so a box the
+            ' button opens (overwrite, file not found) would never be answered.
+            Dim press As Action = Sub() f.BeginInvoke(New Action(AddressOf accept.PerformClick))
             If isFileDialog AndAlso FileToChoose IsNot Nothing Then
                 For Each c In f.Controls.OfType(Of ComboBox).Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
                     c.Text = FileToChoose
                 Next
                 FileToChoose = Nothing
-                accept.PerformClick()
+                press()
                 Continue For
             End If
             Dim result = If(Pending.Count > 0, Pending.Dequeue(), DialogResult.Cancel)
             If isFileDialog AndAlso result = DialogResult.OK Then
-                accept.PerformClick()
+                press()
             Else
                 f.DialogResult = result
             End If
