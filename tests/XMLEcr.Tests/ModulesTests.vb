@@ -80,7 +80,7 @@ Public Class ModulesTests
                    End Sub)
     End Sub
 
-    <Fact(Skip:="hangs under the test host since the tables merge; cause not found yet")>
+    <Fact>
     Public Sub J34_PrintPreviewsTheDevicesCustomersCancelLeavesAndTheLayoutIsRemembered()
         OnUiThread(Sub()
                        FreshFolderWithLabeling()

@@ -52,11 +52,10 @@ Public Module TestSupport
 
     ''' <summary>A box that no answer was queued for is closed with Cancel, so no test hangs.</summary>
     Private Sub CloseModal(sender As Object, e As EventArgs)
-        ' A closed dialog may be shown again (default instances): it is answered again then.
-        Closing.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Not f.Visible OrElse Closing.Contains(f) Then Continue For
             Closing.Add(f)
+            AddHandler f.VisibleChanged, AddressOf Hidden
             If Drive IsNot Nothing AndAlso Drive(f) Then Continue For
             Shown.Add(String.Join(" ", {f.Text}.Concat(AllText(f))))
             ' Mono's file dialogs take OK only from their Open/Save button; a name to choose is typed in first.
@@ -77,6 +76,14 @@ Public Module TestSupport
                 f.DialogResult = result
             End If
         Next
+    End Sub
+
+    ''' <summary>A closed dialog may be shown again at once (default instances, Mono's file dialogs): it is answered again then.</summary>
+    Private Sub Hidden(sender As Object, e As EventArgs)
+        Dim f = DirectCast(sender, Form)
+        If f.Visible Then Return
+        Closing.Remove(f)
+        RemoveHandler f.VisibleChanged, AddressOf Hidden
     End Sub
 
     Private Function AllControls(c As Control) As IEnumerable(Of Control)
