@@ -257,7 +257,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         void OnCellBeginEdit(object sender, DataGridViewCellCancelEventArgs e)
         {
             var column = Columns[Table.Columns[e.ColumnIndex].DataPropertyName];
-            if (!(column?.ColumnEdit is RepositoryItemButtonEdit item)) return;
+            if (!(column?.ColumnEdit is RepositoryItemButtonEdit item) || item is RepositoryItemComboBox) return;   // a combo cell edits itself
             e.Cancel = true;
             var editor = new ButtonEdit();
             editor.Bounds = Table.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, false);
