@@ -176,7 +176,12 @@ namespace DevExpress.XtraGrid.Views.Grid
                 if (grid == value || value == null) return;
                 grid = value;
                 var t = value.Table;
-                t.KeyDown += (s, e) => KeyDown?.Invoke(this, e);
+                t.KeyDown += (s, e) =>
+                {
+                    KeyDown?.Invoke(this, e);
+                    // Enter or Down on the new-item row adds it, as on leaving it.
+                    if ((e.KeyCode == Keys.Enter || e.KeyCode == Keys.Down) && pending != null && GetRow(FocusedRowHandle) == pending) { LeaveRow(FocusedRowHandle); KeepFocusLater(); }
+                };
                 t.CellValueChanged += (s, e) => { if (!binding && e.RowIndex >= 0) { lastEditedRow = e.RowIndex; CellValueChanged?.Invoke(this, EventArgs.Empty); } };
                 t.RowLeave += (s, e) => { if (!binding) LeaveRow(e.RowIndex); };
                 t.CurrentCellChanged += (s, e) => { if (!binding) { KeepFocusLater(); FocusedRowChanged?.Invoke(this, EventArgs.Empty); } };
@@ -256,6 +261,9 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// <summary>A column whose editor is a button edit is edited in a real ButtonEdit over the cell.</summary>
         void OnCellBeginEdit(object sender, DataGridViewCellCancelEventArgs e)
         {
+            // The new-item row takes the table's defaults when its editing begins, as set by then.
+            if (pending != null && GetRow(e.RowIndex) == pending)
+                foreach (DataColumn c in Data.Columns) if (pending[c.Ordinal] is DBNull && !(c.DefaultValue is DBNull)) pending[c.Ordinal] = c.DefaultValue;
             var column = Columns[Table.Columns[e.ColumnIndex].DataPropertyName];
             if (!(column?.ColumnEdit is RepositoryItemButtonEdit item) || item is RepositoryItemComboBox) return;   // a combo cell edits itself
             e.Cancel = true;
