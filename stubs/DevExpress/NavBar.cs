@@ -107,7 +107,7 @@ namespace DevExpress.XtraNavBar
                 foreach (var link in g.ItemLinks)
                 {
                     link.Item.NavBar = this;
-                    var l = new LinkLabel { Text = link.Caption, Location = new Point(14, y), AutoSize = true, Enabled = link.Item.Enabled, Name = link.Item.Name };
+                    var l = new NavLink { Text = link.Caption, Location = new Point(14, y), AutoSize = true, Enabled = link.Item.Enabled, Name = link.Item.Name };
                     var clicked = link;
                     l.LinkClicked += (s, e) => OnLinkClicked(clicked);
                     Controls.Add(l);
@@ -117,6 +117,9 @@ namespace DevExpress.XtraNavBar
             }
             ResumeLayout();
         }
+
+        /// <summary>A link takes no focus, which stays with the open window's control.</summary>
+        class NavLink : LinkLabel { public NavLink() { SetStyle(ControlStyles.Selectable, false); } }
 
         public void OnLinkClicked(NavBarItemLink link)
         {

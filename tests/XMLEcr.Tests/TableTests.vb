@@ -103,25 +103,34 @@ Public Class TableTests
                        Assert.Equal(13, CType(g.Columns("Barcode"), DataGridViewTextBoxColumn).MaxInputLength)
                        Assert.True(g.Columns("Code").ReadOnly)
                        Assert.False(g.Columns("PLU_ID").Visible)
-                       Assert.Equal(3, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                       Assert.Equal(3, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not CType(r.DataBoundItem, DataRowView).IsNew))
 
                        ' One row changed, one deleted.
                        Edit(g, 1, "Description", "HONEY")
                        g.CurrentCell = g("Description", 2)
                        Answer(DialogResult.Yes)
                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New KeyEventArgs(Keys.Delete)})
+                       Application.DoEvents()
+                       ' One typed into the new-item row, with the table's defaults in the others.
+                       g.CurrentCell = g("Description", g.Rows.Count - 1)
+                       g.BeginEdit(True)
+                       g.EditingControl.Text = "JAM"
+                       g.EndEdit()
+                       g.CurrentCell = g("Description", 0)
+                       Application.DoEvents()
                        f.Close()
 
                        f = OpenTable(main, "PLU")
                        Dim kept = Rows("PLU", " WHERE PROFILE_ID = 1 ORDER BY Code")
-                       Assert.Equal({"TEA", "HONEY"}, kept.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Description"))))
-                       Assert.Equal(2, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                       Assert.Equal({"TEA", "HONEY", "JAM"}, kept.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Description"))))
+                       Assert.Equal(True, kept.Rows(2)("Active"))
+                       Assert.Equal(3, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not CType(r.DataBoundItem, DataRowView).IsNew))
                        f.Close()
 
                        ' Another profile shows its own rows.
                        ChooseProfile(2)
                        f = OpenTable(main, "PLU")
-                       Assert.Equal(0, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                       Assert.Equal(0, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not CType(r.DataBoundItem, DataRowView).IsNew))
                        Finally
                            Finish(main)
                        End Try
@@ -142,7 +151,7 @@ Public Class TableTests
                                f.btnDownload.PerformClick()
                                Dim g = Cells(f)
                                Assert.Equal(t.Item4, Rows(t.Item1).Rows.Count)
-                               Assert.Equal(t.Item4, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                               Assert.Equal(t.Item4, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not CType(r.DataBoundItem, DataRowView).IsNew))
 
                                Edit(g, 0, t.Item3, "FIRST/ONE")
                                Edit(g, 1, t.Item3, "SECOND")
