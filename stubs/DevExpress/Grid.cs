@@ -305,9 +305,9 @@ namespace DevExpress.XtraGrid.Views.Grid
                         // Mono's combo cell shows the stored value: the caption is looked up here.
                         void Caption(object s, DataGridViewCellFormattingEventArgs e)
                         {
-                            if (e.ColumnIndex < 0 || !(((DataGridView)s).Columns[e.ColumnIndex] is DataGridViewComboBoxColumn x) || !(x.DataSource is IEnumerable items)) return;
-                            foreach (var i in items)
-                                if (Convert.ToString(TypeDescriptor.GetProperties(i)[x.ValueMember].GetValue(i)) == Convert.ToString(e.Value)) { e.Value = TypeDescriptor.GetProperties(i)[x.DisplayMember].GetValue(i); e.FormattingApplied = true; }
+                            if (e.ColumnIndex < 0 || !(((DataGridView)s).Columns[e.ColumnIndex] is DataGridViewComboBoxColumn x) || x.DataSource == null) return;
+                            e.Value = LookUpCaption(x.DataSource, x.ValueMember, x.DisplayMember, e.Value);
+                            e.FormattingApplied = true;
                         }
                         t.CellFormatting -= Caption;
                         t.CellFormatting += Caption;
@@ -396,7 +396,15 @@ namespace DevExpress.XtraGrid.Views.Grid
         // The rows and columns as the user sees them, for export and print.
         List<GridColumn> Shown => Columns.Where(c => c.Visible && c.FieldName != null && Data?.Columns.Contains(c.FieldName) == true).ToList();
         IEnumerable<DataRow> Rows => Data == null ? Enumerable.Empty<DataRow>() : Data.Rows.Cast<DataRow>().Where(r => r.RowState != DataRowState.Deleted);
-        string Cell(DataRow r, GridColumn c) => Convert.ToString(r[c.FieldName]);
+        string Cell(DataRow r, GridColumn c) => Convert.ToString(c.ColumnEdit is RepositoryItemLookUpEdit lk ? LookUpCaption(lk.DataSource, lk.ValueMember, lk.DisplayMember, r[c.FieldName]) : r[c.FieldName]);
+        /// <summary>The caption a look-up editor shows for a stored value.</summary>
+        static object LookUpCaption(object items, string valueMember, string displayMember, object value)
+        {
+            if (items is IEnumerable list)
+                foreach (var i in list)
+                    if (Convert.ToString(TypeDescriptor.GetProperties(i)[valueMember].GetValue(i)) == Convert.ToString(value)) return TypeDescriptor.GetProperties(i)[displayMember].GetValue(i);
+            return value;
+        }
         string Header(GridColumn c) => c.Caption ?? c.FieldName;
 
         public override void ExportToText(string path) => ExportSeparated(path, "\t", new UTF8Encoding(false));
@@ -466,7 +474,7 @@ namespace DevExpress.XtraGrid.Views.Grid
                 var row = sheet.CreateRow(n++);
                 for (int i = 0; i < cols.Count; i++)
                 {
-                    var v = r[cols[i].FieldName];
+                    var v = cols[i].ColumnEdit is RepositoryItemLookUpEdit ? Cell(r, cols[i]) : r[cols[i].FieldName];
                     var cell = row.CreateCell(i);
                     if (v is IConvertible && !(v is string) && !(v is bool) && !(v is DateTime) && !(v is DBNull)) cell.SetCellValue(Convert.ToDouble(v));
                     else cell.SetCellValue(Convert.ToString(v));

@@ -232,6 +232,7 @@ Public Class TableTests
                                Case Else
                                    Assert.Contains("COFFEE", Text.Encoding.UTF8.GetString(bytes))
                                    Assert.Contains("Barcode", Text.Encoding.UTF8.GetString(bytes))
+                                   Assert.Contains("B 13%", Text.Encoding.UTF8.GetString(bytes))
                            End Select
                            IO.File.Delete(file)
                        Next
