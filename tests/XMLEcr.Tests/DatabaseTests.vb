@@ -59,8 +59,9 @@ Public Class DatabaseTests
     <Fact>
     Public Sub J7_AddDeviceMakesItsDatabaseCopiesTheFileAndOffersItChosen()
         OnUiThread(Sub()
-                       Dim dir = FreshProgramFolder()
-                       Dim main = StartMain()
+                       ' A device is chosen already: the new one is offered chosen all the same.
+                       Dim main = StartWithDevice()
+                       Dim dir = Application.StartupPath
                        Dim source = Path.Combine(Path.GetTempPath(), "DNK.xml")
                        File.WriteAllText(source, File.ReadAllText(Path.Combine(dir, "XML", "DNF.xml")).Replace("db=""DNF""", "db=""DNK""").Replace("NOVA II (DNF)", "MIRKA III (DNK)"))
                        Dim chosen As Object = Nothing
@@ -134,9 +135,10 @@ Public Class DatabaseTests
                        File.WriteAllText(csv, "Name;Price;Vat" & vbCrLf & "Coffee;1,50;B 13%" & vbCrLf & "A very long description text here;12;C 6%" & vbCrLf, Text.Encoding.GetEncoding(1253))
                        main.btnImportComma.PerformClick()
                        Dim frm = main.MdiChildren.OfType(Of frmImport).Single()
-                       frm.FileDlg.FileName = csv
                        frm.cmbLook.EditValue = "Είδη"
                        frm.chkOnomasies.Checked = True
+                       FileToChoose = csv
+                       frm.btnImport.Controls.OfType(Of Button).Single().PerformClick()
                        Assert.True(frm.LayoutControl2.Items.Count > 1, String.Join("|", Shown))
                        Dim map = frm.LayoutControl2.Items.OfType(Of DevExpress.XtraLayout.LayoutControlGroup).SelectMany(Function(g) g.Items.OfType(Of DevExpress.XtraLayout.LayoutControlItem)).Where(Function(i) TypeOf i.Control Is DevExpress.XtraEditors.ComboBoxEdit).ToDictionary(Function(i) i.Text, Function(i) CType(i.Control, DevExpress.XtraEditors.ComboBoxEdit))
                        map("Description").EditValue = "Name"
@@ -294,6 +296,50 @@ Public Class DatabaseTests
                        Assert.False(ExecuteSql("UPDATE NOSUCH SET X = 1"))
                        Assert.Contains("no such table: NOSUCH", Shown.Single())
                        Assert.Null(GetDataTable("SELECT * FROM NOSUCH", "DNF"))
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+    <Fact>
+    Public Sub J10_ProfilesAddedRenamedAndDeletedWithTheirNamesChecked()
+        OnUiThread(Sub()
+                       Dim main = StartWithDevice()
+                       main.NAVBAR.OnLinkClicked(Link(main, main.btnProfileEdit))
+                       Application.DoEvents()
+                       Dim f = main.MdiChildren.OfType(Of frmProfile).Single()
+                       Dim g = f.Grid1.Controls.OfType(Of DataGridView).First()
+                       ' A name typed into a row, which is then left for the first row, as the user does.
+                       Dim Type = Sub(row As Integer, name As String)
+                                      g.CurrentCell = g("ProfileName", row)
+                                      g("ProfileName", row).Value = name
+                                      g.CurrentCell = g("ProfileName", 0)
+                                      Application.DoEvents()
+                                  End Sub
+                       Dim Delete = Sub(row As Integer)
+                                        g.CurrentCell = g("ProfileName", row)
+                                        f.GetType().GetMethod("GridView1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.GridView1, New KeyEventArgs(Keys.Delete)})
+                                        Application.DoEvents()
+                                    End Sub
+                       Answer()
+                       Type(1, "Shop1")
+                       Type(2, "Shop2")
+                       Type(3, "default")
+                       Type(3, "Shop1")
+                       Type(3, " ")
+                       Assert.Equal(3, Shown.Count)
+                       Assert.Contains("δεσμευμένη", Shown(0))
+                       Assert.Contains("υπάρχει ήδη", Shown(1))
+                       Assert.Contains("έγκυρη ονομασία", Shown(2))
+                       Type(3, "Shop3")
+                       Type(2, "Shop2b")
+                       Answer(DialogResult.Yes)
+                       Delete(3)
+                       Assert.Equal({"DEFAULT", "Shop1", "Shop2b"}, Rows("SELECT ProfileName FROM PROFILE").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+
+                       main.barProfile.Caption = "Shop1"
+                       Answer(DialogResult.Yes)
+                       Delete(1)
+                       Assert.Contains("είναι ενεργό", Shown.Last())
+                       Assert.Equal(3, Rows("SELECT * FROM PROFILE").Rows.Count)
                        CloseMain(main)
                    End Sub)
     End Sub

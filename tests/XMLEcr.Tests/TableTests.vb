@@ -98,29 +98,39 @@ Public Class TableTests
                        Assert.Equal("Barcode", g.Columns("Barcode").HeaderText)
                        Assert.Equal("VAT", g.Columns("VatClass").HeaderText)
                        Assert.IsType(Of DataGridViewComboBoxColumn)(g.Columns("VatClass"))
+                       Assert.Equal("A 24%", g("VatClass", 0).FormattedValue)
                        Assert.IsType(Of DataGridViewCheckBoxColumn)(g.Columns("Active"))
                        Assert.Equal(13, CType(g.Columns("Barcode"), DataGridViewTextBoxColumn).MaxInputLength)
                        Assert.True(g.Columns("Code").ReadOnly)
                        Assert.False(g.Columns("PLU_ID").Visible)
-                       Assert.Equal(3, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                       Assert.Equal(3, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not CType(r.DataBoundItem, DataRowView).IsNew))
 
                        ' One row changed, one deleted.
                        Edit(g, 1, "Description", "HONEY")
                        g.CurrentCell = g("Description", 2)
                        Answer(DialogResult.Yes)
                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New KeyEventArgs(Keys.Delete)})
+                       Application.DoEvents()
+                       ' One typed into the new-item row, with the table's defaults in the others.
+                       g.CurrentCell = g("Description", g.Rows.Count - 1)
+                       g.BeginEdit(True)
+                       g.EditingControl.Text = "JAM"
+                       g.EndEdit()
+                       g.CurrentCell = g("Description", 0)
+                       Application.DoEvents()
                        f.Close()
 
                        f = OpenTable(main, "PLU")
                        Dim kept = Rows("PLU", " WHERE PROFILE_ID = 1 ORDER BY Code")
-                       Assert.Equal({"TEA", "HONEY"}, kept.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Description"))))
-                       Assert.Equal(2, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                       Assert.Equal({"TEA", "HONEY", "JAM"}, kept.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Description"))))
+                       Assert.Equal(True, kept.Rows(2)("Active"))
+                       Assert.Equal(3, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not CType(r.DataBoundItem, DataRowView).IsNew))
                        f.Close()
 
                        ' Another profile shows its own rows.
                        ChooseProfile(2)
                        f = OpenTable(main, "PLU")
-                       Assert.Equal(0, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                       Assert.Equal(0, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not CType(r.DataBoundItem, DataRowView).IsNew))
                        Finally
                            Finish(main)
                        End Try
@@ -141,7 +151,7 @@ Public Class TableTests
                                f.btnDownload.PerformClick()
                                Dim g = Cells(f)
                                Assert.Equal(t.Item4, Rows(t.Item1).Rows.Count)
-                               Assert.Equal(t.Item4, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                               Assert.Equal(t.Item4, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not CType(r.DataBoundItem, DataRowView).IsNew))
 
                                Edit(g, 0, t.Item3, "FIRST/ONE")
                                Edit(g, 1, t.Item3, "SECOND")
@@ -190,7 +200,7 @@ Public Class TableTests
         End Using
     End Sub
 
-    <Fact(Skip:="the save dialog is not answered under the test host since the merge; cause not found yet")>
+    <Fact>
     Public Sub J14_J15_OpenTableExportsToEachFormatAndPrints()
         OnUiThread(Sub()
                        Dim main = StartWithDevice()
@@ -205,13 +215,12 @@ Public Class TableTests
                        ExecuteSql("INSERT INTO PLU (PROFILE_ID, Code, Barcode, [Description], Price, Dept, Stock, VatClass, Active, FreePrice, Weighed) VALUES (1, 1, '520', 'COFFEE', 1.5, 2, 10, '2', 1, 0, 0)")
                        ChooseProfile(1)
                        Dim f = OpenTable(main, "PLU")
-                       For Each old In IO.Directory.GetFiles(Application.StartupPath, "DEFAULT_*")
-                           IO.File.Delete(old)
-                       Next
                        For Each b In {main.btnXls, main.btnXlsX, main.btnPdf, main.btnTxt, main.btnCsv, main.btnRtf, main.btnHtml}
-                           Answer(DialogResult.OK, DialogResult.No)
+                           Dim file = IO.Path.Combine(Application.StartupPath, f.Text & b.Caption.Split("|"c)(1).Trim())
+                           IO.File.Delete(file)
+                           FileToChoose = file
+                           Answer(DialogResult.No)
                            b.PerformClick()
-                           Dim file = IO.Directory.GetFiles(Application.StartupPath, "DEFAULT_" & f.Text & "_*" & b.Caption.Split("|"c)(1).Trim()).Single()
                            Dim bytes = IO.File.ReadAllBytes(file)
                            Select Case b.Name
                                Case "btnXls"
@@ -223,6 +232,7 @@ Public Class TableTests
                                Case Else
                                    Assert.Contains("COFFEE", Text.Encoding.UTF8.GetString(bytes))
                                    Assert.Contains("Barcode", Text.Encoding.UTF8.GetString(bytes))
+                                   Assert.Contains("B 13%", Text.Encoding.UTF8.GetString(bytes))
                            End Select
                            IO.File.Delete(file)
                        Next
