@@ -199,7 +199,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// </summary>
         int validating = -1;
         DataRowView pending;
-        DataRow invalid; bool invalidNew, stale;
+        DataRow invalid; bool stale;
         bool NewItemRow()
         {
             if (pending != null || !(Table.DataSource is DataView view) || OptionsView.NewItemRowPosition == NewItemRowPosition.None || !OptionsBehavior.Editable) return false;
@@ -218,7 +218,7 @@ namespace DevExpress.XtraGrid.Views.Grid
                 var ex = new InvalidRowExceptionEventArgs(args.ErrorText, args.Row);
                 InvalidRowException?.Invoke(this, ex);
                 if (ex.ExceptionMode == ExceptionMode.DisplayError) MessageBox.Show(ex.ErrorText, ex.WindowCaption ?? "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
-                if (ex.ExceptionMode != ExceptionMode.Ignore) { invalid = GetDataRow(left); invalidNew = args.Row == pending; return; }
+                if (ex.ExceptionMode != ExceptionMode.Ignore) { invalid = GetDataRow(left); return; }
             }
             if (args.Row == pending && pending != null) { pending.EndEdit(); pending = null; }
             RowUpdated?.Invoke(this, new RowObjectEventArgs(left, args.Row));
@@ -236,7 +236,8 @@ namespace DevExpress.XtraGrid.Views.Grid
             try
             {
                 var values = row?.ItemArray;
-                if (row != null && invalidNew && row.RowState != DataRowState.Detached) { Data.Rows.Remove(row); pending = null; }
+                // The pending row is still the invalid one if that was new.
+                if (row != null && pending?.Row == row && row.RowState != DataRowState.Detached) { Data.Rows.Remove(row); pending = null; }
                 // The grid's move ends the pending row's edit: one left untouched is no row.
                 // Its numbers go to the next one, so that the table's numbers keep step with the database's.
                 object[] numbers = null;
@@ -253,7 +254,8 @@ namespace DevExpress.XtraGrid.Views.Grid
                 }
                 else if (row == null) return;
                 var r = Table.Rows.Cast<DataGridViewRow>().FirstOrDefault(x => focus != null && (x.DataBoundItem as DataRowView)?.Row == focus);
-                if (r != null) Table.CurrentCell = col >= 0 ? r.Cells[col] : r.Cells.Cast<DataGridViewCell>().First(c => c.Visible);
+                if (r == null) return;
+                if (col >= 0) Table.CurrentCell = r.Cells[col]; else FocusedRowHandle = r.Index;
             }
             finally { binding = false; }
         }
