@@ -30,7 +30,6 @@ Public Class frmConnection
         If frmMain.CV = frmMain.ConnectVia.SerialPort Then cmbPort.EditValue = COMPORT
         cmbBaud.EditValue = If(BAUD_RATE = "", "9600", BAUD_RATE)
         txtIP.Text = IP_ADDRESS
-        If frmMain.CV = frmMain.ConnectVia.EthernetUDP Then txtUdpPort.Text = COMPORT
         ShowWay()
     End Sub
 
@@ -77,7 +76,6 @@ Public Class frmConnection
         Dim via As frmMain.ConnectVia = CType(rdVia.SelectedIndex, frmMain.ConnectVia)
         Dim reply As String = ""
         Dim status As Byte = Rs232MAT.NoAnswer
-        Dim port As String = ""
         frmMain.ethTCP.Disconnect()
         frmMain.ethUDP.UDP_disconnect()
         MACHINE_CONNECTED = False
@@ -91,17 +89,14 @@ Public Class frmConnection
                         rs.ClosePort()
                     End If
                 Case frmMain.ConnectVia.EthernetTCP
-                    port = "9101"
                     frmMain.ethTCP = New Ethernet(txtIP.Text)
                     reply = frmMain.ethTCP.GetEthernetResponse("v/", status)
                 Case frmMain.ConnectVia.EthernetUDP
-                    port = txtUdpPort.Text
-                    frmMain.ethUDP.UDP_connect(txtIP.Text, CInt(port))
+                    frmMain.ethUDP.UDP_connect(txtIP.Text, CInt(txtUdpPort.Text))
                     reply = frmMain.ethUDP.UDP_request("v/", status)
                 Case frmMain.ConnectVia.EthernetTCPCloud
                     Dim d() As String = CloudDevices(cmbDevice.SelectedIndex).Split(";"c)
-                    port = d(2)
-                    frmMain.ethTCP = New Ethernet(d(1), CInt(port))
+                    frmMain.ethTCP = New Ethernet(d(1), CInt(d(2)))
                     If frmMain.ethTCP.socket IsNot Nothing Then reply = frmMain.ethTCP.GetEthernetResponse("v/", status)
             End Select
         Catch ex As Exception
@@ -121,9 +116,6 @@ Public Class frmConnection
         If via = frmMain.ConnectVia.SerialPort Then
             COMPORT = cmbPort.Text
             BAUD_RATE = cmbBaud.Text
-        Else
-            ' The network ways show their port in the status bar's port item.
-            COMPORT = port
         End If
         MACHINE_CONNECTED = True
         XtraMessageBox.Show(If(My.Settings.Greek, "Η συσκευή συνδέθηκε.", "The device is connected.") & vbNewLine & "v" & p(3), Text, MessageBoxButtons.OK, MessageBoxIcon.Information)

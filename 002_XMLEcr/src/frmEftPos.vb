@@ -32,14 +32,14 @@ Partial Class frmEftPos
     Friend Function SlotFields(n As Integer) As String
         Dim f As New List(Of String) From {
             Slot("eftPosDesc", n).Text, Slot("txtIpAddress", n).Text,
-            CInt(CType(Slot("upPort", n), NumericUpDown).Value), CInt(CType(Slot("upTimeout", n), NumericUpDown).Value),
+            Typed(Slot("upPort", n)), Typed(Slot("upTimeout", n)),
             If(CType(Slot("chkActive", n), CheckBox).Checked, 1, 0), CType(Slot("radioProtocol", n), DevExpress.XtraEditors.RadioGroup).EditValue}
         For k = 1 To 3
-            f.Add(CInt(CType(Slot("bitmapIndex" & n & "_", k), NumericUpDown).Value))
+            f.Add(Typed(Slot("bitmapIndex" & n & "_", k)))
         Next
         For Each list In {"chkPayments", "chkSynallages"}
             Dim c = CType(Slot(list, n), DevExpress.XtraEditors.CheckedListBoxControl)
-            f.Add(c.CheckedItemsValues().Sum(Function(v) 2 ^ (CInt(v) - 1)))
+            f.Add(c.Items.GetCheckedValues().Sum(Function(v) 2 ^ (CInt(v) - 1)))
         Next
         Return String.Join("/", f) & "/"
     End Function
@@ -65,6 +65,15 @@ Partial Class frmEftPos
     Private Shared Sub Fit(up As NumericUpDown, value As String)
         up.Value = Math.Min(up.Maximum, Math.Max(up.Minimum, CDec(value)))
     End Sub
+
+    ''' <summary>
+    ''' A number box's value as the user sees it: Mono's NumericUpDown drops a typed text when its
+    ''' own formatting before left the text as it was (a box still at its designer's 0, say).
+    ''' </summary>
+    Private Shared Function Typed(up As NumericUpDown) As Integer
+        Fit(up, Val(up.Text))
+        Return up.Value
+    End Function
 
     Private Sub Done()
         XtraMessageBox.Show(If(My.Settings.Greek, "Η εντολή ολοκληρώθηκε με επιτυχία.", "The command completed successfully."), Text, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -405,7 +405,7 @@ Public Class frmImages
             For j As Integer = 0 To bmpHeight - 1
                 If w.CancellationPending = True Then
                     If frmMain.CV = frmMain.ConnectVia.SerialPort Then Rs.ClosePort()
-                    Exit For
+                    Return False
                 End If
                 ' This is the row command. For slot 2 of a 128 by 64 image, the first row is
                 ' "<str(0)>/2/128/64/1/". Rows are numbered from 1.
@@ -511,7 +511,9 @@ Public Class frmImages
 
             ' The slot number comes from the combo's text. It matches SelectedIndex + 1 because
             ' the items are 1 to N in order.
-            If Not sendbmpV1(CInt(DirectCast(cmbImagePosition, DevExpress.XtraEditors.TextEdit).Text), ImgArray, W1, H1, Msg, worker) Then
+            If sendbmpV1(CInt(DirectCast(cmbImagePosition, DevExpress.XtraEditors.TextEdit).Text), ImgArray, W1, H1, Msg, worker) Then
+                e.Result = True
+            ElseIf Not worker.CancellationPending Then
                 DevExpress.XtraEditors.XtraMessageBox.Show(Msg, Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
 
@@ -571,7 +573,7 @@ Public Class frmImages
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        If Me.btnDownload.Text = "Download to device" Or Me.btnDownload.Text = "Αποστολή στη μηχανή" Then
+        If e.Result Then
             If My.Settings.Greek = True Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Η συσκευή ενημερώθηκε επιτυχώς με το νέο εικονίδιο", Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Else

@@ -65,7 +65,11 @@ namespace DevExpress.XtraEditors
                     if (i == (int)defaultButton >> 8) { box.AcceptButton = b; box.ActiveControl = b; }
                 }
                 if (results.Length == 1 || results.Contains(DialogResult.Cancel)) box.CancelButton = (IButtonControl)box.Controls.OfType<Button>().Last();
-                return owner == null ? box.ShowDialog() : box.ShowDialog(owner);
+                // The focus goes back to the control that had it, as with the real box.
+                var focus = Application.OpenForms.Cast<Control>().FirstOrDefault(f => f.ContainsFocus);
+                for (Control next; (next = focus?.Controls.Cast<Control>().FirstOrDefault(c => c.ContainsFocus)) != null;) focus = next;
+                try { return owner == null ? box.ShowDialog() : box.ShowDialog(owner); }
+                finally { focus?.Focus(); }
             }
         }
     }
@@ -375,10 +379,6 @@ namespace DevExpress.XtraEditors
         public void CheckAll() { for (int i = 0; i < base.Items.Count; i++) SetItemChecked(i, true); }
         public void UnCheckAll() { for (int i = 0; i < base.Items.Count; i++) SetItemChecked(i, false); }
         public CheckState GetItemCheckState(int index, bool _) => GetItemCheckState(index);
-        public List<object> CheckedItemsValues()
-        {
-            var l = new List<object>(); foreach (int i in CheckedIndices) l.Add(Items[i].Value); return l;
-        }
         internal ObjectCollection BaseItems => base.Items;
         internal void AddBase(object item, bool isChecked) => base.Items.Add(item, isChecked);
     }
@@ -451,6 +451,7 @@ namespace DevExpress.XtraEditors.Controls
         public void Add(object value, bool isChecked) { Add(new CheckedListBoxItem(value, null, isChecked ? CheckState.Checked : CheckState.Unchecked, true)); }
         public void AddRange(CheckedListBoxItem[] range) { foreach (var i in range) Add(i); }
         public void Clear() { items.Clear(); owner.BaseItems.Clear(); }
+        public List<object> GetCheckedValues() { var l = new List<object>(); foreach (int i in owner.CheckedIndices) l.Add(items[i].Value); return l; }
         public IEnumerator GetEnumerator() => items.GetEnumerator();
     }
 

@@ -303,7 +303,7 @@ namespace DevExpress.XtraGrid.Views.Grid
                     if (c.ColumnEdit is RepositoryItemCheckEdit || dc?.DataType == typeof(bool)) v = new DataGridViewCheckBoxColumn();
                     else if (c.ColumnEdit is RepositoryItemLookUpEdit lk)
                     {
-                        v = new DataGridViewComboBoxColumn { FlatStyle = FlatStyle.Flat, DataSource = lk.DataSource, DisplayMember = lk.DisplayMember, ValueMember = lk.ValueMember };
+                        v = new DataGridViewComboBoxColumn { CellTemplate = new LookUpCell(), FlatStyle = FlatStyle.Flat, DataSource = lk.DataSource, DisplayMember = lk.DisplayMember, ValueMember = lk.ValueMember };
                         // Mono's combo cell shows the stored value: the caption is looked up here.
                         void Caption(object s, DataGridViewCellFormattingEventArgs e)
                         {
@@ -399,13 +399,19 @@ namespace DevExpress.XtraGrid.Views.Grid
         List<GridColumn> Shown => Columns.Where(c => c.Visible && c.FieldName != null && Data?.Columns.Contains(c.FieldName) == true).ToList();
         IEnumerable<DataRow> Rows => Data == null ? Enumerable.Empty<DataRow>() : Data.Rows.Cast<DataRow>().Where(r => r.RowState != DataRowState.Deleted);
         string Cell(DataRow r, GridColumn c) => Convert.ToString(c.ColumnEdit is RepositoryItemLookUpEdit lk ? LookUpCaption(lk.DataSource, lk.ValueMember, lk.DisplayMember, r[c.FieldName]) : r[c.FieldName]);
-        /// <summary>The caption a look-up editor shows for a stored value.</summary>
+        /// <summary>The caption a look-up editor shows for a stored value (or, members swapped, the value of a caption).</summary>
         static object LookUpCaption(object items, string valueMember, string displayMember, object value)
         {
             if (items is IEnumerable list)
                 foreach (var i in list)
                     if (Convert.ToString(TypeDescriptor.GetProperties(i)[valueMember].GetValue(i)) == Convert.ToString(value)) return TypeDescriptor.GetProperties(i)[displayMember].GetValue(i);
             return value;
+        }
+        /// <summary>A look-up cell that stores the value of the caption chosen in its list (Mono's stores the caption).</summary>
+        class LookUpCell : DataGridViewComboBoxCell
+        {
+            public override object ParseFormattedValue(object formattedValue, DataGridViewCellStyle cellStyle, TypeConverter formattedValueTypeConverter, TypeConverter valueTypeConverter)
+                => LookUpCaption(DataSource, DisplayMember, ValueMember, formattedValue);
         }
         string Header(GridColumn c) => c.Caption ?? c.FieldName;
 

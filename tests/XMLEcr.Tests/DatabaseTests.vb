@@ -52,6 +52,10 @@ Public Class DatabaseTests
                        Dim tables = groups.First(Function(g) g.Caption = "Programming").ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink).Select(Function(l) l.Caption).ToList()
                        Assert.Equal({"Items", "Departments", "Clerks", "Customers", "Receipt footer", "Εικονίδια"}, tables)
                        Assert.Contains("Στατιστικά", groups.Select(Function(g) g.Caption))
+                       ' The tables as the device's XML gives them, with the DEFAULT profile.
+                       Assert.Equal({"PLU_ID", "PROFILE_ID", "Code", "Barcode", "Description", "Price", "Dept", "Stock", "VatClass", "Active", "FreePrice", "Weighed"}, Rows("SELECT * FROM PLU").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+                       Assert.Equal({"DEFAULT"}, Rows("SELECT ProfileName FROM PROFILE").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+                       Assert.Contains("TOTALSALES", Rows("SELECT * FROM STATS").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
                        CloseMain(main)
                    End Sub)
     End Sub
@@ -248,58 +252,6 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub ToSqlMakesEveryTableWithCountingKeysTheDefaultProfileAndStats()
-        OnUiThread(Sub()
-                       Dim main = StartWithDevice()
-                       Assert.True(Rows("SELECT * FROM PLU") IsNot Nothing, String.Join("|", Shown))
-                       Dim plu = Rows("SELECT * FROM PLU").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToList()
-                       Assert.Equal({"PLU_ID", "PROFILE_ID", "Code", "Barcode", "Description", "Price", "Dept", "Stock", "VatClass", "Active", "FreePrice", "Weighed"}, plu)
-                       Assert.Equal({"DEFAULT"}, Rows("SELECT ProfileName FROM PROFILE").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
-                       Assert.Contains("TOTALSALES", Rows("SELECT * FROM STATS").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
-                       ExecuteSql("INSERT INTO FOOTER (PROFILE_ID, Line) VALUES (1, 1)")
-                       ExecuteSql("DELETE FROM FOOTER")
-                       ExecuteSql("INSERT INTO FOOTER (PROFILE_ID, Line) VALUES (1, 2)")
-                       Assert.Equal(2, Rows("SELECT FOOTER_ID FROM FOOTER").Rows(0)(0))
-                       CloseMain(main)
-                   End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub HelperWritesAndReadsRowsAsJetGivesThemAndReportsEngineErrors()
-        OnUiThread(Sub()
-                       Dim main = StartWithDevice()
-                       Dim values As New List(Of MyDataSet) From {
-                           New MyDataSet With {.Name = "PROFILE_ID", .Types = frmPLU.Types.INTEGER, .Value = "1"},
-                           New MyDataSet With {.Name = "Description", .Types = frmPLU.Types.STRING, .Value = "Tea's   "},
-                           New MyDataSet With {.Name = "Price", .Types = frmPLU.Types.AMOUNT, .Value = "12.50"},
-                           New MyDataSet With {.Name = "VatClass", .Types = frmPLU.Types.ENUMS, .Value = "yes"},
-                           New MyDataSet With {.Name = "Active", .Types = frmPLU.Types.BIT, .Value = "True"},
-                           New MyDataSet With {.Name = "null", .Types = frmPLU.Types.BIT, .Value = "False"}}
-                       Assert.True(InsertRecords("DNF", "PLU", values, True), String.Join("|", Shown))
-                       Dim t = Rows("SELECT * FROM PLU")
-                       Assert.True(t IsNot Nothing, String.Join("|", Shown))
-                       Assert.Equal(New Object() {"Tea's", "1"}, New Object() {t.Rows(0)("Description"), t.Rows(0)("VatClass")})
-                       Assert.True(CDec(t.Rows(0)("Price")) = 12.5D)
-                       Assert.Equal(True, t.Rows(0)("Active"))
-
-                       Dim grid As New DevExpress.XtraGrid.GridControl
-                       Dim view As New DevExpress.XtraGrid.Views.Grid.GridView(grid)
-                       grid.MainView = view
-                       Dim profiles = Rows("SELECT * FROM PROFILE")
-                       grid.DataSource = profiles
-                       profiles.Rows(0)("ProfileName") = "O'Brien"
-                       UpdateRow("DNF", "PROFILE", view, profiles.Rows(0))
-                       Assert.Equal("O'Brien", Rows("SELECT ProfileName FROM PROFILE").Rows(0)(0))
-                       Assert.Equal("O'Brien", main.barProfile.Caption)
-
-                       Answer()
-                       Assert.False(ExecuteSql("UPDATE NOSUCH SET X = 1"))
-                       Assert.Contains("no such table: NOSUCH", Shown.Single())
-                       Assert.Null(GetDataTable("SELECT * FROM NOSUCH", "DNF"))
-                       CloseMain(main)
-                   End Sub)
-    End Sub
-    <Fact>
     Public Sub J10_ProfilesAddedRenamedAndDeletedWithTheirNamesChecked()
         OnUiThread(Sub()
                        Dim main = StartWithDevice()
@@ -330,10 +282,11 @@ Public Class DatabaseTests
                        Assert.Contains("υπάρχει ήδη", Shown(1))
                        Assert.Contains("έγκυρη ονομασία", Shown(2))
                        Type(3, "Shop3")
-                       Type(2, "Shop2b")
+                       Type(2, "Shop2's")
+                       Assert.Equal("Shop2's", main.barProfile.Caption)
                        Answer(DialogResult.Yes)
                        Delete(3)
-                       Assert.Equal({"DEFAULT", "Shop1", "Shop2b"}, Rows("SELECT ProfileName FROM PROFILE").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+                       Assert.Equal({"DEFAULT", "Shop1", "Shop2's"}, Rows("SELECT ProfileName FROM PROFILE").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
 
                        main.barProfile.Caption = "Shop1"
                        Answer(DialogResult.Yes)

@@ -61,8 +61,13 @@ Public Class EftposTests
         CType(f.LayoutControl1.Controls("upPort" & n), NumericUpDown).Value = port
         CType(f.LayoutControl1.Controls("chkActive" & n), CheckBox).Checked = True
         CType(f.LayoutControl1.Controls("radioProtocol" & n), DevExpress.XtraEditors.RadioGroup).EditValue = protocol
-        CType(f.LayoutControl1.Controls("bitmapIndex" & n & "_1"), NumericUpDown).Value = bitmap
+        TypeInto(f.LayoutControl1.Controls("bitmapIndex" & n & "_1"), bitmap)
         CType(f.LayoutControl1.Controls("chkPayments" & n), CheckedListBox).SetItemChecked(payment - 1, True)
+    End Sub
+
+    ''' <summary>Types a number into a number box's text, as the user does.</summary>
+    Private Shared Sub TypeInto(box As Control, value As Integer)
+        box.Controls.OfType(Of TextBox).First().Text = CStr(value)
     End Sub
 
     <Fact>
@@ -75,12 +80,18 @@ Public Class EftposTests
                                Sub(f)
                                    Assert.IsType(Of frmEftPosNEW)(f)
                                    Fill(f, 1, "BANK A", "10.0.0.5", 2000, 2, 3, 2)
-                                   Fill(f, 3, "BANK C", "10.0.0.7", 3000, 1, 0, 4)
+                                   Fill(f, 3, "BANK C", "10.0.0.7", 3000, 2, 1, 4)
                                    f.upTimeout1.Value = 60
-                                   f.bitmapIndex1_3.Value = 4
+                                   TypeInto(f.bitmapIndex1_2, 2)
+                                   TypeInto(f.bitmapIndex1_3, 4)
+                                   TypeInto(f.bitmapIndex3_2, 4)
+                                   TypeInto(f.bitmapIndex3_3, 2)
                                    f.chkSynallages1.SetItemChecked(2, True)
                                    f.chkSynallages3.SetItemChecked(0, True)
                                    sent = {f.SlotFields(1), f.SlotFields(3)}
+                                   ' The register's order; payments and transactions as bits of their items' values.
+                                   Assert.Equal("BANK A/10.0.0.5/2000/60/1/2/3/2/4/2/4/", sent(0))
+                                   Assert.Equal("/2/1/4/2/8/1/", sent(1).Substring(sent(1).Length - 13))
                                    f.btnProgram1.PerformClick()
                                    f.btnProgram3.PerformClick()
                                End Sub)
@@ -92,7 +103,6 @@ Public Class EftposTests
                                    Assert.Equal(sent, {f.SlotFields(1), f.SlotFields(3)})
                                    Assert.Equal(CShort(2), f.radioProtocol1.EditValue)
                                    Assert.True(f.bitmapIndex1_1.Enabled AndAlso f.bitmapIndex1_1.Value = 3)
-                                   Assert.False(f.bitmapIndex3_1.Enabled)
                                    Assert.Equal({3}, f.chkPayments3.CheckedIndices.Cast(Of Integer))
 
                                    f.btnDelete3.PerformClick()
@@ -234,20 +244,6 @@ Public Class EftposTests
                                    Assert.Equal("Στάλθηκαν 2 αρχεία. Σύνολο αποσταλμένων: 2.", f.lblResult.Text)
                                End Sub)
                            Disconnect(main)
-                       End Using
-                   End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub SlotFieldsGoOnTheWireInTheRegistersOrder_PaymentsAndTransactionsAsBits()
-        OnUiThread(Sub()
-                       Using f As New frmEftPos
-                           Fill(f, 1, "BANK A", "10.0.0.5", 2000, 2, 3, 2)
-                           f.chkPayments1.SetItemChecked(2, True)
-                           f.chkSynallages1.SetItemChecked(0, True)
-                           f.chkSynallages1.SetItemChecked(3, True)
-                           f.upTimeout1.Value = 60
-                           Assert.Equal("BANK A/10.0.0.5/2000/60/1/2/3/0/0/6/9/", f.SlotFields(1))
                        End Using
                    End Sub)
     End Sub

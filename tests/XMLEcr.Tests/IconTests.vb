@@ -73,7 +73,9 @@ Public Class IconTests
                                f.spIntensity.EditValue = 200
                                Assert.True(zeros() > before)
 
+                               Answer()
                                Send(f)
+                               Assert.Single(Shown, Function(s) s.Contains("ενημερώθηκε επιτυχώς"))
                                Assert.Equal("64", f.Progress.Text)
                                Assert.Equal({"128", "64", "64", "0"}, Held("n/1/").Skip(3).Take(4))
                                Assert.Equal(HexRow(CType(f.picPreview1.Image, Bitmap), 9), Held("n/1/10/")(4))
@@ -90,6 +92,9 @@ Public Class IconTests
                                Send(f, caption)
                                Assert.True(CInt(f.Progress.Text) < 96)
                                Assert.True(CInt(Held("n/2/")(5)) < 96)
+                               ' No position command and no success after a cancel.
+                               Assert.Equal("-1", Held("n/2/")(6))
+                               Assert.DoesNotContain(Shown, Function(s) s.Contains("ενημερώθηκε επιτυχώς"))
                            Finally
                                CloseMain(main)
                            End Try

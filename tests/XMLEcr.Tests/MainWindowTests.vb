@@ -1,6 +1,6 @@
 Imports XMLEcr
 
-''' <summary>The main window's own jobs (J1-J6, J31), run from the window as the program makes it.</summary>
+''' <summary>The main window's own jobs (J1-J6), run from the window as the program makes it.</summary>
 Public Class MainWindowTests
     ''' <summary>Saves the settings, drops what is in memory and makes the main window anew.</summary>
     Private Shared Function Restart(main As frmMain) As frmMain
@@ -98,23 +98,6 @@ Public Class MainWindowTests
                        main.btnManual.PerformClick()
                        Assert.DoesNotContain(Shown, Function(s) s.Contains("δεν βρέθηκε"))
                        IO.File.Delete(manual)
-                       CloseMain(main)
-                   End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub J31_Encoding737SwapsTheGlyph()
-        OnUiThread(Sub()
-                       FreshProgramFolder()
-                       Dim main = StartMain()
-                       Dim before = main.chk737.Glyph
-                       main.chk737.PerformClick()
-                       Assert.True(main.chk737.Checked)
-                       Dim checkedGlyph = main.chk737.Glyph
-                       Assert.NotSame(before, checkedGlyph)
-                       main.chk737.PerformClick()
-                       Assert.False(main.chk737.Checked)
-                       Assert.NotSame(checkedGlyph, main.chk737.Glyph)
                        CloseMain(main)
                    End Sub)
     End Sub

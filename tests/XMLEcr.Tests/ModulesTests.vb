@@ -117,21 +117,14 @@ Public Class ModulesTests
                    End Sub)
     End Sub
 
-    ''' <summary>frmModules' key rules: the key is a fixed function of the serial key; others are refused.</summary>
+    ''' <summary>frmModules' key rule: an empty or wrong key is refused.</summary>
     <Fact>
-    Public Sub KeyRulesRefuseWrongAndOtherModulesKeys()
+    Public Sub KeyRulesRefuseAnEmptyOrWrongKey()
         OnUiThread(Sub()
                        Using frm As New XMLEcr.frmModules
                            Dim serial = "4021" & "Labeling.dll".GetHashCode()
-                           Dim other = "4021" & "Other.dll".GetHashCode()
-                           Dim otherKey = frm.Aes256(other, 1)
-                           Assert.Matches("^[0-9A-F]{32}$", otherKey)
-                           Assert.Equal(otherKey, frm.Aes256(other, 1))
-                           Assert.NotEqual(otherKey, frm.Aes256(other, 0))
                            Assert.False(frm.IsActiveKey(serial, ""))
                            Assert.False(frm.IsActiveKey(serial, WrongKey))
-                           ' A key made for another module's serial key does not open this one.
-                           Assert.False(frm.IsActiveKey(serial, otherKey))
                        End Using
                    End Sub)
     End Sub

@@ -46,8 +46,19 @@ Public Class RegisterTests
                                Assert.True(MACHINE_CONNECTED)
                                Assert.Equal(frmMain.ConnectVia.EthernetTCP, frmMain.CV)
                                Assert.False(frmMain.IsOldDevice)
-                               ' What the status bar's port item shows when the main window is activated again.
-                               Assert.Equal("9101", COMPORT)
+                               ' Choosing a device drops the connection: the next request opens the connection dialog.
+                               WithDialog(Of frmSelectDevice)(Sub() ClickSelectDevice(main), Sub(f) f.rdSelect.SelectedIndex = 0)
+                               Assert.False(MACHINE_CONNECTED)
+                               Dim reply As String() = Nothing
+                               Answer()
+                               WithDialog(Of frmConnection)(Sub() reply = Ask("v/", ""),
+                                   Sub(c)
+                                       c.rdVia.SelectedIndex = CInt(frmMain.ConnectVia.EthernetTCP)
+                                       c.txtIP.Text = "127.0.0.1"
+                                       Answer(DialogResult.OK)
+                                       c.btnConnect.PerformClick()
+                                   End Sub)
+                               Assert.NotNull(reply)
 
                                Answer()
                                main.btnCheckComPort.PerformClick()

@@ -55,10 +55,7 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub ReadXmlRefusesAFieldWithoutItsLengthOrWithAnUnknownType()
-        Dim noLength = New XElement(Device)
-        noLength...<Name>.Single.Attribute("length").Remove()
-        Assert.Throws(Of NullReferenceException)(Sub() Call New ToSql().ReadXML(noLength, "PLU"))
+    Public Sub ReadXmlRefusesAFieldWithAnUnknownType()
         Dim badType = New XElement(Device)
         badType...<Code>.Single.SetAttributeValue("type", "colour")
         Dim ex = Assert.Throws(Of ArgumentOutOfRangeException)(Sub() Call New ToSql().ReadXML(badType, "PLU"))

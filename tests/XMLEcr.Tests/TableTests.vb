@@ -66,6 +66,15 @@ Public Class TableTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Picks an item of a look-up cell's list by its caption, as the user does.</summary>
+    Private Shared Sub Pick(g As DataGridView, row As Integer, field As String, caption As String)
+        g.CurrentCell = g(field, row)
+        g.BeginEdit(True)
+        Dim c = CType(g.EditingControl, ComboBox)
+        c.SelectedIndex = c.FindStringExact(caption)
+        g.EndEdit()
+    End Sub
+
     Private Shared Function Rows(table As String, Optional where As String = "") As DataTable
         Return GetDataTable("SELECT * FROM " & table & where, XMLEcr.My.MySettings.Default.LoadXml)
     End Function
@@ -107,15 +116,20 @@ Public Class TableTests
 
                        ' One row changed, one deleted.
                        Edit(g, 1, "Description", "HONEY")
+                       Pick(g, 0, "VatClass", "B 13%")
                        g.CurrentCell = g("Description", 2)
+                       g.Focus()
                        Answer(DialogResult.Yes)
                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New KeyEventArgs(Keys.Delete)})
                        Application.DoEvents()
+                       ' The grid takes the next key after the question.
+                       Assert.True(g.Focused)
                        ' One typed into the new-item row, with the table's defaults in the others.
                        g.CurrentCell = g("Description", g.Rows.Count - 1)
                        g.BeginEdit(True)
                        g.EditingControl.Text = "JAM"
                        g.EndEdit()
+                       Pick(g, g.CurrentCell.RowIndex, "VatClass", "C 6%")
                        g.CurrentCell = g("Description", 0)
                        Application.DoEvents()
                        f.Close()
@@ -124,6 +138,8 @@ Public Class TableTests
                        Dim kept = Rows("PLU", " WHERE PROFILE_ID = 1 ORDER BY Code")
                        Assert.Equal({"TEA", "HONEY", "JAM"}, kept.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Description"))))
                        Assert.Equal(True, kept.Rows(2)("Active"))
+                       Assert.Equal({2, 1, 3}, kept.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("VatClass"))))
+                       Assert.Equal("C 6%", Cells(f)("VatClass", 2).FormattedValue)
                        Assert.Equal(3, Cells(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not CType(r.DataBoundItem, DataRowView).IsNew))
                        f.Close()
 
@@ -152,21 +168,24 @@ Public Class TableTests
                                Dim g = Cells(f)
                                Assert.Equal(t.Item4, Rows(t.Item1).Rows.Count)
                                Assert.Equal(t.Item4, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not CType(r.DataBoundItem, DataRowView).IsNew))
+                               If t.Item1 = "PLU" Then Assert.Equal(1.5D, CDec(Rows("PLU").Rows(0)("Price")))
 
-                               Edit(g, 0, t.Item3, "FIRST/ONE")
+                               Edit(g, 0, t.Item3, "FIRST/ONE'S")
                                Edit(g, 1, t.Item3, "SECOND")
                                f.rdRowsAffected.SelectedIndex = 1
                                f.btnUpload.PerformClick()
                                Dim sent = f.txtDebug.Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(l) l.StartsWith("> ")).ToList()
                                Assert.Equal(2, sent.Count)
                                Assert.EndsWith("/", sent(0))
-                               Assert.Contains("/FIRST~ONE/", Register(t.Item2 & "/1/"))
+                               Assert.Contains("/FIRST~ONE'S/", Register(t.Item2 & "/1/"))
                                Assert.Contains("/SECOND/", Register(t.Item2 & "/2/"))
 
                                f.rdRowsAffected.SelectedIndex = 0
                                f.btnUpload.PerformClick()
                                Assert.Equal(t.Item4, f.txtDebug.Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Count(Function(l) l.StartsWith("> ")))
                                Assert.Equal("SECOND", Rows(t.Item1, " WHERE " & t.Item3 & " = 'SECOND'").Rows(0)(t.Item3))
+                               f.btnDownload.PerformClick()
+                               Assert.Equal(1, Rows(t.Item1, " WHERE " & t.Item3 & " = 'FIRST/ONE''S'").Rows.Count)
                                f.Close()
                            Next
                            Finally
