@@ -62,14 +62,17 @@ Partial Class frmEftPos
         Next
     End Sub
 
+    ''' <summary>
+    ''' Sets a number box's value and its text: Mono's NumericUpDown drops a typed text when its own
+    ''' formatting before left the text as it was (a box still at its designer's 0, say), and then
+    ''' shows that text over a value set again to the same number.
+    ''' </summary>
     Private Shared Sub Fit(up As NumericUpDown, value As String)
         up.Value = Math.Min(up.Maximum, Math.Max(up.Minimum, CDec(value)))
+        up.Text = CStr(up.Value)
     End Sub
 
-    ''' <summary>
-    ''' A number box's value as the user sees it: Mono's NumericUpDown drops a typed text when its
-    ''' own formatting before left the text as it was (a box still at its designer's 0, say).
-    ''' </summary>
+    ''' <summary>A number box's value as the user sees it (see Fit).</summary>
     Private Shared Function Typed(up As NumericUpDown) As Integer
         Fit(up, Val(up.Text))
         Return up.Value

@@ -65,11 +65,18 @@ namespace DevExpress.XtraEditors
                     if (i == (int)defaultButton >> 8) { box.AcceptButton = b; box.ActiveControl = b; }
                 }
                 if (results.Length == 1 || results.Contains(DialogResult.Cancel)) box.CancelButton = (IButtonControl)box.Controls.OfType<Button>().Last();
-                // The focus goes back to the control that had it, as with the real box.
-                var focus = Application.OpenForms.Cast<Control>().FirstOrDefault(f => f.ContainsFocus);
-                for (Control next; (next = focus?.Controls.Cast<Control>().FirstOrDefault(c => c.ContainsFocus)) != null;) focus = next;
+                // The focus goes back to the control that had it, as with the real box; where Mono has lost
+                // it (after another dialog), to the active control of the active window.
+                var focus = Application.OpenForms.Cast<Control>().FirstOrDefault(f => f.ContainsFocus)
+                    ?? Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.IsMdiContainer)?.ActiveMdiChild ?? Form.ActiveForm;
+                for (Control next; (next = focus?.Controls.Cast<Control>().FirstOrDefault(c => c.ContainsFocus) ?? (focus as ContainerControl)?.ActiveControl) != null;) focus = next;
                 try { return owner == null ? box.ShowDialog() : box.ShowDialog(owner); }
-                finally { focus?.Focus(); }
+                finally
+                {
+                    focus?.Focus();
+                    // Mono can lose it again while it activates the window, after another dialog.
+                    focus?.BeginInvoke(new Action(() => { if (!Application.OpenForms.Cast<Control>().Any(f => f.ContainsFocus)) focus.Focus(); }));
+                }
             }
         }
     }

@@ -407,9 +407,18 @@ namespace DevExpress.XtraGrid.Views.Grid
                     if (Convert.ToString(TypeDescriptor.GetProperties(i)[valueMember].GetValue(i)) == Convert.ToString(value)) return TypeDescriptor.GetProperties(i)[displayMember].GetValue(i);
             return value;
         }
-        /// <summary>A look-up cell that stores the value of the caption chosen in its list (Mono's stores the caption).</summary>
+        /// <summary>
+        /// A look-up cell whose list opens on the cell's own item and that stores the value of the
+        /// caption chosen (Mono's opens on the last item chosen in the column and stores the caption).
+        /// </summary>
         class LookUpCell : DataGridViewComboBoxCell
         {
+            public override void InitializeEditingControl(int rowIndex, object initialFormattedValue, DataGridViewCellStyle dataGridViewCellStyle)
+            {
+                base.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle);
+                var list = (ComboBox)DataGridView.EditingControl;
+                list.SelectedIndex = list.FindStringExact(Convert.ToString(initialFormattedValue));
+            }
             public override object ParseFormattedValue(object formattedValue, DataGridViewCellStyle cellStyle, TypeConverter formattedValueTypeConverter, TypeConverter valueTypeConverter)
                 => LookUpCaption(DataSource, DisplayMember, ValueMember, formattedValue);
         }

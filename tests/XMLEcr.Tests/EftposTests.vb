@@ -94,6 +94,10 @@ Public Class EftposTests
                                    Assert.Equal("/2/1/4/2/8/1/", sent(1).Substring(sent(1).Length - 13))
                                    f.btnProgram1.PerformClick()
                                    f.btnProgram3.PerformClick()
+                                   ' Read back over a number typed since, the box shows the register's.
+                                   TypeInto(f.bitmapIndex1_1, 0)
+                                   f.btnRead1.PerformClick()
+                                   Assert.Equal("3", f.bitmapIndex1_1.Text)
                                End Sub)
                            WithDialog(Of frmEftPos)(Sub() main.BtnEftPos.PerformClick(),
                                Sub(f)

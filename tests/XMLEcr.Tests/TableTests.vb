@@ -117,6 +117,10 @@ Public Class TableTests
                        ' One row changed, one deleted.
                        Edit(g, 1, "Description", "HONEY")
                        Pick(g, 0, "VatClass", "B 13%")
+                       ' A list opened and left as it was keeps the cell's item.
+                       g.CurrentCell = g("VatClass", 1)
+                       g.BeginEdit(True)
+                       g.EndEdit()
                        g.CurrentCell = g("Description", 2)
                        g.Focus()
                        Answer(DialogResult.Yes)
