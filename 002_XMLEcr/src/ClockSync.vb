@@ -22,7 +22,7 @@ Public Class ClockSync
         ' The key is sent framed as "=/key/", for example "=/123456789012/".
         Dim tx As String = $"=/{txtKey.Text}/"
         ' Only the serial path assigns this, so on TCP and UDP any exception is reported as device
-        ' not found.
+        ' not found; on serial, one after the port opened is shown as it is.
         Dim ECRResult_ As Integer = -1
         Dim ModePort As New Rs232MAT
         Dim status As Byte
@@ -63,12 +63,12 @@ Public Class ClockSync
 
 
         Catch ex As Exception
-            ' Exceptions raised after the serial port opened with a result other than -1 are
-            ' swallowed without any message.
             If ECRResult_ = -1 Then
                 DeviceNotFound()
 
                 frmConnection.ShowDialog()
+            Else
+                XtraMessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
         Finally

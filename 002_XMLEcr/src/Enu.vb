@@ -156,9 +156,9 @@ Public Class Enu
             Case ButtonType.PAYMENT_CODE
                 Return New TEST(GroupType.Functions, bt, "ΚΩΔ. ΠΛΗΡΩΜΗΣ", True)
             Case ButtonType.CLERK_CODE
-                Return New TEST(GroupType.Functions, bt, "ΚΩΔΙΚΟΣ ΠΕΛΑΤΗ", True)
-            Case ButtonType.CLIENT_CODE
                 Return New TEST(GroupType.Functions, bt, "ΚΩΔΙΚΟΣ ΧΕΙΡΙΣΤΗ", True)
+            Case ButtonType.CLIENT_CODE
+                Return New TEST(GroupType.Functions, bt, "ΚΩΔΙΚΟΣ ΠΕΛΑΤΗ", True)
             Case ButtonType.MULTIPLY
                 Return New TEST(GroupType.None, bt, "Χ", False)
             Case ButtonType.DOT

@@ -526,16 +526,18 @@ Module Helper
     Public Function GetDataTable(CmdText As String, Table As String) As DataTable
         Try
             Dim MyConn As String = My.Settings.MyConn.Replace("\DB", "\DB\" & My.Settings.LoadXml)
-            Dim objConn As New OleDbConnection(MyConn)
-            Dim cmd As New OleDbCommand(CmdText, objConn)
-            If objConn.State = ConnectionState.Closed Then
-                objConn.Open()
-            End If
-            Using dr As OleDbDataReader = cmd.ExecuteReader
-                Dim dt As New DataTable()
-                dt.Load(dr)
-                objConn.Close()
-                Return dt
+            ' The connection is closed also when the query fails.
+            Using objConn As New OleDbConnection(MyConn)
+                Dim cmd As New OleDbCommand(CmdText, objConn)
+                If objConn.State = ConnectionState.Closed Then
+                    objConn.Open()
+                End If
+                Using dr As OleDbDataReader = cmd.ExecuteReader
+                    Dim dt As New DataTable()
+                    dt.Load(dr)
+                    objConn.Close()
+                    Return dt
+                End Using
             End Using
         Catch ex As Exception
             ' After the message the function returns Nothing.

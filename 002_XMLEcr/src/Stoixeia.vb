@@ -84,11 +84,12 @@ Public Class Stoixeia
             End If
         Catch ex As Exception
             ' Only the serial path sets portStatus, so any exception on Ethernet shows the
-            ' not-found message. On serial, an exception after the port opened ends the click with
-            ' no message.
+            ' not-found message. On serial, an exception after the port opened is shown as it is.
             If portStatus = -1 Then
                 DeviceNotFound()
                 frmConnection.ShowDialog()
+            Else
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Finally
             ' The serial port is closed once here, after either or both commands.
@@ -145,7 +146,11 @@ Public Class Stoixeia
                         response = frmMain.ethUDP.UDP_request(strCmdRequest, B)
                 End Select
 
-                ' The second read is parsed even if it returned a non-zero code.
+                ' The second read is parsed only when it returned 0.
+                If B <> 0 Then
+                    DevExpress.XtraEditors.XtraMessageBox.Show("Παρουσιάστηκε σφάλμα κατά την ανάγνωση των πληροφοριών.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
                 rez = response.Split("/"c)
 
                 ' Key, port, flag and URLs come from elements 8, 7, 3, 9 and 6. CBool takes "1" as
@@ -162,6 +167,8 @@ Public Class Stoixeia
             If portStatus = -1 Then
                 DeviceNotFound()
                 frmConnection.ShowDialog()
+            Else
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Finally
             If frmMain.CV = frmMain.ConnectVia.SerialPort Then

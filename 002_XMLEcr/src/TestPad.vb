@@ -166,9 +166,8 @@ Public Class TestPad
 
             Else
                 txtDataToSend.Text = ""
-                ' Only this fixed Greek text is shown, whatever the language setting. The reply
-                ' text is not displayed.
-                lblResponse.Text = "Η εντολή ολοκληρώθηκε με επιτυχία."
+                ' The reply text is not displayed.
+                lblResponse.Text = If(My.Settings.Greek, "Η εντολή ολοκληρώθηκε με επιτυχία.", "The command completed successfully.")
             End If
 
         Catch ex As Exception

@@ -129,13 +129,17 @@ Public Class frmImages
         Dim Width As Integer
         Dim Height As Integer
         If rdDimensions.Text = "" Then
-            ResizeImage(OriginalImage.Image, 128, 128)
+            Width = 128
+            Height = 128
         Else
             ReadDimentions(rdDimensions.Text, Width, Height)
         End If
-        ResizedImage = ResizeImage(OriginalImage.Image, Width, Height)
-        ' The clicked thumbnail now holds the resized bitmap. Later resizes and dithering start
-        ' from this copy, not from the file.
+        ' Each resize starts from the thumbnail's file (its Tag), so an earlier resize's white
+        ' bands are not resized again.
+        Using Source As Image = Image.FromFile(CStr(OriginalImage.Tag))
+            ResizedImage = ResizeImage(Source, Width, Height)
+        End Using
+        ' The clicked thumbnail now holds the resized bitmap, which dithering starts from.
         OriginalImage.Image = ResizedImage
         picPreview1.Image = ResizedImage
     End Sub
@@ -224,6 +228,12 @@ Public Class frmImages
             If fi.Extension.ToLower = ".jpg" Or fi.Extension.ToLower = ".bmp" Or fi.Extension.ToLower = ".png" Then ImageFiles.Add(fi)
         Next
 
+        ' The old thumbnails and their images are released, so their files are not kept open; the
+        ' clicked one stays, as the preview is made from it.
+        For Each Old As DevExpress.XtraEditors.PictureEdit In FlowLayoutPanel1.Controls.OfType(Of DevExpress.XtraEditors.PictureEdit).Where(Function(c) c IsNot OriginalImage).ToList()
+            Old.Image.Dispose()
+            Old.Dispose()
+        Next
         FlowLayoutPanel1.Controls.Clear()
         For i = 0 To ImageFiles.Count - 1
             im = New DevExpress.XtraEditors.PictureEdit
@@ -449,12 +459,16 @@ Public Class frmImages
                 ' maximum to the row count.
                 w.ReportProgress(j + 1)
             Next
-            ' With nothing selected, the first slot is used.
-            If cmbImagePosition.SelectedIndex = -1 Then cmbImagePosition.SelectedIndex += 1
-            ' This is the final command: "<str(1)>/<slot>/<cmbThesi index>/0/". The index is the
-            ' item's position in the list built by SetIconsPosition, so its meaning depends on the
-            ' XML position attribute.
-            Command = SetPositionBitmap(str(1)) & cmbImagePosition.SelectedIndex + 1 & "/" & cmbThesi.SelectedIndex & "/0/"
+            ' The combos are read and set on the UI thread.
+            Me.Invoke(New MethodInvoker(Sub()
+                                            ' With nothing selected, the first slot is used.
+                                            If cmbImagePosition.SelectedIndex = -1 Then cmbImagePosition.SelectedIndex += 1
+                                            ' This is the final command: "<str(1)>/<slot>/<cmbThesi index>/0/".
+                                            ' The index is the item's position in the list built by
+                                            ' SetIconsPosition, so its meaning depends on the XML position
+                                            ' attribute.
+                                            Command = SetPositionBitmap(str(1)) & cmbImagePosition.SelectedIndex + 1 & "/" & cmbThesi.SelectedIndex & "/0/"
+                                        End Sub))
 
             Select Case frmMain.CV
                 Case frmMain.ConnectVia.SerialPort
@@ -468,6 +482,7 @@ Public Class frmImages
             End Select
             Return True
         Catch ex As Exception
+            Msg = ex.Message
             Return False
         Finally
             ' The serial port is closed on every exit, including errors and cancellation.
@@ -500,18 +515,24 @@ Public Class frmImages
             Else
                 UpdateLabel(btnDownload, "Cancel")
             End If
-            Dim W1 As Integer, H1 As Integer
-            ReadDimentions(rdDimensions.Text, W1, H1)
-            ' The array takes the preview bitmap's own size, which ResizeImage made W1 by H1.
-            ImgArray = ImageToArray(picPreview1.Image, W1, H1, 128)
+            Dim W1 As Integer, H1 As Integer, Slot As Integer
+            ' The size, the preview and the slot are read on the UI thread, where the user may change
+            ' them.
+            Me.Invoke(New MethodInvoker(Sub()
+                                            ReadDimentions(rdDimensions.Text, W1, H1)
+                                            ' The array takes the preview bitmap's own size, which
+                                            ' ResizeImage made W1 by H1.
+                                            ImgArray = ImageToArray(picPreview1.Image, W1, H1, 128)
+                                            ' The slot number comes from the combo's text. It matches
+                                            ' SelectedIndex + 1 because the items are 1 to N in order.
+                                            Slot = CInt(DirectCast(cmbImagePosition, DevExpress.XtraEditors.TextEdit).Text)
+                                        End Sub))
             If ImgArray.Length = 1 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Η επιλεγμένη εικόνα είναι πολύ έντονη. Παρακαλώ μειώστε την ένταση και επαναλάβετε τη διαδικασία", "Μη έγκυρη εικόνα", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
 
-            ' The slot number comes from the combo's text. It matches SelectedIndex + 1 because
-            ' the items are 1 to N in order.
-            If sendbmpV1(CInt(DirectCast(cmbImagePosition, DevExpress.XtraEditors.TextEdit).Text), ImgArray, W1, H1, Msg, worker) Then
+            If sendbmpV1(Slot, ImgArray, W1, H1, Msg, worker) Then
                 e.Result = True
             ElseIf Not worker.CancellationPending Then
                 DevExpress.XtraEditors.XtraMessageBox.Show(Msg, Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

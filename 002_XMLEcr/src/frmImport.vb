@@ -175,7 +175,7 @@ Public Class frmImport
                     Case frmPLU.Types.BIT
                         Dim chk As New CheckEdit
                         chk.Text = TSql.MyDataSetList.Item(i).Caption
-                        chk.Checked = IIf(TSql.MyDataSetList.Item(i).Default = "", False, TSql.MyDataSetList.Item(i).Default = "")
+                        chk.Checked = IIf(TSql.MyDataSetList.Item(i).Default = "", False, TSql.MyDataSetList.Item(i).Default = "1")
                         Dim p As Control = chk
                         Group.AddItem(TSql.MyDataSetList.Item(i).Caption, p)
                     Case Else
@@ -185,9 +185,9 @@ Public Class frmImport
 
                         For j As Integer = 0 To GridView1.Columns.Count - 1
                             cmb.Properties.Items.Add(Caption(j))
-                            ' Dict is filled only while building the first field, so each caption
-                            ' is added once.
-                            If i = 0 Then Dict.Add(Caption(j), j)
+                            ' Dict is filled while building the first field that has a combo, so
+                            ' each caption is added once.
+                            If Dict.Count < GridView1.Columns.Count Then Dict.Add(Caption(j), j)
                         Next
 
                         cmb.Properties.ReadOnly = TSql.MyDataSetList.Item(i).ReadOnly
@@ -445,32 +445,41 @@ Public Class frmImport
     End Function
 
     Private Sub backgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        If frmMain.barProfile.Caption = "Προφίλ" OrElse frmMain.barProfile.Caption = "Profile" Then
-            If My.Settings.LoadXml = "" Then
-                If My.Settings.Greek Then
-                    XtraMessageBox.Show("Παρακαλώ επιλέξτε πρώτα συσκευή", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Else
-                    XtraMessageBox.Show("Please choose first a device", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                End If
-                Exit Sub
-            Else
-                If Helper.AtLeastOneProfileExists(My.Settings.LoadXml, "PROFILE") Then
+        ' The profile is checked on the UI thread: there frmMain and the dialogs are the program's
+        ' own, not new ones of the worker's thread. Without a profile nothing is deleted or inserted.
+        Dim NoProfile As Boolean = False
+        Me.InvokeSafe(Sub()
+            If frmMain.barProfile.Caption = "Προφίλ" OrElse frmMain.barProfile.Caption = "Profile" Then
+                If My.Settings.LoadXml = "" Then
                     If My.Settings.Greek Then
-                        XtraMessageBox.Show("Παρακαλώ επιλέξτε Προφίλ", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        XtraMessageBox.Show("Παρακαλώ επιλέξτε πρώτα συσκευή", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
-                        XtraMessageBox.Show("Please choose your profile", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        XtraMessageBox.Show("Please choose first a device", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
-                    frmSelectProfile.ShowDialog()
+                    NoProfile = True
+                    Exit Sub
                 Else
-                    If My.Settings.Greek Then
-                        XtraMessageBox.Show(String.Format("Παρακαλώ επιλέξτε {0}Προφίλ{0} > {0}{1}{0}{2}για να δημιουργήσετε ένα νέο Προφίλ.", Helper.Quotes, frmMain.btnProfileEdit.Caption, vbCrLf), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    If Helper.AtLeastOneProfileExists(My.Settings.LoadXml, "PROFILE") Then
+                        If My.Settings.Greek Then
+                            XtraMessageBox.Show("Παρακαλώ επιλέξτε Προφίλ", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Else
+                            XtraMessageBox.Show("Please choose your profile", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        End If
+                        frmSelectProfile.ShowDialog()
+                        NoProfile = frmMain.barProfile.Caption = "Προφίλ" OrElse frmMain.barProfile.Caption = "Profile"
                     Else
-                        XtraMessageBox.Show(String.Format("Please choose {0}Profile{0} > {0}{1}{0}{2}to create a new profile.", Helper.Quotes, frmMain.btnProfileEdit.Caption, vbCrLf), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        If My.Settings.Greek Then
+                            XtraMessageBox.Show(String.Format("Παρακαλώ επιλέξτε {0}Προφίλ{0} > {0}{1}{0}{2}για να δημιουργήσετε ένα νέο Προφίλ.", Helper.Quotes, frmMain.btnProfileEdit.Caption, vbCrLf), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Else
+                            XtraMessageBox.Show(String.Format("Please choose {0}Profile{0} > {0}{1}{0}{2}to create a new profile.", Helper.Quotes, frmMain.btnProfileEdit.Caption, vbCrLf), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        End If
+                        NoProfile = True
                     End If
-                End If
 
+                End If
             End If
-        End If
+        End Sub)
+        If NoProfile Then Exit Sub
 
         Dim worker As System.ComponentModel.BackgroundWorker = CType(sender, System.ComponentModel.BackgroundWorker)
         Dim msg As String
@@ -563,6 +572,7 @@ Public Class frmImport
 
     Private Sub backgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         EnDis(btnInsert, True)
+        If e.Error IsNot Nothing Then XtraMessageBox.Show(e.Error.GetBaseException.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Sub
 
     Private Sub btnImport_EditValueChanged(sender As Object, e As EventArgs) Handles btnImport.EditValueChanged

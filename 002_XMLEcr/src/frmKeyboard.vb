@@ -39,8 +39,9 @@ Public Class frmKeyboard
 
         Select Case frmMain.CV
             Case frmMain.ConnectVia.SerialPort
-                lbError = CByte(Rs.OpenPort(COMPORT, CInt(BAUD_RATE), IO.Ports.Handshake.None))
-                lbError = Rs.Command_Request(t, v)
+                ' A port that can't be opened (-1) gives status FF, as no answer does.
+                lbError = CByte(Rs.OpenPort(COMPORT, CInt(BAUD_RATE), IO.Ports.Handshake.None) And &HFF)
+                If lbError = 0 Then lbError = Rs.Command_Request(t, v)
             Case frmMain.ConnectVia.EthernetTCP
                 v = frmMain.ethTCP.GetEthernetResponse(t, lbError)
             Case frmMain.ConnectVia.EthernetTCPCloud
@@ -70,7 +71,8 @@ Public Class frmKeyboard
                 .TotalCategories = CInt(p(13).Trim)
             End With
 
-            ' The "a/" request reuses v and lbError. Its fields 3 to 7 give the identity.
+            ' The "a/" request reuses v and lbError. Its fields 3 to 7 give the identity; its error
+            ' is reported as the version request's is.
             t = "a/"
             Select Case frmMain.CV
                 Case frmMain.ConnectVia.SerialPort
@@ -82,23 +84,26 @@ Public Class frmKeyboard
                 Case frmMain.ConnectVia.EthernetUDP
                     v = frmMain.ethUDP.UDP_request(t, lbError)
             End Select
-            p = v.Split("/")
-            di = New DeviceID
-            With di
-                .RegistrationNumber = p(3).Trim
-                .EcrNumber = p(4).Trim
-                .RegistrationLetters = p(5).Trim
-                .EcrModel = p(6).Trim
-                .EcrFirmware = p(7).Trim
-            End With
+            If lbError = 0 Then
+                p = v.Split("/")
+                di = New DeviceID
+                With di
+                    .RegistrationNumber = p(3).Trim
+                    .EcrNumber = p(4).Trim
+                    .RegistrationLetters = p(5).Trim
+                    .EcrModel = p(6).Trim
+                    .EcrFirmware = p(7).Trim
+                End With
 
-            ' For example, letters "AB" and number "123" give the serial "AB123", which is also
-            ' appended to the title.
-            di.DeviceSerialNumber = $"{di.RegistrationLetters}{di.RegistrationNumber}"
-            Parser.SetDeviceVersion(dv)
-            Parser.SetDeviceID(di)
-            Me.Text = Me.Text & " " & di.DeviceSerialNumber
-        Else
+                ' For example, letters "AB" and number "123" give the serial "AB123", which is also
+                ' appended to the title.
+                di.DeviceSerialNumber = $"{di.RegistrationLetters}{di.RegistrationNumber}"
+                Parser.SetDeviceVersion(dv)
+                Parser.SetDeviceID(di)
+                Me.Text = Me.Text & " " & di.DeviceSerialNumber
+            End If
+        End If
+        If lbError <> 0 Then
             Dim s As String = Parser.ErrCodeToString(lbError)
             Dim msg As String = ""
             If My.Settings.Greek Then

@@ -48,20 +48,21 @@ Public Class frmKeyboard5x6
                 en.Level2Code = en.Level2Code
                 oldTag = en.Level2Code
             End If
-            Dim newForm As New frmKeyboardSelect(Parser, en, Level, buttonNumber, Parser.Rs, oldTag)
-            ' A dialog that reports an error on construction is never shown.
-            If newForm.HasError = True Then
-                Exit Sub
-            Else
-                newForm.ShowDialog()
-            End If
+            Using newForm As New frmKeyboardSelect(Parser, en, Level, buttonNumber, Parser.Rs, oldTag)
+                ' A dialog that reports an error on construction is never shown.
+                If newForm.HasError = True Then
+                    Exit Sub
+                Else
+                    newForm.ShowDialog()
+                End If
 
-            ' The layout is read and redrawn again only when the dialog reports a change.
-            If newForm.DoRead = True Then
-                Parser.READ()
-                Helper.SetButtons(Parser, Level, Me)
-                DevExpress.XtraEditors.XtraMessageBox.Show("Ο προγραμματισμός του πλήκτρου έγινε με επιτυχία", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
-            End If
+                ' The layout is read and redrawn again only when the dialog reports a change.
+                If newForm.DoRead = True Then
+                    Parser.READ()
+                    Helper.SetButtons(Parser, Level, Me)
+                    DevExpress.XtraEditors.XtraMessageBox.Show("Ο προγραμματισμός του πλήκτρου έγινε με επιτυχία", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
+            End Using
 
         End If
     End Sub

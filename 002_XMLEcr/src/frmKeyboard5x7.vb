@@ -47,15 +47,16 @@ Public Class frmKeyboard5x7
                 keyItem.Level2Code = keyItem.Level2Code
                 bt = keyItem.Level2Code
             End If
-            Dim k As New frmKeyboardSelect(Parser, keyItem, Level, but, Parser.Rs, bt)
-            If k.HasError Then Return
-            k.ShowDialog()
-            ' The device is re-read and the keys redrawn only when the editor asks for it.
-            If k.DoRead Then
-                Parser.READ()
-                Helper.SetButtons(Parser, Level, Me)
-                XtraMessageBox.Show("Ο προγραμματισμός του πλήκτρου έγινε με επιτυχία", Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
-            End If
+            Using k As New frmKeyboardSelect(Parser, keyItem, Level, but, Parser.Rs, bt)
+                If k.HasError Then Return
+                k.ShowDialog()
+                ' The device is re-read and the keys redrawn only when the editor asks for it.
+                If k.DoRead Then
+                    Parser.READ()
+                    Helper.SetButtons(Parser, Level, Me)
+                    XtraMessageBox.Show("Ο προγραμματισμός του πλήκτρου έγινε με επιτυχία", Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
+            End Using
         End If
     End Sub
 

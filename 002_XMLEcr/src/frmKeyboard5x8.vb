@@ -47,18 +47,19 @@ Public Class frmKeyboard5x8
             keyItem.Level2Code = keyItem.Level2Code
             val = keyItem.Level2Code
         End If
-        Dim selectForm As New frmKeyboardSelect(Me.Parser, keyItem, Level, id, Parser.Rs, val)
-        If selectForm.HasError Then
-            Return
-        Else
-            selectForm.ShowDialog()
-            ' The keys are re-read and redrawn only when the dialog asks for it.
-            If selectForm.DoRead Then
-                Me.Parser.READ()
-                Helper.SetButtons(Me.Parser, Level, Me)
-                XtraMessageBox.Show("Ο προγραμματισμός του πλήκτρου έγινε με επιτυχία", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Using selectForm As New frmKeyboardSelect(Me.Parser, keyItem, Level, id, Parser.Rs, val)
+            If selectForm.HasError Then
+                Return
+            Else
+                selectForm.ShowDialog()
+                ' The keys are re-read and redrawn only when the dialog asks for it.
+                If selectForm.DoRead Then
+                    Me.Parser.READ()
+                    Helper.SetButtons(Me.Parser, Level, Me)
+                    XtraMessageBox.Show("Ο προγραμματισμός του πλήκτρου έγινε με επιτυχία", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
             End If
-        End If
+        End Using
     End Sub
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click

@@ -55,15 +55,16 @@ Partial Public Class frmKeyboard6x6
 			End If
 		End If
 
-		Dim frm As New frmKeyboardSelect(Parser, kb, Level, v, Parser.Rs, bt)
-		If frm.HasError Then Return
-		frm.ShowDialog()
+		Using frm As New frmKeyboardSelect(Parser, kb, Level, v, Parser.Rs, bt)
+			If frm.HasError Then Return
+			frm.ShowDialog()
 
-		If frm.DoRead Then
-			Parser.READ()
-			Helper.SetButtons(Parser, Level, Me)
-			XtraMessageBox.Show("Ο προγραμματισμός του πλήκτρου έγινε με επιτυχία", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
-		End If
+			If frm.DoRead Then
+				Parser.READ()
+				Helper.SetButtons(Parser, Level, Me)
+				XtraMessageBox.Show("Ο προγραμματισμός του πλήκτρου έγινε με επιτυχία", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+			End If
+		End Using
 	End Sub
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click

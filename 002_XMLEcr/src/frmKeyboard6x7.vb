@@ -65,16 +65,17 @@ Public Class frmKeyboard6x7
             End If
 
 
-            Dim frmsel As New frmKeyboardSelect(Parser, e2, Level, pos, Parser.Rs, rreto1)
-            If (frmsel.HasError) Then Return
-            frmsel.ShowDialog()
+            Using frmsel As New frmKeyboardSelect(Parser, e2, Level, pos, Parser.Rs, rreto1)
+                If (frmsel.HasError) Then Return
+                frmsel.ShowDialog()
 
-            ' Reload and redraw only when the editor asks for it.
-            If (frmsel.DoRead) Then
-                Parser.READ()
-                Helper.SetButtons(Parser, Level, Me)
-                DevExpress.XtraEditors.XtraMessageBox.Show("Ο προγραμματισμός του πλήκτρου έγινε με επιτυχία", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
-            End If
+                ' Reload and redraw only when the editor asks for it.
+                If (frmsel.DoRead) Then
+                    Parser.READ()
+                    Helper.SetButtons(Parser, Level, Me)
+                    DevExpress.XtraEditors.XtraMessageBox.Show("Ο προγραμματισμός του πλήκτρου έγινε με επιτυχία", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
+            End Using
         End If
 
     End Sub

@@ -441,9 +441,9 @@ Public Class frmMain
                 Case Windows.Forms.DialogResult.Yes
                     Dim T As New ToSql(XElement.Load(FileOpen.FileName))
                     If T.CreatedSuccesfully Then
-                        ' File.Copy does not overwrite, so a file with the same name already in
-                        ' the XML folder makes it throw.
-                        IO.File.Copy(FileOpen.FileName, String.Format("{0}\XML\{1}", Application.StartupPath, FileOpen.SafeFileName))
+                        ' A file with the same name already in the XML folder (the same device
+                        ' added again) is replaced.
+                        IO.File.Copy(FileOpen.FileName, String.Format("{0}\XML\{1}", Application.StartupPath, FileOpen.SafeFileName), True)
                         MAINXML = XElement.Load(FileOpen.FileName)
 
                         If My.Settings.Greek Then
@@ -753,7 +753,7 @@ Public Class frmMain
         ServerDatabases.Clear()
         Dim files() As String = IO.Directory.GetFiles(Application.StartupPath & "\DB\", "*.mdb")
         For I As Integer = 0 To files.Count - 1
-            files(I) = files(I).Replace(Application.StartupPath & "\DB\", "").Replace(".mdb", "")
+            files(I) = IO.Path.GetFileNameWithoutExtension(files(I))
         Next
         ServerDatabases = files.ToList
     End Sub

@@ -37,8 +37,6 @@ Public Class frmProfile
     End Sub
     Private Sub GridView1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles GridView1.KeyDown
         Dim dr As DataRow
-        ' The locked and active checks below look only at this focused row, even when several rows
-        ' are selected.
         dr = GridView1.GetDataRow(GridView1.FocusedRowHandle)
 
         If e.KeyData = Keys.Delete Then
@@ -71,18 +69,22 @@ Public Class frmProfile
 
                 Exit Sub
             End If
-            ' If any cell of the focused row equals the active profile's caption, the whole
-            ' deletion is cancelled.
-            For i As Integer = 0 To dr.ItemArray.Length - 1
-                If frmMain.barProfile.Caption = dr.Item(i).ToString Then
-                    If My.Settings.Greek Then
-                        XtraMessageBox.Show("Το συγκεκριμένο προφίλ είναι ενεργό και δεν μπορεί να αφαιρεθεί", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    Else
-                        XtraMessageBox.Show("The specific profile is active and cannot be removed", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            ' If any cell of a selected row equals the active profile's caption, the whole
+            ' deletion is cancelled. The new-item row has no data row and is passed over.
+            For Each Handle As Integer In GridView1.GetSelectedRows
+                dr = GridView1.GetDataRow(Handle)
+                If dr Is Nothing Then Continue For
+                For i As Integer = 0 To dr.ItemArray.Length - 1
+                    If frmMain.barProfile.Caption = dr.Item(i).ToString Then
+                        If My.Settings.Greek Then
+                            XtraMessageBox.Show("Το συγκεκριμένο προφίλ είναι ενεργό και δεν μπορεί να αφαιρεθεί", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Else
+                            XtraMessageBox.Show("The specific profile is active and cannot be removed", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
+                        End If
+                        Exit Sub
                     End If
-                    Exit Sub
-                End If
+                Next
             Next
             Dim selection() As Integer = GridView1.GetSelectedRows
             For i As Integer = 0 To selection.Length - 1

@@ -31,8 +31,14 @@ Public Class frmRepository
         ' This sets TLS 1.2 for the whole process and must run before the request is sent.
         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
         Dim client As HttpClient = New HttpClient()
-        ' .Result blocks the calling thread until the response arrives.
-        Dim AwaitResult As HttpResponseMessage = client.GetAsync(New Uri(url)).Result
+        ' .Result blocks the calling thread until the response arrives. An unreachable service
+        ' gives False, as a refused request does.
+        Dim AwaitResult As HttpResponseMessage
+        Try
+            AwaitResult = client.GetAsync(New Uri(url)).Result
+        Catch ex As AggregateException
+            Return False
+        End Try
 
         If AwaitResult.IsSuccessStatusCode Then
             Dim responseString As String = AwaitResult.Content.ReadAsStringAsync().Result

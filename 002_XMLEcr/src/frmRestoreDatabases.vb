@@ -75,6 +75,8 @@ Public Class frmRestoreDatabases
 
             Dim FI As New FileInfo(MyFiles(f))
             values = FI.Name.Split("@")
+            ' A .bak file not named <device>@<date> is no backup of this program.
+            If values.Length < 2 Then Continue For
 
             Dim dbase As Database = Nothing
             dbase.DatabaseName = values(0)

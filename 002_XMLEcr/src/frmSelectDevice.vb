@@ -96,7 +96,7 @@ Public Class frmSelectDevice
             If fin.Name.StartsWith("_") Then Continue For
             Dim xml1 As XElement
             xml1 = XElement.Load(Files(k))
-            Dim res = xml1.Element("DeviceInfo").Descendants()
+            Dim res = xml1.Element("DeviceInfo")?.Descendants()
             If res IsNot Nothing Then
                 ' Each file needs a DeviceInfo element with at least one child element. The first
                 ' child's value becomes the caption, and First throws if there is none.

@@ -28,8 +28,11 @@ Public Class frmSelectProfile
                 .DisplayMember = "ProfileName"
             End With
 
-            ' The main window's caption holds the display text written by the Ok handler.
-            Me.lkProfile.EditValue = frmMain.barProfile.Caption
+            ' The main window's caption holds the display text written by the Ok handler; the row
+            ' of that name gives the PROFILE_ID value member.
+            For Each Row As DataRow In dt.Rows
+                If Row("ProfileName").ToString = frmMain.barProfile.Caption Then Me.lkProfile.EditValue = Row("PROFILE_ID")
+            Next
 
         Catch ex As Exception
             XtraMessageBox.Show(Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -80,6 +80,13 @@ Public Class DatabaseTests
                        Assert.True(File.Exists(Path.Combine(dir, "DB", "DNK.mdb")))
                        Assert.True(File.Exists(Path.Combine(dir, "XML", "DNK.xml")))
                        Assert.Equal("DNK", chosen)
+                       ' The same device added again, after a restart: its file in the XML folder is replaced.
+                       CloseMain(main)
+                       main = StartMain()
+                       Answer(DialogResult.Yes, DialogResult.No, DialogResult.OK)
+                       FileToChoose = source
+                       main.NAVBAR.OnLinkClicked(Link(main, main.btnCreateDatabase))
+                       Assert.Contains("Για να χρησιμοποιήσετε τη νέα συσκευή", Shown.Last())
                        CloseMain(main)
                    End Sub)
     End Sub
@@ -125,8 +132,28 @@ Public Class DatabaseTests
                        Assert.Contains("Παρακαλώ επιλέξτε προφίλ από τη λίστα", String.Join("|", Shown))
                        Assert.Equal("Shop", main.barProfile.Caption)
                        Assert.Equal(2, PROFILE_ID)
+                       ' Opened again, it shows the chosen profile, which Ok keeps.
+                       dlg.Dispose()
+                       dlg = XMLEcr.My.MyProject.Forms.frmSelectProfile
+                       Dim preselected As Object = Nothing
+                       WhenShown(dlg, Sub()
+                                          preselected = dlg.lkProfile.EditValue
+                                          dlg.btnOk.PerformClick()
+                                      End Sub)
+                       main.NAVBAR.OnLinkClicked(Link(main, main.btnProfileSelect))
+                       Assert.Equal(2, CInt(preselected))
+                       Assert.Equal({"Shop", "2"}, {main.barProfile.Caption, CStr(PROFILE_ID)})
                        CloseMain(main)
                    End Sub)
+    End Sub
+
+    ''' <summary>Presses Insert and waits until the import has ended.</summary>
+    Private Shared Sub Insert(frm As frmImport)
+        frm.btnInsert.PerformClick()
+        Dim until = Date.Now.AddSeconds(20)
+        Do While (frm.BackgroundWorker1.IsBusy OrElse Not frm.btnInsert.Enabled) AndAlso Date.Now < until
+            Application.DoEvents()
+        Loop
     End Sub
 
     <Fact>
@@ -144,17 +171,16 @@ Public Class DatabaseTests
                        FileToChoose = csv
                        frm.btnImport.Controls.OfType(Of Button).Single().PerformClick()
                        Assert.True(frm.LayoutControl2.Items.Count > 1, String.Join("|", Shown))
-                       Dim map = frm.LayoutControl2.Items.OfType(Of DevExpress.XtraLayout.LayoutControlGroup).SelectMany(Function(g) g.Items.OfType(Of DevExpress.XtraLayout.LayoutControlItem)).Where(Function(i) TypeOf i.Control Is DevExpress.XtraEditors.ComboBoxEdit).ToDictionary(Function(i) i.Text, Function(i) CType(i.Control, DevExpress.XtraEditors.ComboBoxEdit))
+                       ' The mapping panel's combos by their fields' captions.
+                       Dim Mapping = Function() frm.LayoutControl2.Items.OfType(Of DevExpress.XtraLayout.LayoutControlGroup).SelectMany(Function(g) g.Items.OfType(Of DevExpress.XtraLayout.LayoutControlItem)).Where(Function(i) TypeOf i.Control Is DevExpress.XtraEditors.ComboBoxEdit).ToDictionary(Function(i) i.Text, Function(i) CType(i.Control, DevExpress.XtraEditors.ComboBoxEdit))
+                       Dim map = Mapping()
                        map("Description").EditValue = "Name"
                        map("Price").EditValue = "Price"
                        map("VAT").EditValue = "Vat"
-                       ' The worker asks for a profile (its frmMain is that thread's own) before the warning.
-                       Answer(DialogResult.OK, DialogResult.Cancel, DialogResult.Yes, DialogResult.OK)
-                       frm.btnInsert.PerformClick()
-                       Dim until = Date.Now.AddSeconds(20)
-                       Do While (frm.BackgroundWorker1.IsBusy OrElse Not frm.btnInsert.Enabled) AndAlso Date.Now < until
-                           Application.DoEvents()
-                       Loop
+                       ' The chosen profile is the main window's: only the warning and the end are shown.
+                       Answer(DialogResult.Yes, DialogResult.OK)
+                       Insert(frm)
+                       Assert.Equal(2, Shown.Count)
                        Assert.True(Rows("SELECT * FROM PLU").Rows.Count = 2, String.Join("|", Shown))
                        Dim t = Rows("SELECT PROFILE_ID, Code, [Description], Price, Dept, VatClass, Active FROM PLU ORDER BY Code")
                        Assert.Equal(2, t.Rows.Count)
@@ -163,6 +189,38 @@ Public Class DatabaseTests
                        Assert.True(CDec(t.Rows(0)("Price")) = 1.5D AndAlso CDec(t.Rows(1)("Price")) = 12D)
                        Assert.Equal(New Object() {"2", "3"}, New Object() {t.Rows(0)("VatClass"), t.Rows(1)("VatClass")})
                        Assert.Equal(1.0, t.Rows(0)("Dept"))
+
+                       ' A table whose first field is a check box: the columns are still found by their captions.
+                       Dim clerk = MAINXML.Descendants("CLERK").Single()
+                       Dim active = clerk.Element("Active")
+                       active.Remove()
+                       clerk.AddFirst(active)
+                       File.WriteAllText(csv, "Pin;Name;Level" & vbCrLf & "1234;Maria;Manager" & vbCrLf, Text.Encoding.GetEncoding(1253))
+                       frm.cmbLook.EditValue = "Χειριστές"
+                       FileToChoose = csv
+                       frm.btnImport.Controls.OfType(Of Button).Single().PerformClick()
+                       map = Mapping()
+                       map("Name").EditValue = "Name"
+                       Answer(DialogResult.Yes, DialogResult.OK)
+                       Insert(frm)
+                       Assert.Equal("Maria", Rows("SELECT ClerkName FROM CLERK").Rows.Cast(Of DataRow).Single()(0))
+
+                       ' A table but no file: the import's error is shown.
+                       frm.Close()
+                       main.btnImportComma.PerformClick()
+                       frm = main.MdiChildren.OfType(Of frmImport).Single()
+                       frm.cmbLook.EditValue = "Είδη"
+                       Answer(DialogResult.Yes, DialogResult.OK)
+                       Insert(frm)
+                       Assert.Equal(2, Shown.Count)
+
+                       ' No profile at all: the user is sent to make one, and nothing is deleted or inserted.
+                       ExecuteSql("DELETE FROM PROFILE")
+                       main.barProfile.Caption = "Προφίλ"
+                       Answer(DialogResult.OK)
+                       Insert(frm)
+                       Assert.Contains("για να δημιουργήσετε ένα νέο Προφίλ", Shown.Single())
+                       Assert.Equal(1, Rows("SELECT * FROM CLERK").Rows.Count)
                        CloseMain(main)
                    End Sub)
     End Sub
@@ -266,10 +324,13 @@ Public Class DatabaseTests
                                       g.CurrentCell = g("ProfileName", 0)
                                       Application.DoEvents()
                                   End Sub
+                       Dim PressDelete = Sub()
+                                             f.GetType().GetMethod("GridView1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.GridView1, New KeyEventArgs(Keys.Delete)})
+                                             Application.DoEvents()
+                                         End Sub
                        Dim Delete = Sub(row As Integer)
                                         g.CurrentCell = g("ProfileName", row)
-                                        f.GetType().GetMethod("GridView1_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.GridView1, New KeyEventArgs(Keys.Delete)})
-                                        Application.DoEvents()
+                                        PressDelete()
                                     End Sub
                        Answer()
                        Type(1, "Shop1")
@@ -291,6 +352,13 @@ Public Class DatabaseTests
                        main.barProfile.Caption = "Shop1"
                        Answer(DialogResult.Yes)
                        Delete(1)
+                       Assert.Contains("είναι ενεργό", Shown.Last())
+                       Assert.Equal(3, Rows("SELECT * FROM PROFILE").Rows.Count)
+                       ' The active profile among the selected rows, with the focus on another one.
+                       g.CurrentCell = g("ProfileName", 2)
+                       g.Rows(1).Selected = True
+                       Answer(DialogResult.Yes)
+                       PressDelete()
                        Assert.Contains("είναι ενεργό", Shown.Last())
                        Assert.Equal(3, Rows("SELECT * FROM PROFILE").Rows.Count)
                        CloseMain(main)

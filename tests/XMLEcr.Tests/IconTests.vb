@@ -41,9 +41,10 @@ Public Class IconTests
                        Using reg As New RegisterStandIn("--keys", "30")
                            Dim album = IO.Path.Combine(IO.Path.GetTempPath(), "xmlecr-album")
                            IO.Directory.CreateDirectory(album)
-                           Using bmp As New Bitmap(200, 100), g = Graphics.FromImage(bmp)
+                           Using bmp As New Bitmap(400, 100), g = Graphics.FromImage(bmp)
                                g.Clear(Color.White)
-                               g.FillEllipse(Brushes.Gray, 20, 10, 160, 80)
+                               g.FillEllipse(Brushes.Gray, 40, 10, 320, 80)
+                               g.FillRectangle(Brushes.Black, 0, 0, 10, 100)
                                bmp.Save(IO.Path.Combine(album, "logo.png"), Imaging.ImageFormat.Png)
                            End Using
                            IO.File.WriteAllText(IO.Path.Combine(album, "notes.txt"), "")
@@ -59,6 +60,8 @@ Public Class IconTests
                                ' Each size of the device's Images group; the preview holds black and white only.
                                f.rdDimensions.SelectedIndex = 1
                                Assert.Equal(New Size(384, 96), f.picPreview1.Image.Size)
+                               ' Resized from the file, not from the 128 x 64 copy with its white bands.
+                               Assert.Equal(Color.Black.ToArgb(), CType(f.picPreview1.Image, Bitmap).GetPixel(2, 48).ToArgb())
                                f.rdDimensions.SelectedIndex = 0
                                Dim preview = CType(f.picPreview1.Image, Bitmap)
                                Assert.Equal(New Size(128, 64), preview.Size)

@@ -80,6 +80,18 @@ Public Class RegisterRuleTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub KeyboardShowsTheErrorOfAFailedIdentityRequest()
+        OnUiThread(Sub()
+                       Using reg As New ScriptedRegister(Function(r) If(r = "v/", "00/v/0/1.00/2/30/200/20/8/10/5/6/0/10/", "04/a/"))
+                           Answer(DialogResult.No)
+                           Using k As New frmKeyboard()
+                               Assert.Contains("{4} Αριθμός εγγραφής εκτός ορίων", Shown.Single())
+                           End Using
+                       End Using
+                   End Sub)
+    End Sub
+
     <Theory>
     <InlineData(False, "G/7/1/2003/0/")>
     <InlineData(True, "G/7/1/2003/")>

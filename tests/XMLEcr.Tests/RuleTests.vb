@@ -82,5 +82,8 @@ Public Class RuleTests
         Assert.Equal(12, CInt(key.Level1Code))
         Assert.Equal(0, CInt(key.Level2Code))
         Assert.Throws(Of IndexOutOfRangeException)(Sub() key.Response = "00/B/")
+        ' Level 1 the clerk code, level 2 the customer code.
+        key.Response = "00/B/2/27/28/"
+        Assert.Equal({"ΚΩΔΙΚΟΣ ΧΕΙΡΙΣΤΗ", "ΚΩΔΙΚΟΣ ΠΕΛΑΤΗ"}, {key.Description1, key.Description2})
     End Sub
 End Class
