@@ -83,16 +83,19 @@ Public Class IconTests
                                Assert.Equal({"128", "64", "64", "0"}, Held("n/1/").Skip(3).Take(4))
                                Assert.Equal(HexRow(CType(f.picPreview1.Image, Bitmap), 9), Held("n/1/10/")(4))
 
-                               ' Cancel: the button's second press while sending.
+                               ' Cancel: the button's second press while sending, when the first row has gone.
                                f.cmbImagePosition.SelectedIndex = 1
                                f.rdDimensions.SelectedIndex = 1
                                ' Dithered again at the new size, after a send too.
                                Assert.Equal(2, Colours(CType(f.picPreview1.Image, Bitmap)))
                                Answer()
-                               Dim caption = f.btnDownload.Text
-                               f.btnDownload.PerformClick()
-                               Assert.True(WaitFor(Function() f.btnDownload.Text <> caption), "the send did not start")
-                               Send(f, caption)
+                               Dim cancel As ComponentModel.ProgressChangedEventHandler = Nothing
+                               cancel = Sub()
+                                            RemoveHandler f.BackgroundWorker1.ProgressChanged, cancel
+                                            f.btnDownload.PerformClick()
+                                        End Sub
+                               AddHandler f.BackgroundWorker1.ProgressChanged, cancel
+                               Send(f)
                                Assert.True(CInt(f.Progress.Text) < 96)
                                Assert.True(CInt(Held("n/2/")(5)) < 96)
                                ' No position command and no success after a cancel.

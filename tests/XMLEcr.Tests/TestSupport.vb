@@ -139,6 +139,10 @@ Public Module TestSupport
         Next
         File.Copy(Path.Combine(source, "DB.mdb"), Path.Combine(dir, "DB.mdb"), True)
         XMLEcr.My.MySettings.Default.Reset()
+        ' Mono's Reset keeps what a run before saved, so each setting is given its default too.
+        For Each p As Configuration.SettingsProperty In XMLEcr.My.MySettings.Default.Properties
+            XMLEcr.My.MySettings.Default(p.Name) = New Configuration.SettingsPropertyValue(p).PropertyValue
+        Next
         Return dir
     End Function
 End Module
