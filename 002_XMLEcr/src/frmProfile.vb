@@ -37,7 +37,6 @@ Public Class frmProfile
     End Sub
     Private Sub GridView1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles GridView1.KeyDown
         Dim dr As DataRow
-        dr = GridView1.GetDataRow(GridView1.FocusedRowHandle)
 
         If e.KeyData = Keys.Delete Then
             Dim WarningText As String = ""

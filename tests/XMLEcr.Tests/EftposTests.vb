@@ -31,30 +31,6 @@ Public Class EftposTests
         XMLEcr.My.MySettings.Default.Reset()
     End Sub
 
-    ''' <summary>Runs open (a menu click) and, once the dialog of type T shows, the script on it; then closes it.</summary>
-    Private Shared Sub WithDialog(Of T As Form)(open As Action, script As Action(Of T))
-        Dim failure As Exception = Nothing
-        Dim ran = False
-        Drive = Function(f)
-                    If Not TypeOf f Is T Then Return False
-                    f.BeginInvoke(Sub()
-                                      Try
-                                          ran = True
-                                          script(CType(f, T))
-                                      Catch ex As Exception
-                                          failure = ex
-                                      Finally
-                                          f.Close()
-                                      End Try
-                                  End Sub)
-                    Return True
-                End Function
-        open()
-        Drive = Nothing
-        If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
-        Assert.True(ran, GetType(T).Name & " did not open")
-    End Sub
-
     Private Shared Sub Fill(f As frmEftPos, n As Integer, desc As String, ip As String, port As Integer, protocol As Short, bitmap As Integer, payment As Integer)
         f.LayoutControl1.Controls("eftPosDesc" & n).Text = desc
         f.LayoutControl1.Controls("txtIpAddress" & n).Text = ip
@@ -76,7 +52,7 @@ Public Class EftposTests
                        Using reg As New RegisterStandIn()
                            Dim main = Connected("DNF")
                            Dim sent As String() = Nothing
-                           WithDialog(Of frmEftPos)(Sub() main.BtnEftPos.PerformClick(),
+                           RegisterTests.WithDialog(Of frmEftPos)(Sub() main.BtnEftPos.PerformClick(),
                                Sub(f)
                                    Assert.IsType(Of frmEftPosNEW)(f)
                                    Fill(f, 1, "BANK A", "10.0.0.5", 2000, 2, 3, 2)
@@ -99,7 +75,7 @@ Public Class EftposTests
                                    f.btnRead1.PerformClick()
                                    Assert.Equal("3", f.bitmapIndex1_1.Text)
                                End Sub)
-                           WithDialog(Of frmEftPos)(Sub() main.BtnEftPos.PerformClick(),
+                           RegisterTests.WithDialog(Of frmEftPos)(Sub() main.BtnEftPos.PerformClick(),
                                Sub(f)
                                    f.btnRead1.PerformClick()
                                    f.btnRead3.PerformClick()
@@ -141,7 +117,7 @@ Public Class EftposTests
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--old")
                            Dim main = Connected("DNF")
-                           WithDialog(Of frmEftPos)(Sub() main.BtnEftPos.PerformClick(),
+                           RegisterTests.WithDialog(Of frmEftPos)(Sub() main.BtnEftPos.PerformClick(),
                                Sub(f)
                                    Assert.IsNotType(Of frmEftPosNEW)(f)
                                    Fill(f, 2, "OLD", "10.0.0.9", 4000, 1, 0, 5)
@@ -162,7 +138,7 @@ Public Class EftposTests
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn()
                            Dim main = Connected("DNF")
-                           WithDialog(Of frmIssuerInfo)(Sub() main.BarButtonItem2.PerformClick(),
+                           RegisterTests.WithDialog(Of frmIssuerInfo)(Sub() main.BarButtonItem2.PerformClick(),
                                Sub(f)
                                    f.btnRead.PerformClick()
                                    Assert.Equal("", f.txtName.Text)
@@ -197,7 +173,7 @@ Public Class EftposTests
                            Dim main = Connected("EDOWEB")
                            Assert.Equal("LANRERO EDO WEB", main.barXML.Caption)
                            Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Always, main.btnActivateWebPages.Visibility)
-                           WithDialog(Of frmActivateWebPages)(Sub() main.btnActivateWebPages.PerformClick(),
+                           RegisterTests.WithDialog(Of frmActivateWebPages)(Sub() main.btnActivateWebPages.PerformClick(),
                                Sub(f)
                                    f.chkServices.SetItemChecked(1, True)
                                    f.btnActivate.PerformClick()
@@ -222,7 +198,7 @@ Public Class EftposTests
                        XMLEcr.My.MySettings.Default.LoadXml = "DNF"
                        Dim main = StartMain()
                        Dim dialogOpened = False
-                       WithDialog(Of UploadSFiles)(Sub() main.btnUploadSFiles.PerformClick(),
+                       RegisterTests.WithDialog(Of UploadSFiles)(Sub() main.btnUploadSFiles.PerformClick(),
                            Sub(f)
                                Dim inner = Drive
                                Drive = Function(d)
@@ -238,7 +214,7 @@ Public Class EftposTests
 
                        Using reg As New RegisterStandIn()
                            main = Connected("DNF")
-                           WithDialog(Of UploadSFiles)(Sub() main.btnUploadSFiles.PerformClick(),
+                           RegisterTests.WithDialog(Of UploadSFiles)(Sub() main.btnUploadSFiles.PerformClick(),
                                Sub(f)
                                    Answer()
                                    f.btnSend.PerformClick()

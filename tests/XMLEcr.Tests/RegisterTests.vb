@@ -51,13 +51,7 @@ Public Class RegisterTests
                                Assert.False(MACHINE_CONNECTED)
                                Dim reply As String() = Nothing
                                Answer()
-                               WithDialog(Of frmConnection)(Sub() reply = Ask("v/", ""),
-                                   Sub(c)
-                                       c.rdVia.SelectedIndex = CInt(frmMain.ConnectVia.EthernetTCP)
-                                       c.txtIP.Text = "127.0.0.1"
-                                       Answer(DialogResult.OK)
-                                       c.btnConnect.PerformClick()
-                                   End Sub)
+                               WithDialog(Of frmConnection)(Sub() reply = Ask("v/", ""), AddressOf ConnectTcp)
                                Assert.NotNull(reply)
 
                                Answer()
@@ -131,6 +125,14 @@ Public Class RegisterTests
         Assert.True(ran, GetType(T).Name & " did not open")
     End Sub
 
+    ''' <summary>The connection dialog that the program opened, connected to the stand-in over TCP.</summary>
+    Private Shared Sub ConnectTcp(c As frmConnection)
+        c.rdVia.SelectedIndex = CInt(frmMain.ConnectVia.EthernetTCP)
+        c.txtIP.Text = "127.0.0.1"
+        Answer(DialogResult.OK)
+        c.btnConnect.PerformClick()
+    End Sub
+
     ''' <summary>The next file dialog gets this path typed in and its Open or Save button pressed.</summary>
     Friend Shared Sub ChooseFile(path As String)
         Dim outer = Drive
@@ -165,10 +167,7 @@ Public Class RegisterTests
                                        WithDialog(Of frmConnection)(Sub() f.btnOk.PerformClick(),
                                            Sub(c)
                                                Assert.Equal("Συσκευή", main.barXML.Caption)
-                                               c.rdVia.SelectedIndex = CInt(frmMain.ConnectVia.EthernetTCP)
-                                               c.txtIP.Text = "127.0.0.1"
-                                               Answer(DialogResult.OK)
-                                               c.btnConnect.PerformClick()
+                                               ConnectTcp(c)
                                            End Sub)
                                        Assert.True(MACHINE_CONNECTED)
                                        f.btnOk.PerformClick()
