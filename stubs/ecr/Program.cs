@@ -122,7 +122,7 @@ namespace EcrStandIn
                 for (var d = new DirectoryInfo(start); d != null; d = d.Parent)
                     foreach (var name in new[] { "_DNF.xml", "DNF.xml" })
                     {
-                        var p = Path.Combine(d.FullName, "002_XMLEcr", "src", "XML", name);
+                        var p = Path.Combine(d.FullName, "XMLEcr", "XML", name);
                         if (File.Exists(p)) return p;
                     }
             return null;
