@@ -2,7 +2,7 @@ Imports System.IO
 Imports XMLEcr
 
 ''' <summary>
-''' Devices, profiles and their databases (jobs J1, J7-J10, J13, J16-J18) and the rules they rest on,
+''' Devices, profiles and their databases and the rules they rest on,
 ''' through the Jet stand-in.
 ''' </summary>
 Public Class DatabaseTests
@@ -35,7 +35,7 @@ Public Class DatabaseTests
     End Function
 
     <Fact>
-    Public Sub J1_PendingDeviceBecomesItsDatabaseAndTheChosenDeviceComesBack()
+    Public Sub PendingDeviceBecomesItsDatabaseAndTheChosenDeviceComesBack()
         OnUiThread(Sub()
                        Dim dir = FreshProgramFolder()
                        Dim main = StartMain()
@@ -61,7 +61,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J7_AddDeviceMakesItsDatabaseCopiesTheFileAndOffersItChosen()
+    Public Sub AddDeviceMakesItsDatabaseCopiesTheFileAndOffersItChosen()
         OnUiThread(Sub()
                        ' A device is chosen already: the new one is offered chosen all the same.
                        Dim main = StartWithDevice()
@@ -92,7 +92,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J8_SelectDeviceOfflineShowsItsFieldsAndLoadsItsGroups()
+    Public Sub SelectDeviceOfflineShowsItsFieldsAndLoadsItsGroups()
         OnUiThread(Sub()
                        FreshProgramFolder()
                        Dim main = StartMain()
@@ -114,7 +114,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J9_SelectProfileListsThemNamesTheGroupAndAsksForOne()
+    Public Sub SelectProfileListsThemNamesTheGroupAndAsksForOne()
         OnUiThread(Sub()
                        Dim main = StartWithDevice()
                        ExecuteSql("INSERT INTO PROFILE (ProfileName) VALUES ('Shop')")
@@ -157,7 +157,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J13_ImportACsvFileIntoTheItemsOfTheChosenProfile()
+    Public Sub ImportACsvFileIntoTheItemsOfTheChosenProfile()
         OnUiThread(Sub()
                        Dim main = StartWithDevice()
                        main.barProfile.Caption = "DEFAULT"
@@ -226,7 +226,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J16_ExecuteSqlScriptRunsOnItsDeviceAndShowsTheEnginesMessage()
+    Public Sub ExecuteSqlScriptRunsOnItsDeviceAndShowsTheEnginesMessage()
         OnUiThread(Sub()
                        Dim main = StartWithDevice()
                        Dim good = Path.Combine(Path.GetTempPath(), "DNF@x.sql")
@@ -259,7 +259,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J17_BackupCopiesTheCheckedDevicesDatabasesToTheChosenFolder()
+    Public Sub BackupCopiesTheCheckedDevicesDatabasesToTheChosenFolder()
         OnUiThread(Sub()
                        Dim dir = FreshProgramFolder()
                        File.WriteAllText(Path.Combine(dir, "XML", "_DNK.xml"), File.ReadAllText(Path.Combine(dir, "XML", "_DNF.xml")).Replace("db=""DNF""", "db=""DNK""").Replace("NOVA II (DNF)", "MIRKA III (DNK)"))
@@ -277,7 +277,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J18_RestoreListsTheBackupsAndPutsTheCheckedOneBack()
+    Public Sub RestoreListsTheBackupsAndPutsTheCheckedOneBack()
         OnUiThread(Sub()
                        Dim main = StartWithDevice()
                        Dim folder = Path.GetFullPath(XMLEcr.My.MySettings.Default.BackupDirectory)
@@ -310,7 +310,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub J10_ProfilesAddedRenamedAndDeletedWithTheirNamesChecked()
+    Public Sub ProfilesAddedRenamedAndDeletedWithTheirNamesChecked()
         OnUiThread(Sub()
                        Dim main = StartWithDevice()
                        main.NAVBAR.OnLinkClicked(Link(main, main.btnProfileEdit))

@@ -1,6 +1,6 @@
 Imports XMLEcr
 
-''' <summary>J27-J30: EFTPOS slots, invoice issuer, web services and the day's files, against the register stand-in.</summary>
+''' <summary>EFTPOS slots, invoice issuer, web services and the day's files, against the register stand-in.</summary>
 Public Class EftposTests
     ''' <summary>The main window started with the saved device and joined to the register through the connection dialog (TCP).</summary>
     Private Shared Function Connected(device As String) As frmMain
@@ -47,7 +47,7 @@ Public Class EftposTests
     End Sub
 
     <Fact>
-    Public Sub J28_EftposOnANewRegister_ProgramReadDeleteCheckProtocolAndARefusedValue()
+    Public Sub EftposOnANewRegister_ProgramReadDeleteCheckProtocolAndARefusedValue()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn()
                            Dim main = Connected("DNF")
@@ -113,7 +113,7 @@ Public Class EftposTests
     End Sub
 
     <Fact>
-    Public Sub J28_EftposOnAnOldRegister_ProgramsAndReadsBack()
+    Public Sub EftposOnAnOldRegister_ProgramsAndReadsBack()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--old")
                            Dim main = Connected("DNF")
@@ -134,7 +134,7 @@ Public Class EftposTests
     End Sub
 
     <Fact>
-    Public Sub J29_IssuerDetailsReadChangeProgramReadBack()
+    Public Sub IssuerDetailsReadChangeProgramReadBack()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn()
                            Dim main = Connected("DNF")
@@ -167,7 +167,7 @@ Public Class EftposTests
     End Sub
 
     <Fact>
-    Public Sub J30_ActivateServicesShowsForAListedCaptionAndReachesTheRegister()
+    Public Sub ActivateServicesShowsForAListedCaptionAndReachesTheRegister()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn()
                            Dim main = Connected("EDOWEB")
@@ -191,7 +191,7 @@ Public Class EftposTests
     End Sub
 
     <Fact>
-    Public Sub J27_DayFiles_NoConnectionOpensTheDialog_ThenTheRegistersAnswerIsShown()
+    Public Sub DayFiles_NoConnectionOpensTheDialog_ThenTheRegistersAnswerIsShown()
         OnUiThread(Sub()
                        FreshProgramFolder()
                        NoConnection()

@@ -1,7 +1,7 @@
 Imports XMLEcr
 Imports System.Drawing
 
-''' <summary>J24: an icon chosen from the album, dithered and sent to the register row by row.</summary>
+''' <summary>An icon chosen from the album, dithered and sent to the register row by row.</summary>
 Public Class IconTests
     ''' <summary>The image's rows as the register takes them: 1 for white, four pixels a hex digit.</summary>
     Private Shared Function HexRow(img As Bitmap, y As Integer) As String
@@ -36,7 +36,7 @@ Public Class IconTests
     End Sub
 
     <Fact>
-    Public Sub J24_AChosenImageIsDitheredToEachSizeAndSentRowByRow_CancelStopsASend()
+    Public Sub AChosenImageIsDitheredToEachSizeAndSentRowByRow_CancelStopsASend()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30")
                            Dim album = IO.Path.Combine(IO.Path.GetTempPath(), "xmlecr-album")

@@ -1,6 +1,6 @@
 Imports XMLEcr
 
-''' <summary>The main window's own jobs (J1-J6), run from the window as the program makes it.</summary>
+''' <summary>The main window's own jobs, run from the window as the program makes it.</summary>
 Public Class MainWindowTests
     ''' <summary>Saves the settings, drops what is in memory and makes the main window anew.</summary>
     Private Shared Function Restart(main As frmMain) As frmMain
@@ -11,7 +11,7 @@ Public Class MainWindowTests
     End Function
 
     <Fact>
-    Public Sub J1_MainWindowOpensWithMenusNavGroupsAndStatusBar()
+    Public Sub MainWindowOpensWithMenusNavGroupsAndStatusBar()
         OnUiThread(Sub()
                        FreshProgramFolder()
                        Dim main = StartMain()
@@ -23,7 +23,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J2_ExitAsksFirst_NoKeepsTheWindow_YesClosesIt()
+    Public Sub ExitAsksFirst_NoKeepsTheWindow_YesClosesIt()
         OnUiThread(Sub()
                        FreshProgramFolder()
                        Dim main = StartMain()
@@ -40,7 +40,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J3_AboutShowsTheVersionLine()
+    Public Sub AboutShowsTheVersionLine()
         OnUiThread(Sub()
                        FreshProgramFolder()
                        Dim main = StartMain()
@@ -53,7 +53,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J4_TheSkinSavedInSettingsIsInForceAfterARestart()
+    Public Sub TheSkinSavedInSettingsIsInForceAfterARestart()
         OnUiThread(Sub()
                        FreshProgramFolder()
                        Dim main = StartMain()
@@ -69,7 +69,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J5_EnglishIsSavedAndTheCaptionsAreEnglishAfterARestart()
+    Public Sub EnglishIsSavedAndTheCaptionsAreEnglishAfterARestart()
         OnUiThread(Sub()
                        FreshProgramFolder()
                        Dim main = StartMain()
@@ -85,7 +85,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J6_TheManualIsHandedToTheSystemOrSaidToBeMissing()
+    Public Sub TheManualIsHandedToTheSystemOrSaidToBeMissing()
         OnUiThread(Sub()
                        FreshProgramFolder()
                        Dim manual = IO.Path.Combine(Application.StartupPath, "manual.pdf")

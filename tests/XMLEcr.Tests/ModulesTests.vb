@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' J32-J34: the Modules dialog and its activation keys, the labels design screen behind the key,
+''' The Modules dialog and its activation keys, the labels design screen behind the key,
 ''' and the labels print. No test makes a key that passes the check.
 ''' </summary>
 Public Class ModulesTests
@@ -29,7 +29,7 @@ Public Class ModulesTests
     End Function
 
     <Fact>
-    Public Sub J32_ModulesListsLabelingRefusesAWrongKeyAndShowsItAtTheNextOpening()
+    Public Sub ModulesListsLabelingRefusesAWrongKeyAndShowsItAtTheNextOpening()
         OnUiThread(Sub()
                        FreshFolderWithLabeling()
                        Dim main = StartMain()
@@ -64,7 +64,7 @@ Public Class ModulesTests
     End Sub
 
     <Fact>
-    Public Sub J33_DesignWithoutAValidKeySaysNotActivatedAndHostsNoModule()
+    Public Sub DesignWithoutAValidKeySaysNotActivatedAndHostsNoModule()
         OnUiThread(Sub()
                        FreshFolderWithLabeling()
                        XMLEcr.My.Settings.keyLabelingDll = WrongKey
@@ -81,7 +81,7 @@ Public Class ModulesTests
     End Sub
 
     <Fact>
-    Public Sub J34_PrintPreviewsTheDevicesCustomersCancelLeavesAndTheLayoutIsRemembered()
+    Public Sub PrintPreviewsTheDevicesCustomersCancelLeavesAndTheLayoutIsRemembered()
         OnUiThread(Sub()
                        FreshFolderWithLabeling()
                        XMLEcr.My.Settings.LoadXml = "DNF"

@@ -1,6 +1,6 @@
 Imports XMLEcr
 
-''' <summary>The jobs that talk to the register (J8, J20-J23, J25, J26), against the register stand-in.</summary>
+''' <summary>The jobs that talk to the register, against the register stand-in.</summary>
 Public Class RegisterTests
     Const UdpPort As String = "9302"
     Const CloudPort As String = "9181"
@@ -35,7 +35,7 @@ Public Class RegisterTests
     End Function
 
     <Fact>
-    Public Sub J20_EachWayConnectsAndAWrongAddressIsNotFound()
+    Public Sub EachWayConnectsAndAWrongAddressIsNotFound()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30", "--udp-port", UdpPort, "--cloud-port", CloudPort)
                            Dim main = StartWithDevice()
@@ -78,7 +78,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J20_AnOldRegisterIsKnownByItsProtocolField()
+    Public Sub AnOldRegisterIsKnownByItsProtocolField()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30", "--old")
                            Dim main = StartWithDevice()
@@ -153,7 +153,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J8_SelectDeviceOpensTheConnectionDialogUntilConnected()
+    Public Sub SelectDeviceOpensTheConnectionDialogUntilConnected()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30")
                            Dim main = StartWithDevice("")
@@ -189,7 +189,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J21_SendCommandAnswersCompletedOrTheErrorText()
+    Public Sub SendCommandAnswersCompletedOrTheErrorText()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30")
                            Dim main = StartWithDevice()
@@ -218,7 +218,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J26_ClockSyncRefusesBadKeysAndSynchronises()
+    Public Sub ClockSyncRefusesBadKeysAndSynchronises()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30")
                            Dim main = StartWithDevice()
@@ -258,7 +258,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J22_ProgramKeyboard_30KeysShowTheRegistersCaptionsAndTakeNewFunctionsOnBothLevels()
+    Public Sub ProgramKeyboard_30KeysShowTheRegistersCaptionsAndTakeNewFunctionsOnBothLevels()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30")
                            Dim main = StartWithDevice()
@@ -302,7 +302,7 @@ Public Class RegisterTests
     <InlineData(36, GetType(frmKeyboard6x6))>
     <InlineData(40, GetType(frmKeyboard5x8))>
     <InlineData(42, GetType(frmKeyboard6x7))>
-    Public Sub J22_ProgramKeyboardOpensTheLayoutOfTheKeyCount(keys As Integer, layout As Type)
+    Public Sub ProgramKeyboardOpensTheLayoutOfTheKeyCount(keys As Integer, layout As Type)
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", CStr(keys))
                            Dim main = StartWithDevice()
@@ -331,7 +331,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J23_ExportedKeysComeBackOnImportAndAnotherRegistersFileIsRefused()
+    Public Sub ExportedKeysComeBackOnImportAndAnotherRegistersFileIsRefused()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30")
                            Dim main = StartWithDevice()
@@ -377,7 +377,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub J25_TaxServiceDetailsAreRefusedWhenEmptyAndStoredWhenValid()
+    Public Sub TaxServiceDetailsAreRefusedWhenEmptyAndStoredWhenValid()
         OnUiThread(Sub()
                        Using reg As New RegisterStandIn("--keys", "30")
                            Dim main = StartWithDevice()

@@ -1,6 +1,6 @@
 Imports XMLEcr
 
-''' <summary>The tables of a device (frmPLU), statistics, export and print: jobs J11, J12, J19, J14, J15.</summary>
+''' <summary>The tables of a device (frmPLU), statistics, export and print.</summary>
 Public Class TableTests
 
     ''' <summary>
@@ -86,7 +86,7 @@ Public Class TableTests
     End Function
 
     <Fact>
-    Public Sub J11_ItemsOfTheChosenProfileAreShownEditedAndKept()
+    Public Sub ItemsOfTheChosenProfileAreShownEditedAndKept()
         OnUiThread(Sub()
                        Dim main = StartWithDevice()
                        Try
@@ -158,7 +158,7 @@ Public Class TableTests
     End Sub
 
     <Fact>
-    Public Sub J12_EveryTableDownloadsAndUploadsEditedThenAllRows()
+    Public Sub EveryTableDownloadsAndUploadsEditedThenAllRows()
         Using New RegisterStandIn()
             OnUiThread(Sub()
                            Dim main = StartWithDevice()
@@ -200,7 +200,7 @@ Public Class TableTests
     End Sub
 
     <Fact>
-    Public Sub J19_StatisticsAreReadShownAndKept()
+    Public Sub StatisticsAreReadShownAndKept()
         Using New RegisterStandIn()
             OnUiThread(Sub()
                            Dim main = StartWithDevice()
@@ -224,7 +224,7 @@ Public Class TableTests
     End Sub
 
     <Fact>
-    Public Sub J14_J15_OpenTableExportsToEachFormatAndPrints()
+    Public Sub OpenTableExportsToEachFormatAndPrints()
         OnUiThread(Sub()
                        Dim main = StartWithDevice()
                        Try
