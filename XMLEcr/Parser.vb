@@ -16,7 +16,7 @@ Public Class Parser
 
 
     Public Property ECR_BUTTONS As New List(Of Enu)
-    Public Property ALL_BUTTONS As New List(Of TEST)
+    Public Property ALL_BUTTONS As New List(Of KeyFunction)
     Public DeviceVersion As DeviceVersion
 
     Public DeviceID As DeviceID
@@ -64,7 +64,7 @@ Public Class Parser
                     ' Both lists are rebuilt on every call, so repeated reads do not pile up
                     ' entries.
                     Me.ECR_BUTTONS = New List(Of Enu)
-                    Me.ALL_BUTTONS = New List(Of TEST)
+                    Me.ALL_BUTTONS = New List(Of KeyFunction)
                     Dim BTN As New Enu
                     For Each item In [System].[Enum].GetValues(GetType(ButtonType))
                         Dim Value As ButtonType = item
@@ -72,7 +72,7 @@ Public Class Parser
                         ' With TotalPlus = 2 you get codes PLUS_2001 + 0..2, labelled ΕΙΔΟΣ 1..3.
                         If Value = ButtonType.PLUS_2001 Then
                             For i = 0 To Me.DeviceVersion.TotalPlus
-                                Me.ALL_BUTTONS.Add(New TEST(GroupType.Plus, Value + i, String.Format("ΕΙΔΟΣ {0}", i + 1), True))
+                                Me.ALL_BUTTONS.Add(New KeyFunction(GroupType.Plus, Value + i, String.Format("ΕΙΔΟΣ {0}", i + 1), True))
                             Next
                         Else
                             Me.ALL_BUTTONS.Add(BTN.GetDescription(Value))

@@ -14,7 +14,7 @@ Public Class frmKeyboardSelect
 
     ' ReSharper disable once InconsistentNaming
     Public ID As ButtonType
-    Public TEST As TEST
+    Public KeyFunction As KeyFunction
 
     Public HasError As Boolean
 
@@ -31,10 +31,10 @@ Public Class frmKeyboardSelect
         Me.ID = buttonType
         Me.ButtonIndex = index
         Rs = serial
-        TEST = (From c As TEST In Me.Parser.ALL_BUTTONS Where c.ButtonType = buttonType).FirstOrDefault()
+        KeyFunction = (From c As KeyFunction In Me.Parser.ALL_BUTTONS Where c.ButtonType = buttonType).FirstOrDefault()
 
         ' The constructor stops here, and HasError lets the caller skip showing the dialog.
-        If TEST Is Nothing Then
+        If KeyFunction Is Nothing Then
             XtraMessageBox.Show("Μη επιτρεπτή λειτουργία", Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             HasError = True
             Return
@@ -42,11 +42,11 @@ Public Class frmKeyboardSelect
 
         ' The order of cmbGroups items must match the GroupType values, because the group index
         ' and the enum are cast back and forth. Index 0 is the "please choose" placeholder.
-        cmbGroups.SelectedIndex = CInt(TEST.GroupType)
-        Text = $"{Text} {Me.TEST.Description}"
-        fillCombos(TEST.GroupType)
+        cmbGroups.SelectedIndex = CInt(KeyFunction.GroupType)
+        Text = $"{Text} {Me.KeyFunction.Description}"
+        fillCombos(KeyFunction.GroupType)
         ' This must follow fillCombos, which clears the items and leaves nothing selected.
-        cmbDropDown.SelectedItem = TEST.Description
+        cmbDropDown.SelectedItem = KeyFunction.Description
 
     End Sub
 
@@ -60,7 +60,7 @@ Public Class frmKeyboardSelect
                 cmbDropDown.Items.Add($"ΕΙΔΟΣ {i}")
             Next
         Else
-            Dim ff = From c As TEST In Me.Parser.ALL_BUTTONS Where c.GroupType = groupType
+            Dim ff = From c As KeyFunction In Me.Parser.ALL_BUTTONS Where c.GroupType = groupType
             For Each t In ff
                 cmbDropDown.Items.Add(t.Description)
             Next
@@ -75,7 +75,7 @@ Public Class frmKeyboardSelect
 
         ' The dropdown index is used as a position within the buttons of the selected group, so
         ' both lists must be in the same order.
-        Dim bb As List(Of TEST) = Me.Parser.ALL_BUTTONS.Where(Function(c) c.GroupType = cmbGroups.SelectedIndex).ToList()
+        Dim bb As List(Of KeyFunction) = Me.Parser.ALL_BUTTONS.Where(Function(c) c.GroupType = cmbGroups.SelectedIndex).ToList()
         Dim selectedType As ButtonType = bb(cmbDropDown.SelectedIndex).ButtonType
 
         Dim ΔΕΤΗΣ As Integer = Integer.Parse(CStr(CInt(selectedType)))

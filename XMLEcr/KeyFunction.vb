@@ -1,4 +1,4 @@
-Public Class TEST
+Public Class KeyFunction
 
     Public Property GroupType As GroupType
     Public Property ButtonType As ButtonType
