@@ -147,14 +147,14 @@ Module Helper
             End If
             Dim dr As DialogResult = (XtraMessageBox.Show("Το αρχείο περιέχει προγραμματισμό πλήκτρων για τη συσκευή" & vbNewLine & KeysInJson.DeviceId.DeviceSerialNumber, KeysInJson.DeviceId.DeviceSerialNumber, MessageBoxButtons.OK, MessageBoxIcon.Information))
             If dr <> DialogResult.OK Then Exit Sub
-            Parser.ECR_BUTTONS = New List(Of Enu)
+            Parser.ECR_BUTTONS = New List(Of KeyboardKey)
             Parser.ECR_BUTTONS = KeysInJson.Keyes
             SetButtons(Parser, level, form)
             Dim answer As DialogResult = XtraMessageBox.Show("Η εισαγωγή του αρχείου έγινε με επιτυχία." & vbNewLine & "Θελετε να πραγματοποιηθεί ο προγραμματισμός των πλήκτρων;", Parser.DeviceID.DeviceSerialNumber, MessageBoxButtons.OKCancel, MessageBoxIcon.Question, DevExpress.Utils.DefaultBoolean.True)
             If answer <> DialogResult.OK Then Exit Sub
 
             Dim writeCommand As String = ""
-            For Each btn As Enu In Parser.ECR_BUTTONS
+            For Each btn As KeyboardKey In Parser.ECR_BUTTONS
                 ' SHIFT keys are never programmed at either level.
                 If btn.Level1Code <> ButtonType.SHIFT Then
                     If btn.AllowProgram1 Then
@@ -187,7 +187,7 @@ Module Helper
             If TypeOf ctrl Is SimpleButton Then
                 ' Buttons are matched to keys by control Name; buttons with no matching key keep
                 ' their text, state and Tag.
-                Dim e As Enu = (From b As Enu In Parser.ECR_BUTTONS
+                Dim e As KeyboardKey = (From b As KeyboardKey In Parser.ECR_BUTTONS
                     Where b.Name = CType(ctrl, SimpleButton).Name
                     Select b).FirstOrDefault
                 If Not e Is Nothing Then

@@ -8,7 +8,7 @@ Public Class Machine
 
     Public Property DeviceVersion As New DeviceVersion
     Public Property DeviceId As New DeviceID
-    Public Property Keyes As New List(Of Enu)
+    Public Property Keyes As New List(Of KeyboardKey)
 
 
 End Class

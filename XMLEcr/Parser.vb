@@ -9,13 +9,13 @@ Public Class Parser
     Public Property MaxDiscountsMarkups As Integer
     Public Level1Code As Integer
     Public Level2Code As Integer
-    Public Level1Enu As Enu
-    Public Level2Enu As Enu
+    Public Level1Key As KeyboardKey
+    Public Level2Key As KeyboardKey
     Public Text As String
     Public Property Rs As Rs232MAT = Nothing
 
 
-    Public Property ECR_BUTTONS As New List(Of Enu)
+    Public Property ECR_BUTTONS As New List(Of KeyboardKey)
     Public Property ALL_BUTTONS As New List(Of KeyFunction)
     Public DeviceVersion As DeviceVersion
 
@@ -63,9 +63,9 @@ Public Class Parser
 
                     ' Both lists are rebuilt on every call, so repeated reads do not pile up
                     ' entries.
-                    Me.ECR_BUTTONS = New List(Of Enu)
+                    Me.ECR_BUTTONS = New List(Of KeyboardKey)
                     Me.ALL_BUTTONS = New List(Of KeyFunction)
-                    Dim BTN As New Enu
+                    Dim BTN As New KeyboardKey
                     For Each item In [System].[Enum].GetValues(GetType(ButtonType))
                         Dim Value As ButtonType = item
                         ' PLUS_2001 expands to TotalPlus + 1 entries (0 to TotalPlus inclusive).
@@ -94,7 +94,7 @@ Public Class Parser
                             request = String.Format("B/{0}/0/", i)
                         End If
 
-                        Dim etyPayment As New Enu
+                        Dim etyPayment As New KeyboardKey
                         etyPayment.Id = i
                         Dim ErrCode As Byte
                         Select Case frmMain.CV

@@ -31,7 +31,7 @@ Public Class TestPad
                 '
                 _errStr_D = "v/" '#request simes proiontos
                 '#
-                Dim En As New Enu
+                Dim En As New KeyboardKey
                 ' Nothing for a Byte is 0, which counts as success. If the connection type matches
                 ' no case below, the value stays 0 and the success branch runs.
                 Dim _ErrNumbResult As Byte = Nothing
@@ -134,7 +134,7 @@ Public Class TestPad
             '
             _errStr_D = txtDataToSend.Text & "/"
             '#
-            Dim En As New Enu
+            Dim En As New KeyboardKey
             Dim _ErrNumbResult As Byte = Nothing
             '
             '------

@@ -35,7 +35,7 @@ Public Class frmKeyboard
         Dim t As String = "v/"
         Dim Ns As Boolean = False
         Dim lbError As Byte
-        Dim er As New Enu
+        Dim er As New KeyboardKey
 
         Select Case frmMain.CV
             Case frmMain.ConnectVia.SerialPort

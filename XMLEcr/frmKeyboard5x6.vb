@@ -24,7 +24,7 @@ Public Class frmKeyboard5x6
         ' Relies on control names being "b" plus digits; "b17" gives key 17. Renaming a button
         ' makes Parse throw.
         Dim buttonNumber As Integer = Integer.Parse(b.Name.Replace("b", ""))
-        Dim en As Enu = b.Tag
+        Dim en As KeyboardKey = b.Tag
         ' A key without a Tag does nothing.
         If en Is Nothing Then
             Exit Sub

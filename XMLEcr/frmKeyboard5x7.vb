@@ -27,7 +27,7 @@ Public Class frmKeyboard5x7
     Private Sub b2_Click(sender As Object, e As EventArgs) Handles b8.Click, b7.Click, b6.Click, b5.Click, b4.Click, b33.Click, b32.Click, b34.Click, b31.Click, b30.Click, b3.Click, b29.Click, b28.Click, b27.Click, b26.Click, b25.Click, b24.Click, b23.Click, b22.Click, b21.Click, b20.Click, b2.Click, b19.Click, b18.Click, b17.Click, b16.Click, b15.Click, b14.Click, b13.Click, b12.Click, b11.Click, b10.Click, b1.Click, b9.Click
         Dim bu = CType(sender, SimpleButton)
         Dim but = Integer.Parse(bu.Name.Replace("b", ""))
-        Dim keyItem = CType(bu.Tag, Enu)
+        Dim keyItem = CType(bu.Tag, KeyboardKey)
         If keyItem Is Nothing Then Return
         Dim bt As ButtonType
         ' A key coded SHIFT at either level only toggles the level and redraws; it never opens the

@@ -25,7 +25,7 @@ Public Class frmKeyboard5x8
         ' The key number comes from the button's name with "b" removed, so "b17" gives 17.
         ' Renaming a key button breaks this parse.
         Dim id = Integer.Parse(b.Name.Replace("b", ""))
-        Dim keyItem As Enu = b.Tag
+        Dim keyItem As KeyboardKey = b.Tag
         ' Buttons with no Tag assigned by Helper.SetButtons do nothing.
         If keyItem Is Nothing Then Return
         ' A shift key on either level only toggles the level and redraws every key. It never opens

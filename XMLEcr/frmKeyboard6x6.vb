@@ -29,7 +29,7 @@ Partial Public Class frmKeyboard6x6
 		' The key number comes from the control name, e.g. "b17" gives 17, so renaming a button
 		' changes the key it programs.
 		Dim v As Integer = Integer.Parse(But.Name.Replace("b", ""))
-		Dim kb As Enu = CType(But.Tag, Enu)
+		Dim kb As KeyboardKey = CType(But.Tag, KeyboardKey)
 
 		' Buttons without a Tag do nothing.
 		If kb Is Nothing Then Return

@@ -37,9 +37,9 @@ Public Class frmKeyboard6x7
         ' changes which key it edits.
         Dim pos As Integer = Integer.Parse(selButt.Name.Replace("b", ""))
 
-        Dim e2 As Enu = DirectCast(selButt.Tag, Enu)
+        Dim e2 As KeyboardKey = DirectCast(selButt.Tag, KeyboardKey)
 
-        ' A key whose Tag holds no Enu does nothing.
+        ' A key whose Tag holds no KeyboardKey does nothing.
         If (e2 Is Nothing) Then Return
 
 

@@ -5,7 +5,7 @@ Imports DevExpress.XtraEditors
 Public Class frmKeyboardSelect
 
     Public Property Parser As Parser
-    Public Property Enu As Enu
+    Public Property KeyboardKey As KeyboardKey
     Public Property ButtonIndex As Integer
     Public Property Rs As Rs232MAT
     Public Property DoRead As Boolean
@@ -18,14 +18,14 @@ Public Class frmKeyboardSelect
 
     Public HasError As Boolean
 
-    Sub New(pars As Parser, e As Enu, level As Lev, index As Integer, serial As Rs232MAT, buttonType As ButtonType)
+    Sub New(pars As Parser, e As KeyboardKey, level As Lev, index As Integer, serial As Rs232MAT, buttonType As ButtonType)
 
         ' This call is required by the designer.
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
         Me.Parser = pars
-        Me.Enu = e
+        Me.KeyboardKey = e
         Me.LEVEL = CInt(level)
         Me.INDEX = index
         Me.ID = buttonType

@@ -102,7 +102,7 @@ Public Class RegisterRuleTests
                            frmMain.IsOldDevice = old
                            Dim p = ParserOf(0)
                            p.READ()
-                           Dim d As New frmKeyboardSelect(p, New Enu, Lev.Level2, 7, Nothing, ButtonType.PLUS_2001)
+                           Dim d As New frmKeyboardSelect(p, New KeyboardKey, Lev.Level2, 7, Nothing, ButtonType.PLUS_2001)
                            d.Show()
                            d.cmbDropDown.SelectedIndex = 2
                            refuse = True

@@ -269,7 +269,7 @@ Public Class RegisterTests
                                    Sub(f)
                                        ' The stand-in's first keys: paper feed, open drawer, void; key 5 is SHIFT.
                                        Assert.Equal({"ΠΡΟΩΘΗΣΗ ΧΑΡΤΟΤΑΙΝΙΑΣ", "ΑΝΟΙΓΜΑ ΣΥΡΤΑΡΙΟΥ", "ΑΜΕΣΗ ΔΙΟΡΘΩΣΗ"}, {f.b1.Text, f.b2.Text, f.b3.Text})
-                                       Assert.Equal(30, Enumerable.Range(1, 30).Count(Function(k) TypeOf f.Controls("b" & k).Tag Is Enu))
+                                       Assert.Equal(30, Enumerable.Range(1, 30).Count(Function(k) TypeOf f.Controls("b" & k).Tag Is KeyboardKey))
 
                                        ' Level 1: key 1 becomes item 3.
                                        Answer()

@@ -78,7 +78,7 @@ Public Class RuleTests
 
     <Fact>
     Public Sub ResponseSetsBothLevelCodesAndRefusesAShortReply()
-        Dim key As New Enu With {.Response = "00/B/1/12/0/"}
+        Dim key As New KeyboardKey With {.Response = "00/B/1/12/0/"}
         Assert.Equal(12, CInt(key.Level1Code))
         Assert.Equal(0, CInt(key.Level2Code))
         Assert.Throws(Of IndexOutOfRangeException)(Sub() key.Response = "00/B/")

@@ -5,7 +5,7 @@ Imports Newtonsoft.Json
 ''' reprogramming flag derived from it. JSON uses the short names "n", "l1", "l2", "d1", "d2", "ap1"
 ''' and "ap2".
 ''' </summary>
-Public Class Enu
+Public Class KeyboardKey
 
 	Private _id As String
 #Disable Warning IDE1006 ' Naming Styles
@@ -46,8 +46,8 @@ Public Class Enu
     <JsonIgnore>
 	Private _response As String
     ''' <summary>
-    ''' Response is never serialized, and deserialization never runs this setter. An Enu read from
-    ''' JSON keeps l1, l2, d1, d2, ap1 and ap2 exactly as stored instead of re-deriving them.
+    ''' Response is never serialized, and deserialization never runs this setter. A KeyboardKey read
+    ''' from JSON keeps l1, l2, d1, d2, ap1 and ap2 exactly as stored instead of re-deriving them.
     ''' </summary>
     <JsonIgnore>
     Public Property Response As String
