@@ -94,8 +94,8 @@ Public Class Parser
                             request = String.Format("B/{0}/0/", i)
                         End If
 
-                        Dim etyPayment As New KeyboardKey
-                        etyPayment.Id = i
+                        Dim keyItem As New KeyboardKey
+                        keyItem.Id = i
                         Dim ErrCode As Byte
                         Select Case frmMain.CV
 
@@ -129,7 +129,7 @@ Public Class Parser
                             End If
 
                         Else
-                            With etyPayment
+                            With keyItem
                                 .Response = response
                                 ' Codes from 2001 up are item keys, shown as ΕΙΔΟΣ n with n = code
                                 ' − 2000. A field of 2005 gives ΕΙΔΟΣ 5.
@@ -147,9 +147,9 @@ Public Class Parser
                                         .Description2 = String.Format("ΕΙΔΟΣ {0}", MyIndex - 2001 + 1)
                                     End If
 
-                                    Me.ECR_BUTTONS.Add(etyPayment)
+                                    Me.ECR_BUTTONS.Add(keyItem)
                                 Else
-                                    Me.ECR_BUTTONS.Add(etyPayment)
+                                    Me.ECR_BUTTONS.Add(keyItem)
                                 End If
 
                             End With
@@ -181,10 +181,10 @@ Public Class Parser
     ''' and throws if its value is not an integer.
     ''' </summary>
     Private Function GetMaxI(ByVal CustomTag As String, ByVal name As String) As Integer
-        Dim mnodes12 = From c In Helper.MAINXML.Descendants(CustomTag).Elements() Select c
-        For Each sub_node1 As XElement In mnodes12
-            If sub_node1.Name.LocalName = name Then
-                Dim MaxI As Integer = Integer.Parse(sub_node1.Value)
+        Dim nodes = From c In Helper.MAINXML.Descendants(CustomTag).Elements() Select c
+        For Each node As XElement In nodes
+            If node.Name.LocalName = name Then
+                Dim MaxI As Integer = Integer.Parse(node.Value)
                 Return MaxI
             End If
         Next

@@ -43,7 +43,7 @@ Public Class frmKeyboard6x7
         If (e2 Is Nothing) Then Return
 
 
-        Dim rreto1 As ButtonType
+        Dim oldCode As ButtonType
         ' A key that is SHIFT on either level only flips the level and redraws the keys; it never
         ' opens the editor.
         If ((e2.Level1Code = ButtonType.SHIFT) Or (e2.Level2Code = ButtonType.SHIFT)) Then
@@ -58,14 +58,14 @@ Public Class frmKeyboard6x7
         Else
             If (Level = Lev.Level1) Then
                 e2.Level1Code = e2.Level1Code
-                rreto1 = e2.Level1Code
+                oldCode = e2.Level1Code
             ElseIf (Level = Lev.Level2) Then
                 e2.Level2Code = e2.Level2Code
-                rreto1 = e2.Level2Code
+                oldCode = e2.Level2Code
             End If
 
 
-            Using frmsel As New frmKeyboardSelect(Parser, e2, Level, pos, Parser.Rs, rreto1)
+            Using frmsel As New frmKeyboardSelect(Parser, e2, Level, pos, Parser.Rs, oldCode)
                 If (frmsel.HasError) Then Return
                 frmsel.ShowDialog()
 
