@@ -59,7 +59,6 @@ Public Class Parser
                 Try
                     Dim response As String = ""
                     Dim request As String = ""
-                    Dim IsOpened As Boolean = False
 
                     ' Both lists are rebuilt on every call, so repeated reads do not pile up
                     ' entries.
@@ -83,7 +82,7 @@ Public Class Parser
                     ' Only the serial link needs opening here; the network transports go through
                     ' frmMain.
                     If frmMain.CV = frmMain.ConnectVia.SerialPort Then
-                        IsOpened = Rs.OpenPort(Helper.COMPORT, Helper.BAUD_RATE, System.IO.Ports.Handshake.None)
+                        Rs.OpenPort(Helper.COMPORT, Helper.BAUD_RATE, System.IO.Ports.Handshake.None)
                     End If
 
                     For i = 1 To Me.DeviceVersion.TotalKeys
@@ -196,8 +195,6 @@ Public Class Parser
     ''' Returns "" for an unknown code.
     ''' </summary>
     Function ErrCodeToString(ByVal ErrorCode As Integer) As String
-
-        Dim myvalue = "_" & ErrorCode
 
         Dim code = From c In Helper.MAINXML.Descendants("Group") Where c.Attribute("group").Value = "ErrorCodes" Select c
         Dim result = From c In code.Elements() Where c.Attribute("id").Value = ErrorCode Select New With {.Description = c.Value}

@@ -33,9 +33,7 @@ Public Class frmKeyboard
 
         Dim v As String = ""
         Dim t As String = "v/"
-        Dim Ns As Boolean = False
         Dim lbError As Byte
-        Dim er As New KeyboardKey
 
         Select Case frmMain.CV
             Case frmMain.ConnectVia.SerialPort

@@ -115,7 +115,7 @@ Public Class frmKeyboardSelect
         ' The port is opened only for a serial connection. Here it is closed only on the error
         ' path.
         If frmMain.CV = frmMain.ConnectVia.SerialPort Then
-            Dim bool = Me.Rs.OpenPort(Helper.COMPORT, Helper.BAUD_RATE, Handshake.None)
+            Me.Rs.OpenPort(Helper.COMPORT, Helper.BAUD_RATE, Handshake.None)
         End If
 
         Select Case frmMain.CV
@@ -161,7 +161,6 @@ Public Class frmKeyboardSelect
     End Sub
 
     Private Function ErrCodeToString(ErrorCode As Integer) As String
-        Dim description As String = "_" & ErrorCode
         ' The text for the code comes from the ErrorCodes group of MAINXML. Unknown codes give an
         ' empty string.
         Dim q = From c As XElement In MAINXML.Descendants("Group") Where c.Attribute("group").Value = "ErrorCodes"
