@@ -183,8 +183,7 @@ Public Class Parser
         Dim nodes = From c In Helper.MAINXML.Descendants(CustomTag).Elements() Select c
         For Each node As XElement In nodes
             If node.Name.LocalName = name Then
-                Dim MaxI As Integer = Integer.Parse(node.Value)
-                Return MaxI
+                Return Integer.Parse(node.Value)
             End If
         Next
 

@@ -78,7 +78,7 @@ Public Class frmKeyboardSelect
         Dim bb As List(Of KeyFunction) = Me.Parser.ALL_BUTTONS.Where(Function(c) c.GroupType = cmbGroups.SelectedIndex).ToList()
         Dim selectedType As ButtonType = bb(cmbDropDown.SelectedIndex).ButtonType
 
-        Dim ΔΕΤΗΣ As Integer = Integer.Parse(CStr(CInt(selectedType)))
+        Dim ΔΕΤΗΣ As Integer = CInt(selectedType)
 
         Select Case selectedType
 
@@ -103,10 +103,6 @@ Public Class frmKeyboardSelect
             HEADER += "0/"
 
         End If
-
-        Dim CONTENT As String = ""
-
-        HEADER += CONTENT
 
         Dim myresponse As String = ""
         Dim myerr As Byte
