@@ -9,14 +9,14 @@ Public Class Parser
     Public Property MaxDiscountsMarkups As Integer
     Public Level1Code As Integer
     Public Level2Code As Integer
-    Public Level1Enu As Enu
-    Public Level2Enu As Enu
+    Public Level1Key As KeyboardKey
+    Public Level2Key As KeyboardKey
     Public Text As String
     Public Property Rs As Rs232MAT = Nothing
 
 
-    Public Property ECR_BUTTONS As New List(Of Enu)
-    Public Property ALL_BUTTONS As New List(Of TEST)
+    Public Property ECR_BUTTONS As New List(Of KeyboardKey)
+    Public Property ALL_BUTTONS As New List(Of KeyFunction)
     Public DeviceVersion As DeviceVersion
 
     Public DeviceID As DeviceID
@@ -59,20 +59,19 @@ Public Class Parser
                 Try
                     Dim response As String = ""
                     Dim request As String = ""
-                    Dim IsOpened As Boolean = False
 
                     ' Both lists are rebuilt on every call, so repeated reads do not pile up
                     ' entries.
-                    Me.ECR_BUTTONS = New List(Of Enu)
-                    Me.ALL_BUTTONS = New List(Of TEST)
-                    Dim BTN As New Enu
+                    Me.ECR_BUTTONS = New List(Of KeyboardKey)
+                    Me.ALL_BUTTONS = New List(Of KeyFunction)
+                    Dim BTN As New KeyboardKey
                     For Each item In [System].[Enum].GetValues(GetType(ButtonType))
                         Dim Value As ButtonType = item
                         ' PLUS_2001 expands to TotalPlus + 1 entries (0 to TotalPlus inclusive).
                         ' With TotalPlus = 2 you get codes PLUS_2001 + 0..2, labelled ΕΙΔΟΣ 1..3.
                         If Value = ButtonType.PLUS_2001 Then
                             For i = 0 To Me.DeviceVersion.TotalPlus
-                                Me.ALL_BUTTONS.Add(New TEST(GroupType.Plus, Value + i, String.Format("ΕΙΔΟΣ {0}", i + 1), True))
+                                Me.ALL_BUTTONS.Add(New KeyFunction(GroupType.Plus, Value + i, String.Format("ΕΙΔΟΣ {0}", i + 1), True))
                             Next
                         Else
                             Me.ALL_BUTTONS.Add(BTN.GetDescription(Value))
@@ -83,7 +82,7 @@ Public Class Parser
                     ' Only the serial link needs opening here; the network transports go through
                     ' frmMain.
                     If frmMain.CV = frmMain.ConnectVia.SerialPort Then
-                        IsOpened = Rs.OpenPort(Helper.COMPORT, Helper.BAUD_RATE, System.IO.Ports.Handshake.None)
+                        Rs.OpenPort(Helper.COMPORT, Helper.BAUD_RATE, System.IO.Ports.Handshake.None)
                     End If
 
                     For i = 1 To Me.DeviceVersion.TotalKeys
@@ -94,8 +93,8 @@ Public Class Parser
                             request = String.Format("B/{0}/0/", i)
                         End If
 
-                        Dim etyPayment As New Enu
-                        etyPayment.Id = i
+                        Dim keyItem As New KeyboardKey
+                        keyItem.Id = i
                         Dim ErrCode As Byte
                         Select Case frmMain.CV
 
@@ -129,7 +128,7 @@ Public Class Parser
                             End If
 
                         Else
-                            With etyPayment
+                            With keyItem
                                 .Response = response
                                 ' Codes from 2001 up are item keys, shown as ΕΙΔΟΣ n with n = code
                                 ' − 2000. A field of 2005 gives ΕΙΔΟΣ 5.
@@ -147,9 +146,9 @@ Public Class Parser
                                         .Description2 = String.Format("ΕΙΔΟΣ {0}", MyIndex - 2001 + 1)
                                     End If
 
-                                    Me.ECR_BUTTONS.Add(etyPayment)
+                                    Me.ECR_BUTTONS.Add(keyItem)
                                 Else
-                                    Me.ECR_BUTTONS.Add(etyPayment)
+                                    Me.ECR_BUTTONS.Add(keyItem)
                                 End If
 
                             End With
@@ -181,11 +180,10 @@ Public Class Parser
     ''' and throws if its value is not an integer.
     ''' </summary>
     Private Function GetMaxI(ByVal CustomTag As String, ByVal name As String) As Integer
-        Dim mnodes12 = From c In Helper.MAINXML.Descendants(CustomTag).Elements() Select c
-        For Each sub_node1 As XElement In mnodes12
-            If sub_node1.Name.LocalName = name Then
-                Dim MaxI As Integer = Integer.Parse(sub_node1.Value)
-                Return MaxI
+        Dim nodes = From c In Helper.MAINXML.Descendants(CustomTag).Elements() Select c
+        For Each node As XElement In nodes
+            If node.Name.LocalName = name Then
+                Return Integer.Parse(node.Value)
             End If
         Next
 
@@ -196,8 +194,6 @@ Public Class Parser
     ''' Returns "" for an unknown code.
     ''' </summary>
     Function ErrCodeToString(ByVal ErrorCode As Integer) As String
-
-        Dim myvalue = "_" & ErrorCode
 
         Dim code = From c In Helper.MAINXML.Descendants("Group") Where c.Attribute("group").Value = "ErrorCodes" Select c
         Dim result = From c In code.Elements() Where c.Attribute("id").Value = ErrorCode Select New With {.Description = c.Value}

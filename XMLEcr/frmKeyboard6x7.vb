@@ -37,13 +37,13 @@ Public Class frmKeyboard6x7
         ' changes which key it edits.
         Dim pos As Integer = Integer.Parse(selButt.Name.Replace("b", ""))
 
-        Dim e2 As Enu = DirectCast(selButt.Tag, Enu)
+        Dim e2 As KeyboardKey = DirectCast(selButt.Tag, KeyboardKey)
 
-        ' A key whose Tag holds no Enu does nothing.
+        ' A key whose Tag holds no KeyboardKey does nothing.
         If (e2 Is Nothing) Then Return
 
 
-        Dim rreto1 As ButtonType
+        Dim oldCode As ButtonType
         ' A key that is SHIFT on either level only flips the level and redraws the keys; it never
         ' opens the editor.
         If ((e2.Level1Code = ButtonType.SHIFT) Or (e2.Level2Code = ButtonType.SHIFT)) Then
@@ -58,14 +58,14 @@ Public Class frmKeyboard6x7
         Else
             If (Level = Lev.Level1) Then
                 e2.Level1Code = e2.Level1Code
-                rreto1 = e2.Level1Code
+                oldCode = e2.Level1Code
             ElseIf (Level = Lev.Level2) Then
                 e2.Level2Code = e2.Level2Code
-                rreto1 = e2.Level2Code
+                oldCode = e2.Level2Code
             End If
 
 
-            Using frmsel As New frmKeyboardSelect(Parser, e2, Level, pos, Parser.Rs, rreto1)
+            Using frmsel As New frmKeyboardSelect(Parser, e2, Level, pos, Parser.Rs, oldCode)
                 If (frmsel.HasError) Then Return
                 frmsel.ShowDialog()
 

@@ -5,7 +5,7 @@ Imports DevExpress.XtraEditors
 Public Class frmKeyboardSelect
 
     Public Property Parser As Parser
-    Public Property Enu As Enu
+    Public Property KeyboardKey As KeyboardKey
     Public Property ButtonIndex As Integer
     Public Property Rs As Rs232MAT
     Public Property DoRead As Boolean
@@ -14,27 +14,27 @@ Public Class frmKeyboardSelect
 
     ' ReSharper disable once InconsistentNaming
     Public ID As ButtonType
-    Public TEST As TEST
+    Public KeyFunction As KeyFunction
 
     Public HasError As Boolean
 
-    Sub New(pars As Parser, e As Enu, level As Lev, index As Integer, serial As Rs232MAT, buttonType As ButtonType)
+    Sub New(pars As Parser, e As KeyboardKey, level As Lev, index As Integer, serial As Rs232MAT, buttonType As ButtonType)
 
         ' This call is required by the designer.
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
         Me.Parser = pars
-        Me.Enu = e
+        Me.KeyboardKey = e
         Me.LEVEL = CInt(level)
         Me.INDEX = index
         Me.ID = buttonType
         Me.ButtonIndex = index
         Rs = serial
-        TEST = (From c As TEST In Me.Parser.ALL_BUTTONS Where c.ButtonType = buttonType).FirstOrDefault()
+        KeyFunction = (From c As KeyFunction In Me.Parser.ALL_BUTTONS Where c.ButtonType = buttonType).FirstOrDefault()
 
         ' The constructor stops here, and HasError lets the caller skip showing the dialog.
-        If TEST Is Nothing Then
+        If KeyFunction Is Nothing Then
             XtraMessageBox.Show("Μη επιτρεπτή λειτουργία", Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             HasError = True
             Return
@@ -42,11 +42,11 @@ Public Class frmKeyboardSelect
 
         ' The order of cmbGroups items must match the GroupType values, because the group index
         ' and the enum are cast back and forth. Index 0 is the "please choose" placeholder.
-        cmbGroups.SelectedIndex = CInt(TEST.GroupType)
-        Text = $"{Text} {Me.TEST.Description}"
-        fillCombos(TEST.GroupType)
+        cmbGroups.SelectedIndex = CInt(KeyFunction.GroupType)
+        Text = $"{Text} {Me.KeyFunction.Description}"
+        fillCombos(KeyFunction.GroupType)
         ' This must follow fillCombos, which clears the items and leaves nothing selected.
-        cmbDropDown.SelectedItem = TEST.Description
+        cmbDropDown.SelectedItem = KeyFunction.Description
 
     End Sub
 
@@ -60,7 +60,7 @@ Public Class frmKeyboardSelect
                 cmbDropDown.Items.Add($"ΕΙΔΟΣ {i}")
             Next
         Else
-            Dim ff = From c As TEST In Me.Parser.ALL_BUTTONS Where c.GroupType = groupType
+            Dim ff = From c As KeyFunction In Me.Parser.ALL_BUTTONS Where c.GroupType = groupType
             For Each t In ff
                 cmbDropDown.Items.Add(t.Description)
             Next
@@ -75,10 +75,10 @@ Public Class frmKeyboardSelect
 
         ' The dropdown index is used as a position within the buttons of the selected group, so
         ' both lists must be in the same order.
-        Dim bb As List(Of TEST) = Me.Parser.ALL_BUTTONS.Where(Function(c) c.GroupType = cmbGroups.SelectedIndex).ToList()
+        Dim bb As List(Of KeyFunction) = Me.Parser.ALL_BUTTONS.Where(Function(c) c.GroupType = cmbGroups.SelectedIndex).ToList()
         Dim selectedType As ButtonType = bb(cmbDropDown.SelectedIndex).ButtonType
 
-        Dim ΔΕΤΗΣ As Integer = Integer.Parse(CStr(CInt(selectedType)))
+        Dim ΔΕΤΗΣ As Integer = CInt(selectedType)
 
         Select Case selectedType
 
@@ -104,10 +104,6 @@ Public Class frmKeyboardSelect
 
         End If
 
-        Dim CONTENT As String = ""
-
-        HEADER += CONTENT
-
         Dim myresponse As String = ""
         Dim myerr As Byte
 
@@ -115,7 +111,7 @@ Public Class frmKeyboardSelect
         ' The port is opened only for a serial connection. Here it is closed only on the error
         ' path.
         If frmMain.CV = frmMain.ConnectVia.SerialPort Then
-            Dim bool = Me.Rs.OpenPort(Helper.COMPORT, Helper.BAUD_RATE, Handshake.None)
+            Me.Rs.OpenPort(Helper.COMPORT, Helper.BAUD_RATE, Handshake.None)
         End If
 
         Select Case frmMain.CV
@@ -161,7 +157,6 @@ Public Class frmKeyboardSelect
     End Sub
 
     Private Function ErrCodeToString(ErrorCode As Integer) As String
-        Dim description As String = "_" & ErrorCode
         ' The text for the code comes from the ErrorCodes group of MAINXML. Unknown codes give an
         ' empty string.
         Dim q = From c As XElement In MAINXML.Descendants("Group") Where c.Attribute("group").Value = "ErrorCodes"
