@@ -1,5 +1,4 @@
 using System;
-using System.Text;
 
 namespace UdpVerify
 {
@@ -34,8 +33,6 @@ namespace UdpVerify
 
             c %= 100;
             // this is the checksum
-            string val = c.ToString("00");
-            byte[] v = Encoding.UTF8.GetBytes(val);
 
             // get what we have as a checksum
             byte csn = (byte)((data[plen] - 48) * 10);
