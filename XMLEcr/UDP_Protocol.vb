@@ -54,7 +54,7 @@ Public Class UDP_Protocol
         'sends enq
         count = 0
         Do
-            buffer(0) = 5
+            buffer(0) = ENQ
             udp.Send(buffer, 1, iep)
             UDP_receive(UDP_read)
             If UDP_read Is Nothing Then Return ""
@@ -75,7 +75,7 @@ Public Class UDP_Protocol
         count = 0
         Do
             ck = 0
-            buffer(0) = 2 'stx
+            buffer(0) = STX
             For i = 0 To packet.Length - 1
                 buffer(i + 1) = packet(i)
                 ck += packet(i)
@@ -90,7 +90,7 @@ Public Class UDP_Protocol
             ' STX, command, two checksum digits, ETX.
             buffer(i + 1) = ckb(0)
             buffer(i + 2) = ckb(1)
-            buffer(i + 3) = 3 'etx
+            buffer(i + 3) = ETX
             udp.Send(buffer, i + 4, iep)
             UDP_read = Nothing
             UDP_receive(UDP_read)
