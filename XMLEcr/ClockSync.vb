@@ -106,8 +106,6 @@ Public Class ClockSync
     End Function
 
     Private Function ErrCodeToString(ErrorCode As Integer) As String
-        Dim searchCode = "_" & ErrorCode
-
         Dim AllElements = From c In MAINXML.Descendants("Group") Where c.Attribute("group").Value = "ErrorCodes" Select c
         Dim ResultElement = From c In AllElements.Elements Where c.Attribute("id").Value = ErrorCode Select New With {.Description = c.Value}
 

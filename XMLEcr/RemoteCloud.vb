@@ -54,8 +54,6 @@ Public Class RemoteCloud
                     Dim result = hrm.Content.ReadAsStringAsync().Result
 
                     If result.StartsWith("00") Then
-                        Dim dev = result.Split("|").ToList()
-
                         Return result.Split("|").ToList()
                     Else
                         Return New List(Of String)()

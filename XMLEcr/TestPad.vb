@@ -31,7 +31,6 @@ Public Class TestPad
                 '
                 _errStr_D = "v/" '#request simes proiontos
                 '#
-                Dim En As New Enu
                 ' Nothing for a Byte is 0, which counts as success. If the connection type matches
                 ' no case below, the value stays 0 and the success branch runs.
                 Dim _ErrNumbResult As Byte = Nothing
@@ -91,7 +90,6 @@ Public Class TestPad
     ''' group needs those attributes, or reading Value throws.
     ''' </summary>
     Private Function ErrCodeToString(ErrorCode As Integer) As String
-        Dim _errFound As String = "_" & CStr(ErrorCode)
         Dim b = MAINXML.Descendants("Group")
         Dim _result = From c As XElement In b.Where(Function(c) c.Attribute("group").Value = "ErrorCodes").Select(Function(c) c).Elements() Where c.Attribute("id").Value = ErrorCode Select New With {.Description = c.Value}
         '
@@ -134,7 +132,6 @@ Public Class TestPad
             '
             _errStr_D = txtDataToSend.Text & "/"
             '#
-            Dim En As New Enu
             Dim _ErrNumbResult As Byte = Nothing
             '
             '------

@@ -162,7 +162,6 @@ Public Class UDP_Protocol
         UDP_disconnect()
         ' The local socket is bound to the same port number as the device.
         udp = New UdpClient(port)
-        Dim b(1023) As Byte
         ' With this timeout, UDP_receive gives Nothing after 2 seconds of silence.
         udp.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReceiveTimeout, 2000)
         udp.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.SendTimeout, 10000)

@@ -411,7 +411,6 @@ Public Class frmImages
             Dim Command As String
             Dim Data2 As String
             UpdateMaximum(bmpHeight)
-            Dim ethComm As String = ""
             For j As Integer = 0 To bmpHeight - 1
                 If w.CancellationPending = True Then
                     If frmMain.CV = frmMain.ConnectVia.SerialPort Then Rs.ClosePort()
@@ -442,10 +441,8 @@ Public Class frmImages
                     Case frmMain.ConnectVia.SerialPort
                         data = Rs.Command_Request(Command, rep)
                     Case frmMain.ConnectVia.EthernetTCP
-                        ethComm += Command & vbCrLf
                         rep = frmMain.ethTCP.GetEthernetResponse(Command, data)
                     Case frmMain.ConnectVia.EthernetTCPCloud
-                        ethComm += Command & vbCrLf
                         rep = frmMain.ethTCP.GetEthernetResponse(Command, data)
                     Case frmMain.ConnectVia.EthernetUDP
                         rep = frmMain.ethUDP.UDP_request(Command, data)
