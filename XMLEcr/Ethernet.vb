@@ -62,16 +62,16 @@ Public Class Ethernet
         ' Commands starting with "L/" change the title, which the device limits, so the user must
         ' confirm first. Answering No returns "0" and leaves ret untouched.
         If Message.StartsWith("L/") Then
-            Dim gr As String = ""
-            Dim en As String = ""
+            Dim msg As String = ""
+            Dim title As String = ""
             If My.Settings.Greek Then
-                gr = "Υπάρχει περιορισμένο όριο αλλαγών Επικεφαλίδας στη συσκευή." & vbNewLine & "Θέλετε παρ' όλα αυτά να πραγματοποιήσετε αλλαγές στην επικεφαλίδα;"
-                en = "Αλλαγή επικεφαλίδας"
+                msg = "Υπάρχει περιορισμένο όριο αλλαγών Επικεφαλίδας στη συσκευή." & vbNewLine & "Θέλετε παρ' όλα αυτά να πραγματοποιήσετε αλλαγές στην επικεφαλίδα;"
+                title = "Αλλαγή επικεφαλίδας"
             Else
-                gr = "There is a limited threshold for Title changes." & vbNewLine & "Do you still wish to change the Title?"
-                en = "Change Title"
+                msg = "There is a limited threshold for Title changes." & vbNewLine & "Do you still wish to change the Title?"
+                title = "Change Title"
             End If
-            Select Case DevExpress.XtraEditors.XtraMessageBox.Show(gr, en, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+            Select Case DevExpress.XtraEditors.XtraMessageBox.Show(msg, title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                 Case DialogResult.Yes
 
                 Case DialogResult.No

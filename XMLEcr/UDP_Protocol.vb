@@ -23,18 +23,18 @@ Public Class UDP_Protocol
         Dim count As Integer
 
         If command.StartsWith("L/") Then
-            Dim greekmsg As String = ""
-            Dim greektitle As String = ""
+            Dim msg As String = ""
+            Dim title As String = ""
             If My.Settings.Greek Then
-                greekmsg = "Υπάρχει περιορισμένο όριο αλλαγών Επικεφαλίδας στη συσκευή." + vbNewLine + "Θέλετε παρ' όλα αυτά να πραγματοποιήσετε αλλαγές στην επικεφαλίδα;"
-                greektitle = "Αλλαγή επικεφαλίδας"
+                msg = "Υπάρχει περιορισμένο όριο αλλαγών Επικεφαλίδας στη συσκευή." + vbNewLine + "Θέλετε παρ' όλα αυτά να πραγματοποιήσετε αλλαγές στην επικεφαλίδα;"
+                title = "Αλλαγή επικεφαλίδας"
             Else
-                greekmsg = "There is a limited threshold for Title changes." + vbNewLine + "Do you still wish to change the Title?"
-                greektitle = "Change Title"
+                msg = "There is a limited threshold for Title changes." + vbNewLine + "Do you still wish to change the Title?"
+                title = "Change Title"
             End If
             ' The second button (No) is the default, so pressing Enter does not confirm a header
             ' change.
-            Select Case DevExpress.XtraEditors.XtraMessageBox.Show(greekmsg, greektitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+            Select Case DevExpress.XtraEditors.XtraMessageBox.Show(msg, title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                 Case DialogResult.Yes
 
                 Case DialogResult.No
