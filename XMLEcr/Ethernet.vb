@@ -83,7 +83,7 @@ Public Class Ethernet
 
         Try
             Dim arr As Byte() = System.Text.Encoding.GetEncoding(frmMain.ENCODING).GetBytes(Message)
-            Dim bytesSent As Integer
+            Dim bytesRead As Integer
             If stream Is Nothing Then
                 socket.Send(arr)
                 Dim bytes As Byte() = New Byte(2047) {}
@@ -99,9 +99,9 @@ Public Class Ethernet
                 stream.Flush()
                 arr = New [Byte](2048 - 1) {}
 
-                bytesSent = stream.Read(arr, 0, arr.Length)
+                bytesRead = stream.Read(arr, 0, arr.Length)
 
-                response = System.Text.Encoding.GetEncoding(frmMain.ENCODING).GetString(arr, 0, bytesSent)
+                response = System.Text.Encoding.GetEncoding(frmMain.ENCODING).GetString(arr, 0, bytesRead)
             End If
             If response.Contains("/") Then
                 ret = CByte(CInt("&H" & response.Split("/")(0)))
