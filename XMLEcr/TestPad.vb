@@ -22,14 +22,14 @@ Public Class TestPad
             '
             Try
                 Dim _portisDefined As Boolean = False
-                Dim _errStr_F As String = ""
-                Dim _errStr_D As String = ""
+                Dim _reply As String = ""
+                Dim _request As String = ""
                 If frmMain.CV = frmMain.ConnectVia.SerialPort Then 'RS232
                     _portisDefined = Rs.OpenPort(COMPORT, BAUD_RATE, Handshake.None)
                 End If
                 '
                 '
-                _errStr_D = "v/" '#request simes proiontos
+                _request = "v/" '#request simes proiontos
                 '#
                 ' Nothing for a Byte is 0, which counts as success. If the connection type matches
                 ' no case below, the value stays 0 and the success branch runs.
@@ -41,14 +41,14 @@ Public Class TestPad
                         ' Serial returns the error code and takes the reply as an argument. The
                         ' Ethernet calls return the reply and take the code as the second
                         ' argument.
-                        _ErrNumbResult = Rs.Command_Request(_errStr_D, _errStr_F)
+                        _ErrNumbResult = Rs.Command_Request(_request, _reply)
                     Case frmMain.ConnectVia.EthernetTCP
-                        _errStr_F = frmMain.ethTCP.GetEthernetResponse(_errStr_D, _ErrNumbResult)
+                        _reply = frmMain.ethTCP.GetEthernetResponse(_request, _ErrNumbResult)
                     ' Cloud TCP uses the same ethTCP object as plain TCP.
                     Case frmMain.ConnectVia.EthernetTCPCloud
-                        _errStr_F = frmMain.ethTCP.GetEthernetResponse(_errStr_D, _ErrNumbResult)
+                        _reply = frmMain.ethTCP.GetEthernetResponse(_request, _ErrNumbResult)
                     Case frmMain.ConnectVia.EthernetUDP
-                        _errStr_F = frmMain.ethUDP.UDP_request(_errStr_D, _ErrNumbResult)
+                        _reply = frmMain.ethUDP.UDP_request(_request, _ErrNumbResult)
                 End Select
                 '
                 '------   
@@ -121,8 +121,8 @@ Public Class TestPad
     Private Sub btnSend_Click(sender As Object, e As EventArgs) Handles btnSend.Click
         Try
             Dim _portisDefined As Boolean = False
-            Dim _errStr_F As String = ""
-            Dim _errStr_D As String = ""
+            Dim _reply As String = ""
+            Dim _request As String = ""
             If frmMain.CV = frmMain.ConnectVia.SerialPort Then
                 _portisDefined = Rs.OpenPort(COMPORT, BAUD_RATE, Handshake.None)
             End If
@@ -130,20 +130,20 @@ Public Class TestPad
             lblResponse.Text = ""
             '
             '
-            _errStr_D = txtDataToSend.Text & "/"
+            _request = txtDataToSend.Text & "/"
             '#
             Dim _ErrNumbResult As Byte = Nothing
             '
             '------
             Select Case frmMain.CV
                 Case frmMain.ConnectVia.SerialPort
-                    _ErrNumbResult = Rs.Command_Request(_errStr_D, _errStr_F)
+                    _ErrNumbResult = Rs.Command_Request(_request, _reply)
                 Case frmMain.ConnectVia.EthernetTCP
-                    _errStr_F = frmMain.ethTCP.GetEthernetResponse(_errStr_D, _ErrNumbResult)
+                    _reply = frmMain.ethTCP.GetEthernetResponse(_request, _ErrNumbResult)
                 Case frmMain.ConnectVia.EthernetTCPCloud
-                    _errStr_F = frmMain.ethTCP.GetEthernetResponse(_errStr_D, _ErrNumbResult)
+                    _reply = frmMain.ethTCP.GetEthernetResponse(_request, _ErrNumbResult)
                 Case frmMain.ConnectVia.EthernetUDP
-                    _errStr_F = frmMain.ethUDP.UDP_request(_errStr_D, _ErrNumbResult)
+                    _reply = frmMain.ethUDP.UDP_request(_request, _ErrNumbResult)
             End Select
             '
             '------   
