@@ -23,7 +23,7 @@ Public Class ClockSync
         Dim tx As String = $"=/{txtKey.Text}/"
         ' Only the serial path assigns this, so on TCP and UDP any exception is reported as device
         ' not found; on serial, one after the port opened is shown as it is.
-        Dim ECRResult_ As Integer = -1
+        Dim portStatus As Integer = -1
         Dim ModePort As New Rs232MAT
         Dim status As Byte
         Try
@@ -31,7 +31,7 @@ Public Class ClockSync
 
             Select Case frmMain.CV
                 Case frmMain.ConnectVia.SerialPort
-                    ECRResult_ = ModePort.OpenPort(COMPORT, BAUD_RATE, Handshake.None)
+                    portStatus = ModePort.OpenPort(COMPORT, BAUD_RATE, Handshake.None)
                     status = ModePort.Command_Request(tx, response)
                 Case frmMain.ConnectVia.EthernetTCP
                     frmMain.ethTCP.GetEthernetResponse(tx, status)
@@ -63,7 +63,7 @@ Public Class ClockSync
 
 
         Catch ex As Exception
-            If ECRResult_ = -1 Then
+            If portStatus = -1 Then
                 DeviceNotFound()
 
                 frmConnection.ShowDialog()
