@@ -41,8 +41,8 @@ Public Class ClockSync
                     ' Only the first "/"-separated field of the UDP reply is used, read as hex:
                     ' "1A/..." gives status 26. A value above FF makes CByte throw, which lands in
                     ' the Catch.
-                    Dim lean As String = frmMain.ethUDP.UDP_request(tx, status).Split("/"c).FirstOrDefault
-                    status = CByte(Integer.Parse(lean, Globalization.NumberStyles.HexNumber))
+                    Dim statusField As String = frmMain.ethUDP.UDP_request(tx, status).Split("/"c).FirstOrDefault
+                    status = CByte(Integer.Parse(statusField, Globalization.NumberStyles.HexNumber))
             End Select
 
 
