@@ -389,7 +389,7 @@ Public Class frmImages
         Dim retTcp As Byte
         Dim retCloud As Byte
         Dim retUdp As Byte
-        Dim data As Byte
+        Dim rowStatus As Byte
         Try
             Dim Opened As Boolean
             Select Case frmMain.CV
@@ -439,18 +439,18 @@ Public Class frmImages
 
                 Select Case frmMain.CV
                     Case frmMain.ConnectVia.SerialPort
-                        data = Rs.Command_Request(Command, rep)
+                        rowStatus = Rs.Command_Request(Command, rep)
                     Case frmMain.ConnectVia.EthernetTCP
-                        rep = frmMain.ethTCP.GetEthernetResponse(Command, data)
+                        rep = frmMain.ethTCP.GetEthernetResponse(Command, rowStatus)
                     Case frmMain.ConnectVia.EthernetTCPCloud
-                        rep = frmMain.ethTCP.GetEthernetResponse(Command, data)
+                        rep = frmMain.ethTCP.GetEthernetResponse(Command, rowStatus)
                     Case frmMain.ConnectVia.EthernetUDP
-                        rep = frmMain.ethUDP.UDP_request(Command, data)
+                        rep = frmMain.ethUDP.UDP_request(Command, rowStatus)
                 End Select
                 Msg = rep
                 ' A non-zero status byte ends the send at this row. Msg keeps the last reply for
                 ' the message box.
-                If data <> 0 Then Return False
+                If rowStatus <> 0 Then Return False
 
                 ' This reports the row number, not a percentage. UpdateMaximum set the bar's
                 ' maximum to the row count.
