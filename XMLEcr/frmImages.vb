@@ -522,7 +522,7 @@ Public Class frmImages
                                             ImgArray = ImageToArray(picPreview1.Image, W1, H1, 128)
                                             ' The slot number comes from the combo's text. It matches
                                             ' SelectedIndex + 1 because the items are 1 to N in order.
-                                            Slot = CInt(DirectCast(cmbImagePosition, DevExpress.XtraEditors.TextEdit).Text)
+                                            Slot = CInt(cmbImagePosition.Text)
                                         End Sub))
             If ImgArray.Length = 1 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Η επιλεγμένη εικόνα είναι πολύ έντονη. Παρακαλώ μειώστε την ένταση και επαναλάβετε τη διαδικασία", "Μη έγκυρη εικόνα", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
