@@ -488,9 +488,7 @@ Public Class frmImages
     End Function
 
     Private Function SetPositionBitmap(Command As String)
-        Dim st As String = ""
-        st += Command + "/"
-        Return st
+        Return Command + "/"
     End Function
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
