@@ -3,7 +3,7 @@ Imports System.IO.Ports
 ''' <summary>
 ''' The connection dialog: the four ways of frmMain.ConnectVia. A way counts as connected when the
 ''' register answers "v/"; the reply's protocol field (4) below 2 tells an old device, which takes
-''' no trailing "0/" field. Serial ports are opened again by each job, so the test opening is closed.
+''' no trailing "0/" field. Serial ports are opened again for each send, so the test opening is closed.
 ''' </summary>
 Public Class frmConnection
     Dim Cloud As New RemoteCloud
