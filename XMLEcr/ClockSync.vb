@@ -23,7 +23,7 @@ Public Class ClockSync
         Dim tx As String = $"=/{txtKey.Text}/"
         ' Only the serial path assigns this, so on TCP and UDP any exception is reported as device
         ' not found; on serial, one after the port opened is shown as it is.
-        Dim ECRResult_ As Integer = -1
+        Dim portStatus As Integer = -1
         Dim ModePort As New Rs232MAT
         Dim status As Byte
         Try
@@ -31,7 +31,7 @@ Public Class ClockSync
 
             Select Case frmMain.CV
                 Case frmMain.ConnectVia.SerialPort
-                    ECRResult_ = ModePort.OpenPort(COMPORT, BAUD_RATE, Handshake.None)
+                    portStatus = ModePort.OpenPort(COMPORT, BAUD_RATE, Handshake.None)
                     status = ModePort.Command_Request(tx, response)
                 Case frmMain.ConnectVia.EthernetTCP
                     frmMain.ethTCP.GetEthernetResponse(tx, status)
@@ -41,8 +41,8 @@ Public Class ClockSync
                     ' Only the first "/"-separated field of the UDP reply is used, read as hex:
                     ' "1A/..." gives status 26. A value above FF makes CByte throw, which lands in
                     ' the Catch.
-                    Dim lean As String = frmMain.ethUDP.UDP_request(tx, status).Split("/"c).FirstOrDefault
-                    status = CByte(Integer.Parse(lean, Globalization.NumberStyles.HexNumber))
+                    Dim statusField As String = frmMain.ethUDP.UDP_request(tx, status).Split("/"c).FirstOrDefault
+                    status = CByte(Integer.Parse(statusField, Globalization.NumberStyles.HexNumber))
             End Select
 
 
@@ -63,7 +63,7 @@ Public Class ClockSync
 
 
         Catch ex As Exception
-            If ECRResult_ = -1 Then
+            If portStatus = -1 Then
                 DeviceNotFound()
 
                 frmConnection.ShowDialog()
@@ -106,8 +106,6 @@ Public Class ClockSync
     End Function
 
     Private Function ErrCodeToString(ErrorCode As Integer) As String
-        Dim searchCode = "_" & ErrorCode
-
         Dim AllElements = From c In MAINXML.Descendants("Group") Where c.Attribute("group").Value = "ErrorCodes" Select c
         Dim ResultElement = From c In AllElements.Elements Where c.Attribute("id").Value = ErrorCode Select New With {.Description = c.Value}
 

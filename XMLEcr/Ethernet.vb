@@ -62,16 +62,16 @@ Public Class Ethernet
         ' Commands starting with "L/" change the title, which the device limits, so the user must
         ' confirm first. Answering No returns "0" and leaves ret untouched.
         If Message.StartsWith("L/") Then
-            Dim gr As String = ""
-            Dim en As String = ""
+            Dim msg As String = ""
+            Dim title As String = ""
             If My.Settings.Greek Then
-                gr = "Υπάρχει περιορισμένο όριο αλλαγών Επικεφαλίδας στη συσκευή." & vbNewLine & "Θέλετε παρ' όλα αυτά να πραγματοποιήσετε αλλαγές στην επικεφαλίδα;"
-                en = "Αλλαγή επικεφαλίδας"
+                msg = "Υπάρχει περιορισμένο όριο αλλαγών Επικεφαλίδας στη συσκευή." & vbNewLine & "Θέλετε παρ' όλα αυτά να πραγματοποιήσετε αλλαγές στην επικεφαλίδα;"
+                title = "Αλλαγή επικεφαλίδας"
             Else
-                gr = "There is a limited threshold for Title changes." & vbNewLine & "Do you still wish to change the Title?"
-                en = "Change Title"
+                msg = "There is a limited threshold for Title changes." & vbNewLine & "Do you still wish to change the Title?"
+                title = "Change Title"
             End If
-            Select Case DevExpress.XtraEditors.XtraMessageBox.Show(gr, en, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+            Select Case DevExpress.XtraEditors.XtraMessageBox.Show(msg, title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                 Case DialogResult.Yes
 
                 Case DialogResult.No
@@ -83,7 +83,7 @@ Public Class Ethernet
 
         Try
             Dim arr As Byte() = System.Text.Encoding.GetEncoding(frmMain.ENCODING).GetBytes(Message)
-            Dim bytesSent As Integer
+            Dim bytesRead As Integer
             If stream Is Nothing Then
                 socket.Send(arr)
                 Dim bytes As Byte() = New Byte(2047) {}
@@ -99,9 +99,9 @@ Public Class Ethernet
                 stream.Flush()
                 arr = New [Byte](2048 - 1) {}
 
-                bytesSent = stream.Read(arr, 0, arr.Length)
+                bytesRead = stream.Read(arr, 0, arr.Length)
 
-                response = System.Text.Encoding.GetEncoding(frmMain.ENCODING).GetString(arr, 0, bytesSent)
+                response = System.Text.Encoding.GetEncoding(frmMain.ENCODING).GetString(arr, 0, bytesRead)
             End If
             If response.Contains("/") Then
                 ret = CByte(CInt("&H" & response.Split("/")(0)))

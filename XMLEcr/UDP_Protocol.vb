@@ -23,18 +23,18 @@ Public Class UDP_Protocol
         Dim count As Integer
 
         If command.StartsWith("L/") Then
-            Dim greekmsg As String = ""
-            Dim greektitle As String = ""
+            Dim msg As String = ""
+            Dim title As String = ""
             If My.Settings.Greek Then
-                greekmsg = "Υπάρχει περιορισμένο όριο αλλαγών Επικεφαλίδας στη συσκευή." + vbNewLine + "Θέλετε παρ' όλα αυτά να πραγματοποιήσετε αλλαγές στην επικεφαλίδα;"
-                greektitle = "Αλλαγή επικεφαλίδας"
+                msg = "Υπάρχει περιορισμένο όριο αλλαγών Επικεφαλίδας στη συσκευή." + vbNewLine + "Θέλετε παρ' όλα αυτά να πραγματοποιήσετε αλλαγές στην επικεφαλίδα;"
+                title = "Αλλαγή επικεφαλίδας"
             Else
-                greekmsg = "There is a limited threshold for Title changes." + vbNewLine + "Do you still wish to change the Title?"
-                greektitle = "Change Title"
+                msg = "There is a limited threshold for Title changes." + vbNewLine + "Do you still wish to change the Title?"
+                title = "Change Title"
             End If
             ' The second button (No) is the default, so pressing Enter does not confirm a header
             ' change.
-            Select Case DevExpress.XtraEditors.XtraMessageBox.Show(greekmsg, greektitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+            Select Case DevExpress.XtraEditors.XtraMessageBox.Show(msg, title, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                 Case DialogResult.Yes
 
                 Case DialogResult.No
@@ -54,7 +54,7 @@ Public Class UDP_Protocol
         'sends enq
         count = 0
         Do
-            buffer(0) = 5
+            buffer(0) = ENQ
             udp.Send(buffer, 1, iep)
             UDP_receive(UDP_read)
             If UDP_read Is Nothing Then Return ""
@@ -75,7 +75,7 @@ Public Class UDP_Protocol
         count = 0
         Do
             ck = 0
-            buffer(0) = 2 'stx
+            buffer(0) = STX
             For i = 0 To packet.Length - 1
                 buffer(i + 1) = packet(i)
                 ck += packet(i)
@@ -90,7 +90,7 @@ Public Class UDP_Protocol
             ' STX, command, two checksum digits, ETX.
             buffer(i + 1) = ckb(0)
             buffer(i + 2) = ckb(1)
-            buffer(i + 3) = 3 'etx
+            buffer(i + 3) = ETX
             udp.Send(buffer, i + 4, iep)
             UDP_read = Nothing
             UDP_receive(UDP_read)
@@ -162,7 +162,6 @@ Public Class UDP_Protocol
         UDP_disconnect()
         ' The local socket is bound to the same port number as the device.
         udp = New UdpClient(port)
-        Dim b(1023) As Byte
         ' With this timeout, UDP_receive gives Nothing after 2 seconds of silence.
         udp.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReceiveTimeout, 2000)
         udp.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.SendTimeout, 10000)

@@ -389,7 +389,7 @@ Public Class frmImages
         Dim retTcp As Byte
         Dim retCloud As Byte
         Dim retUdp As Byte
-        Dim data As Byte
+        Dim rowStatus As Byte
         Try
             Dim Opened As Boolean
             Select Case frmMain.CV
@@ -411,7 +411,6 @@ Public Class frmImages
             Dim Command As String
             Dim Data2 As String
             UpdateMaximum(bmpHeight)
-            Dim ethComm As String = ""
             For j As Integer = 0 To bmpHeight - 1
                 If w.CancellationPending = True Then
                     If frmMain.CV = frmMain.ConnectVia.SerialPort Then Rs.ClosePort()
@@ -440,20 +439,18 @@ Public Class frmImages
 
                 Select Case frmMain.CV
                     Case frmMain.ConnectVia.SerialPort
-                        data = Rs.Command_Request(Command, rep)
+                        rowStatus = Rs.Command_Request(Command, rep)
                     Case frmMain.ConnectVia.EthernetTCP
-                        ethComm += Command & vbCrLf
-                        rep = frmMain.ethTCP.GetEthernetResponse(Command, data)
+                        rep = frmMain.ethTCP.GetEthernetResponse(Command, rowStatus)
                     Case frmMain.ConnectVia.EthernetTCPCloud
-                        ethComm += Command & vbCrLf
-                        rep = frmMain.ethTCP.GetEthernetResponse(Command, data)
+                        rep = frmMain.ethTCP.GetEthernetResponse(Command, rowStatus)
                     Case frmMain.ConnectVia.EthernetUDP
-                        rep = frmMain.ethUDP.UDP_request(Command, data)
+                        rep = frmMain.ethUDP.UDP_request(Command, rowStatus)
                 End Select
                 Msg = rep
                 ' A non-zero status byte ends the send at this row. Msg keeps the last reply for
                 ' the message box.
-                If data <> 0 Then Return False
+                If rowStatus <> 0 Then Return False
 
                 ' This reports the row number, not a percentage. UpdateMaximum set the bar's
                 ' maximum to the row count.
@@ -491,9 +488,7 @@ Public Class frmImages
     End Function
 
     Private Function SetPositionBitmap(Command As String)
-        Dim st As String = ""
-        st += Command + "/"
-        Return st
+        Return Command + "/"
     End Function
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
@@ -525,7 +520,7 @@ Public Class frmImages
                                             ImgArray = ImageToArray(picPreview1.Image, W1, H1, 128)
                                             ' The slot number comes from the combo's text. It matches
                                             ' SelectedIndex + 1 because the items are 1 to N in order.
-                                            Slot = CInt(DirectCast(cmbImagePosition, DevExpress.XtraEditors.TextEdit).Text)
+                                            Slot = CInt(cmbImagePosition.Text)
                                         End Sub))
             If ImgArray.Length = 1 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Η επιλεγμένη εικόνα είναι πολύ έντονη. Παρακαλώ μειώστε την ένταση και επαναλάβετε τη διαδικασία", "Μη έγκυρη εικόνα", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
