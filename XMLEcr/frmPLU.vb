@@ -435,7 +435,7 @@ Partial Public Class frmPLU
                 Response = frmMain.ethUDP.UDP_request(Request, Code)
         End Select
         ' No reply at all is the register not answering.
-        If Code = 0 AndAlso Not CStr(Response).Contains("/") Then Code = Rs232MAT.NoAnswer
+        If Code = 0 AndAlso Not Response.Contains("/") Then Code = Rs232MAT.NoAnswer
         txtDebug.Text &= String.Format("> {0}{2}< {1}{2}", Request, Response, vbCrLf)
         Return Code
     End Function

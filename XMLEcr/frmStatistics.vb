@@ -73,7 +73,7 @@ Public Class frmStatistics
             Case frmMain.ConnectVia.EthernetUDP
                 Response = frmMain.ethUDP.UDP_request(Request, Code)
         End Select
-        If Code = 0 AndAlso CStr(Response).Contains("/") Then Return True
+        If Code = 0 AndAlso Response.Contains("/") Then Return True
         If Code = 0 Then Code = Rs232MAT.NoAnswer
         XtraMessageBox.Show(If(My.Settings.Greek, "Παρουσιάστηκε το ακόλουθο σφάλμα:", "The following error occured:") & vbNewLine & "{" & Code & "} " & GetErrorFoundByLanguage(ErrCodeToString(Code)), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Return False
