@@ -176,8 +176,7 @@ Public Class frmImport
                         Dim chk As New CheckEdit
                         chk.Text = TSql.MyDataSetList.Item(i).Caption
                         chk.Checked = IIf(TSql.MyDataSetList.Item(i).Default = "", False, TSql.MyDataSetList.Item(i).Default = "1")
-                        Dim p As Control = chk
-                        Group.AddItem(TSql.MyDataSetList.Item(i).Caption, p)
+                        Group.AddItem(TSql.MyDataSetList.Item(i).Caption, chk)
                     Case Else
                         Dim cmb As New ComboBoxEdit()
                         cmb.Properties.TextEditStyle = TextEditStyles.DisableTextEditor

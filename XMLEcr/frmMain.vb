@@ -588,8 +588,7 @@ Public Class frmMain
                     Dim p = New DevExpress.XtraPrinting.CsvExportOptions With {.Separator = ";"}
                     p.TextExportMode = DevExpress.XtraPrinting.TextExportMode.Text
                     p.Encoding = System.Text.Encoding.GetEncoding(1253)
-                    Dim options As DevExpress.XtraPrinting.CsvExportOptions = p
-                    xGrid.MainView.ExportToCsv(result, options)
+                    xGrid.MainView.ExportToCsv(result, p)
                 Case "btnRtf"
                     xGrid.MainView.ExportToRtf(result)
                 Case "btnHtml"
