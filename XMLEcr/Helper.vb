@@ -65,7 +65,6 @@ Module Helper
 
     Public ModulesDir As String = Application.StartupPath & "\Modules"
     Public Function ErrCodeToString(ErrorCode As Integer) As String
-        Dim Id As String = "_" & ErrorCode
         ' Each Group element needs a "group" attribute and each error element an "id" attribute,
         ' or the lookup throws; an unknown code yields "".
         Dim ErrorDescription = (From Group In MAINXML.Descendants("Group")
@@ -100,7 +99,7 @@ Module Helper
         Dim response As String = ""
         Dim ErrorCode As Byte
         If frmMain.CV = frmMain.ConnectVia.SerialPort Then
-            Dim Opened As Boolean = rs.OpenPort(COMPORT, BAUD_RATE, IO.Ports.Handshake.None)
+            rs.OpenPort(COMPORT, BAUD_RATE, IO.Ports.Handshake.None)
         End If
 
         Select Case frmMain.CV
@@ -222,7 +221,6 @@ Module Helper
     End Sub
 
     Sub UpdateRow(UniqueID As String, CustomTag As String, Gv As GridView, Row As DataRow)
-        Dim Column As New GridColumn
         Dim Tmp As String = ""
         Dim First As Boolean = True
         Tmp = Tmp + String.Format("UPDATE {0} SET ", CustomTag)

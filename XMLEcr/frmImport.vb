@@ -226,7 +226,6 @@ Public Class frmImport
     ''' state, so it must run on the UI thread.
     ''' </summary>
     Private Sub DoInsert()
-        Dim iCount As Integer = 1
         LIST.Clear()
 
         For rowHandle As Integer = 0 To GridView1.RowCount - 1
@@ -239,7 +238,6 @@ Public Class frmImport
                 ' the text set in ProcessIt.
                 If TypeOf X Is DevExpress.XtraLayout.LayoutControlGroup And X.Text = Group.Text Then
                     Dim lcg As DevExpress.XtraLayout.LayoutControlGroup = TryCast(X, DevExpress.XtraLayout.LayoutControlGroup)
-                    Dim cnt As Integer = 0
 
                     For Each item As DevExpress.XtraLayout.LayoutControlItem In lcg.Items
                         If TypeOf item.Control Is DevExpress.XtraEditors.ComboBoxEdit Then
@@ -254,11 +252,9 @@ Public Class frmImport
                         Else
                             Throw New Exception("DoInsert: Invalid control added")
                         End If
-                        cnt += 1
                     Next
                 End If
             Next
-            iCount += 1
         Next
     End Sub
 
@@ -312,8 +308,6 @@ Public Class frmImport
     Private Sub ConstructSQL(ByVal TableName As String, ByVal DatasetList As List(Of MyDataSet), ByVal rowCnt As Integer)
 
         If chkOnomasies.Checked = True Then rowCnt += 1
-        Dim SQL As String = String.Format("INSERT INTO " & SelectedTable & " (", UniqueID)
-        Dim SQL2 As String = ""
         UpdateMaximum(rowCnt - 1)
 
         For rows As Integer = 0 To rowCnt - 1
@@ -515,8 +509,6 @@ Public Class frmImport
                     ' With headings on, the loop runs one index further. Indexes with no entries
                     ' in LIST produce only PROFILE_ID and are skipped.
                     If chkOnomasies.Checked = True Then rowCount += 1
-                    Dim SQL As String = String.Format("INSERT INTO " & SelectedTable & " (", UniqueID)
-                    Dim SQL2 As String = ""
                     ' For example, 10 grid rows with headings on give rowCount 11 and a bar
                     ' maximum of 10.
                     UpdateMaximum(rowCount - 1)

@@ -113,8 +113,6 @@ Public Class frmProfile
         dr = GridView1.GetDataRow(GridView1.FocusedRowHandle)
         Dim drv As DataRowView = e.Row
         If Not e.Valid Then Exit Sub
-        Dim sndr As DevExpress.XtraGrid.Views.Base.ColumnView = sender
-        Dim ed As BaseEdit = Nothing
         Dim col As New GridColumn
         Select Case drv.IsNew
             Case True
