@@ -545,17 +545,17 @@ Module Helper
 
     Public Sub AddMdiChild(Title As String, XFrm As XtraForm, Xe As String)
         Dim frm As New XtraForm
-        Dim CreateNew As Boolean = False
+        Dim AlreadyOpen As Boolean = False
         ' An open child is matched by caption alone; when one matches it is brought forward and
         ' XFrm is never shown.
         For Each frm In frmMain.MdiChildren
             If frm.Text = Title Then
-                CreateNew = True
+                AlreadyOpen = True
                 frm.BringToFront()
                 Exit For
             End If
         Next
-        If Not CreateNew Then
+        If Not AlreadyOpen Then
             frm = XFrm
             frm.Text = Title
             frm.MdiParent = frmMain
