@@ -376,12 +376,12 @@ Public Class frmMain
                 ' opens only if the caption has changed after frmSelectProfile closes, which is
                 ' taken as a profile having been picked.
                 If barProfile.Caption = "Προφίλ" OrElse barProfile.Caption = "Profile" Then
-                    Dim idx As String = barProfile.Caption
+                    Dim PreviousCaption As String = barProfile.Caption
                     If AtLeastOneProfileExists(My.Settings.LoadXml, "PROFILE") Then
                         XtraMessageBox.Show(IIf(My.Settings.Greek, "Παρακαλώ επιλέξτε Προφίλ", "Please choose a profile"), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                         frmSelectProfile.ShowDialog()
-                        If idx <> barProfile.Caption Then
+                        If PreviousCaption <> barProfile.Caption Then
                             AddMdiChild(e.Link.Caption, New frmPLU, e.Link.Item.Tag)
                         End If
                     Else
