@@ -385,8 +385,8 @@ Public Class frmMain
                             AddMdiChild(e.Link.Caption, New frmPLU, e.Link.Item.Tag)
                         End If
                     Else
-                        Dim test As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε {0}Προφίλ{0} > {0}{1}{0}{2}για να δημιουργήσετε ένα νέο Προφίλ.", Quotes, btnProfileEdit.Caption, vbNewLine), String.Format("Please choose {0}Profile{0} > {0}{1}{0}{2}to create a new profile.", Quotes, btnProfileEdit.Caption, vbNewLine))
-                        XtraMessageBox.Show(test, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Dim msg As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε {0}Προφίλ{0} > {0}{1}{0}{2}για να δημιουργήσετε ένα νέο Προφίλ.", Quotes, btnProfileEdit.Caption, vbNewLine), String.Format("Please choose {0}Profile{0} > {0}{1}{0}{2}to create a new profile.", Quotes, btnProfileEdit.Caption, vbNewLine))
+                        XtraMessageBox.Show(msg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
                 Else
                     AddMdiChild(e.Link.Caption, New frmPLU, e.Link.Item.Tag)
@@ -411,13 +411,13 @@ Public Class frmMain
             If AtLeastOneProfileExists(My.Settings.LoadXml, "PROFILE") Then
                 frmSelectProfile.ShowDialog()
             Else
-                Dim test As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε {0}Προφίλ{0} > {0}{1}{0}{2}για να δημιουργήσετε ένα νέο Προφίλ.", Quotes, btnProfileEdit.Caption, vbNewLine), String.Format("Please choose {0}Profile{0} > {0}{1}{0}{2}to create a new Profile.", Quotes, btnProfileEdit.Caption, vbNewLine))
-                XtraMessageBox.Show(test, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Dim msg As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε {0}Προφίλ{0} > {0}{1}{0}{2}για να δημιουργήσετε ένα νέο Προφίλ.", Quotes, btnProfileEdit.Caption, vbNewLine), String.Format("Please choose {0}Profile{0} > {0}{1}{0}{2}to create a new Profile.", Quotes, btnProfileEdit.Caption, vbNewLine))
+                XtraMessageBox.Show(msg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 
         Else
-            Dim test As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε πρώτα τη συσκευή και επαναλάβετε{0}τη διαδικασία επιλογής του Προφίλ.", vbNewLine), String.Format("Please choose first a device and repeat{0}the process of selecting a profile.", vbNewLine))
-            XtraMessageBox.Show(test, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Dim msg As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε πρώτα τη συσκευή και επαναλάβετε{0}τη διαδικασία επιλογής του Προφίλ.", vbNewLine), String.Format("Please choose first a device and repeat{0}the process of selecting a profile.", vbNewLine))
+            XtraMessageBox.Show(msg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             frmSelectDevice.ShowDialog()
         End If
     End Sub
