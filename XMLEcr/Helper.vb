@@ -117,12 +117,12 @@ Module Helper
         ' A non-zero code from any transport is reported; the port is closed only on this error
         ' path.
         If ErrorCode <> 0 Then
-            Dim Error01 As String = ErrCodeToString(ErrorCode)
+            Dim ErrorDescription As String = ErrCodeToString(ErrorCode)
             Dim Text As String = ""
             If My.Settings.Greek Then
-                Text = "Παρουσιάστηκε το ακόλουθο σφάλμα:" & vbNewLine & "{" & ErrorCode & "} " & GetErrorFoundByLanguage(Error01)
+                Text = "Παρουσιάστηκε το ακόλουθο σφάλμα:" & vbNewLine & "{" & ErrorCode & "} " & GetErrorFoundByLanguage(ErrorDescription)
             Else
-                Text = "The following error occured:" & vbNewLine & "{" & ErrorCode & "} " & GetErrorFoundByLanguage(Error01)
+                Text = "The following error occured:" & vbNewLine & "{" & ErrorCode & "} " & GetErrorFoundByLanguage(ErrorDescription)
             End If
             XtraMessageBox.Show(Text, "Μήνυμα", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             If frmMain.CV = frmMain.ConnectVia.SerialPort Then
