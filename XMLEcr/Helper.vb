@@ -65,7 +65,6 @@ Module Helper
 
     Public ModulesDir As String = Application.StartupPath & "\Modules"
     Public Function ErrCodeToString(ErrorCode As Integer) As String
-        Dim Id As String = "_" & ErrorCode
         ' Each Group element needs a "group" attribute and each error element an "id" attribute,
         ' or the lookup throws; an unknown code yields "".
         Dim ErrorDescription = (From Group In MAINXML.Descendants("Group")
@@ -100,7 +99,7 @@ Module Helper
         Dim response As String = ""
         Dim ErrorCode As Byte
         If frmMain.CV = frmMain.ConnectVia.SerialPort Then
-            Dim Opened As Boolean = rs.OpenPort(COMPORT, BAUD_RATE, IO.Ports.Handshake.None)
+            rs.OpenPort(COMPORT, BAUD_RATE, IO.Ports.Handshake.None)
         End If
 
         Select Case frmMain.CV
@@ -118,12 +117,12 @@ Module Helper
         ' A non-zero code from any transport is reported; the port is closed only on this error
         ' path.
         If ErrorCode <> 0 Then
-            Dim Error01 As String = ErrCodeToString(ErrorCode)
+            Dim ErrorDescription As String = ErrCodeToString(ErrorCode)
             Dim Text As String = ""
             If My.Settings.Greek Then
-                Text = "Παρουσιάστηκε το ακόλουθο σφάλμα:" & vbNewLine & "{" & ErrorCode & "} " & GetErrorFoundByLanguage(Error01)
+                Text = "Παρουσιάστηκε το ακόλουθο σφάλμα:" & vbNewLine & "{" & ErrorCode & "} " & GetErrorFoundByLanguage(ErrorDescription)
             Else
-                Text = "The following error occured:" & vbNewLine & "{" & ErrorCode & "} " & GetErrorFoundByLanguage(Error01)
+                Text = "The following error occured:" & vbNewLine & "{" & ErrorCode & "} " & GetErrorFoundByLanguage(ErrorDescription)
             End If
             XtraMessageBox.Show(Text, "Μήνυμα", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             If frmMain.CV = frmMain.ConnectVia.SerialPort Then
@@ -222,7 +221,6 @@ Module Helper
     End Sub
 
     Sub UpdateRow(UniqueID As String, CustomTag As String, Gv As GridView, Row As DataRow)
-        Dim Column As New GridColumn
         Dim Tmp As String = ""
         Dim First As Boolean = True
         Tmp = Tmp + String.Format("UPDATE {0} SET ", CustomTag)
@@ -547,17 +545,17 @@ Module Helper
 
     Public Sub AddMdiChild(Title As String, XFrm As XtraForm, Xe As String)
         Dim frm As New XtraForm
-        Dim CreateNew As Boolean = False
+        Dim AlreadyOpen As Boolean = False
         ' An open child is matched by caption alone; when one matches it is brought forward and
         ' XFrm is never shown.
         For Each frm In frmMain.MdiChildren
             If frm.Text = Title Then
-                CreateNew = True
+                AlreadyOpen = True
                 frm.BringToFront()
                 Exit For
             End If
         Next
-        If Not CreateNew Then
+        If Not AlreadyOpen Then
             frm = XFrm
             frm.Text = Title
             frm.MdiParent = frmMain

@@ -376,17 +376,17 @@ Public Class frmMain
                 ' opens only if the caption has changed after frmSelectProfile closes, which is
                 ' taken as a profile having been picked.
                 If barProfile.Caption = "Προφίλ" OrElse barProfile.Caption = "Profile" Then
-                    Dim idx As String = barProfile.Caption
+                    Dim PreviousCaption As String = barProfile.Caption
                     If AtLeastOneProfileExists(My.Settings.LoadXml, "PROFILE") Then
                         XtraMessageBox.Show(IIf(My.Settings.Greek, "Παρακαλώ επιλέξτε Προφίλ", "Please choose a profile"), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                         frmSelectProfile.ShowDialog()
-                        If idx <> barProfile.Caption Then
+                        If PreviousCaption <> barProfile.Caption Then
                             AddMdiChild(e.Link.Caption, New frmPLU, e.Link.Item.Tag)
                         End If
                     Else
-                        Dim test As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε {0}Προφίλ{0} > {0}{1}{0}{2}για να δημιουργήσετε ένα νέο Προφίλ.", Quotes, btnProfileEdit.Caption, vbNewLine), String.Format("Please choose {0}Profile{0} > {0}{1}{0}{2}to create a new profile.", Quotes, btnProfileEdit.Caption, vbNewLine))
-                        XtraMessageBox.Show(test, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Dim msg As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε {0}Προφίλ{0} > {0}{1}{0}{2}για να δημιουργήσετε ένα νέο Προφίλ.", Quotes, btnProfileEdit.Caption, vbNewLine), String.Format("Please choose {0}Profile{0} > {0}{1}{0}{2}to create a new profile.", Quotes, btnProfileEdit.Caption, vbNewLine))
+                        XtraMessageBox.Show(msg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
                 Else
                     AddMdiChild(e.Link.Caption, New frmPLU, e.Link.Item.Tag)
@@ -411,13 +411,13 @@ Public Class frmMain
             If AtLeastOneProfileExists(My.Settings.LoadXml, "PROFILE") Then
                 frmSelectProfile.ShowDialog()
             Else
-                Dim test As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε {0}Προφίλ{0} > {0}{1}{0}{2}για να δημιουργήσετε ένα νέο Προφίλ.", Quotes, btnProfileEdit.Caption, vbNewLine), String.Format("Please choose {0}Profile{0} > {0}{1}{0}{2}to create a new Profile.", Quotes, btnProfileEdit.Caption, vbNewLine))
-                XtraMessageBox.Show(test, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Dim msg As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε {0}Προφίλ{0} > {0}{1}{0}{2}για να δημιουργήσετε ένα νέο Προφίλ.", Quotes, btnProfileEdit.Caption, vbNewLine), String.Format("Please choose {0}Profile{0} > {0}{1}{0}{2}to create a new Profile.", Quotes, btnProfileEdit.Caption, vbNewLine))
+                XtraMessageBox.Show(msg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 
         Else
-            Dim test As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε πρώτα τη συσκευή και επαναλάβετε{0}τη διαδικασία επιλογής του Προφίλ.", vbNewLine), String.Format("Please choose first a device and repeat{0}the process of selecting a profile.", vbNewLine))
-            XtraMessageBox.Show(test, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Dim msg As String = IIf(My.Settings.Greek, String.Format("Παρακαλώ επιλέξτε πρώτα τη συσκευή και επαναλάβετε{0}τη διαδικασία επιλογής του Προφίλ.", vbNewLine), String.Format("Please choose first a device and repeat{0}the process of selecting a profile.", vbNewLine))
+            XtraMessageBox.Show(msg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             frmSelectDevice.ShowDialog()
         End If
     End Sub
@@ -588,8 +588,7 @@ Public Class frmMain
                     Dim p = New DevExpress.XtraPrinting.CsvExportOptions With {.Separator = ";"}
                     p.TextExportMode = DevExpress.XtraPrinting.TextExportMode.Text
                     p.Encoding = System.Text.Encoding.GetEncoding(1253)
-                    Dim options As DevExpress.XtraPrinting.CsvExportOptions = p
-                    xGrid.MainView.ExportToCsv(result, options)
+                    xGrid.MainView.ExportToCsv(result, p)
                 Case "btnRtf"
                     xGrid.MainView.ExportToRtf(result)
                 Case "btnHtml"
