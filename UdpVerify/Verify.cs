@@ -31,8 +31,8 @@ namespace UdpVerify
                 c += data[i];
             }
 
-            c %= 100;
             // this is the checksum
+            c %= 100;
 
             // get what we have as a checksum
             byte csn = (byte)((data[plen] - 48) * 10);
